@@ -893,6 +893,8 @@ namespace DRALAVIA
 			}
 		}
 
+		private delegate void CheckForUpdatesMethod();
+
 		/// <summary>
 		/// System.Timers.Timer raises Elapsed on a worker thread, so the check is marshalled to the
 		/// UI thread with BeginInvoke.

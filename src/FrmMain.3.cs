@@ -229,7 +229,7 @@ namespace DRALAVIA
             {
                 sbPanel2.Caption = string.Format(Properties.Resources.frmmainSbPanel202, decNewFrequency.ToString("0.000"), strChannel);
                 // Channel 37 never offers the NTSC or DTV toggles on this graph. The UHF graph
-                // hides them only in ChannelNumber mode.
+                // hides them only for NTSC.
                 if (strChannel == "37")
                 {
                     cmsiSetAsNTSC.Visible = false;
@@ -527,7 +527,7 @@ namespace DRALAVIA
             {
                 sbPanel2.Caption = string.Format(Properties.Resources.frmmainSbPanel202, decNewFrequency.ToString("000.000"), strChannel);
 
-                if (strChannel == "37" && (Coord.AnalogBroadcastType == clsCoordination.AnalogBroadcastMode.ChannelNumber))
+                if (strChannel == "37" && (Coord.AnalogBroadcastType == clsCoordination.Analog_Broadcast_Type.NTSC))
                 {
                     cmsiSetAsNTSC.Visible = false;
                     cmsiSetAsDTV.Visible = false;

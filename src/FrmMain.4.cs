@@ -5,17 +5,11 @@ using System.Data;
 using System.Drawing;
 using System.Linq;
 using System.Windows.Forms;
-using static DRALAVIA.clsImportICSM;
 using DevExpress.XtraBars.Ribbon;
 using DevExpress.XtraBars;
 using DevExpress.XtraBars.Helpers;
 using System.Globalization;
-using static DRALAVIA.clsFileIOEx;
 using static DRALAVIA.clsCoordination;
-using static DRALAVIA.clsCommon_Objects;
-using static DRALAVIA.clsPlus_Com;
-using PlusLink;
-using static DRALAVIA.clsMiscellaneous;
 using DRALAVIA.Properties;
 
 namespace DRALAVIA

@@ -8,7 +8,6 @@ using DevExpress.Data;
 using DevExpress.Utils;
 using DevExpress.XtraBars;
 using DevExpress.XtraEditors;
-using ERFCLASSLib;
 using System.Xml.Serialization;
 using System.Xml.Linq;
 using System.Runtime.Serialization.Formatters.Soap;

@@ -4,9 +4,6 @@ using System.Text;
 using System.Windows.Forms;
 
 #region
-using PowerManagement;
-using Dtb_common.EventHelper;
-using Dtb_common.CustomerInfo;
 using System.Drawing;
 using System.Diagnostics;
 using System.Security.Permissions;
@@ -19,7 +16,6 @@ using DevExpress.XtraEditors.Controls;
 using System.Runtime.Serialization.Formatters.Soap;
 using System.Data;
 
-using DRALAVIA.Database;
 #endregion
 
 namespace DRALAVIA

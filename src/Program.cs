@@ -7,14 +7,12 @@ using System.Security.Cryptography;
 using System.Threading;
 using System.Windows.Forms;
 using System.Xml.Linq;
-using PLUS;
 using System.Runtime.Serialization.Formatters.Soap;
 using System.Globalization;
 using System.Runtime.Serialization.Formatters.Binary;
 using System.Configuration;
 using ICSharpCode.SharpZipLib.Zip;
 using DRALAVIA.Properties;
-using DRALAVIA.Interoperability.GlobalConstants;
 
 
 namespace DRALAVIA

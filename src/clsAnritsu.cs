@@ -235,7 +235,7 @@ namespace DRALAVIA
         /// <returns>FALSE is returned if Anritsu comms are lost</returns>
         private bool ExitRemoteMode()
         {
-            var bytes = new List<byte> { Convert.ToByte(Result.Success) };
+            var bytes = new List<byte> { Convert.ToByte(Command.ExitRemote) };
             var response = new List<byte>();
             response = Send_Recieve(bytes);
             if (response.Count != 1)

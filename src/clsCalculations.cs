@@ -1063,8 +1063,8 @@ namespace DRALAVIA
 
 
             var results = from clsDTV station in DTVCollection.ToList
-                          where TestFreq + TestBandwidth / 2 >= station.mvarLowBound &&
-                                TestFreq - TestBandwidth / 2 <= station.mvarHighBound
+                          where TestFreq + TestBandwidth / 2 >= station.Lowbound &&
+                                TestFreq - TestBandwidth / 2 <= station.Highbound
                           select station;
 
             if (results.Count() > 0)

@@ -130,7 +130,8 @@ namespace DRALAVIA
             PAL_NM,
             PAL_I,
             PAL_DK,
-            PAL_Aus
+            PAL_Aus,
+            CELLULAR
         }
 
         internal enum Digital_Broadcast_Type

@@ -66,8 +66,8 @@ namespace DRALAVIA
 
         private void Graph_Display_600MHzBlocks(int intTop, Graphics picUHF)
         {
-            // The 600 MHz blocks are shown only for the BroadCast analog type.
-            if (Coord.AnalogBroadcastType == clsNTSC.BroadcastType.BroadCast)
+            // The 600 MHz blocks are shown only for the CELLULAR analog type.
+            if (Coord.AnalogBroadcastType == clsCoordination.Analog_Broadcast_Type.CELLULAR)
             {
 
                 foreach (clsCellularBlock BlockItem in Coord.CellularBlocks.ToList())

@@ -23,6 +23,7 @@ namespace DRALAVIA
         internal const int PRODUCTID = 0;
         const string PRODUCTNAME = "Intermodulation Analysis System";
         internal const int TRIAL_DAYS = 15;
+        internal const string TRIAL_LIC_FILE = "TrialLicenseFile.xml";
         internal const int MAX_DEMO_RESETS = 1;
         internal const int ALIASESREQUIRED = 1;
         internal const int IDENTIFIERMATCHES = 1;

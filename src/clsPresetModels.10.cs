@@ -6,8 +6,7 @@ namespace DRALAVIA
     /// <summary>
     /// A fixed Guid gives this class a stable identity for COM interop.
     /// </summary>
-    [Guid("C0594FE5-7B86-4A8C-878A-C854624FEEF0")]
-    public class clsPresetModels
+    public partial class clsPresetModels
     {
         /// <summary>
         /// Builds the built-in SLX "R5 Groups" model with its fixed band and channel table and

@@ -4,8 +4,7 @@ using System.Runtime.InteropServices;
 
 namespace DRALAVIA
 {
-    [Guid("C0594FE5-7B86-4A8C-878A-C854624FEEF0")]
-    public class clsPresetModels
+    public partial class clsPresetModels
     {
 
         /// <summary>

@@ -1,6 +1,5 @@
 #region Using Directives
 using System;
-using Callaren.Data.IntermodulationAnalysis.PLUSManaged;
 using System.Runtime.InteropServices;
 #endregion
 
@@ -9,8 +8,7 @@ namespace DRALAVIA
     /// <summary>
     /// Fixed GUID, so the class keeps the same identity for COM interop across builds.
     /// </summary>
-    [Guid("C0594FE5-7B86-4A8C-878A-C854624FEEF0")]
-    public class clsPresetModels
+    public partial class clsPresetModels
     {
 
 

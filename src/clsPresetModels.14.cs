@@ -4,8 +4,7 @@ using ICSharpCode.SharpZipLib;
 
 namespace DRALAVIA
 {
-    [System.Runtime.InteropServices.Guid("C0594FE5-7B86-4A8C-878A-C854624FEEF0")]
-    public class clsPresetModels
+    public partial class clsPresetModels
     {
         #region Basic Editions Preset Models
 

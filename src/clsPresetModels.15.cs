@@ -7,8 +7,7 @@ namespace DRALAVIA
     /// The properties set below are one preset model. Each private method builds a clsSystem, fills
     /// its frequency table and registers it in Program.PresetModels.
     /// </summary>
-    [System.Runtime.InteropServices.Guid("C0594FE5-7B86-4A8C-878A-C854624FEEF0")]
-    public class clsPresetModels
+    public partial class clsPresetModels
     {
         /// <summary>
         ///     Creates a Shure UC Series UA-range system preset model and adds it to the 

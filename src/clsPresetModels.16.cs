@@ -1,13 +1,10 @@
 using System;
 using System.Windows.Forms;
-using DRALAVIA.usrFunctions;
-using DRALAVIA.IconData;
 using ICSharpCode.SharpZipLib.Zip;
 
 namespace DRALAVIA
 {
-    [System.Runtime.InteropServices.GuidAttribute("C0594FE5-7B86-4A8C-878A-C854624FEEF0")]
-public class clsPresetModels
+public partial class clsPresetModels
     {
 
         /// <summary>

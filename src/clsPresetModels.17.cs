@@ -1,4 +1,3 @@
-using PLUSManaged;
 using System;
 
 namespace DRALAVIA

@@ -1,7 +1,5 @@
 using System;
 using System.Windows.Forms;
-using RenveliaOHD;
-using RenveliaOHD.PluginHelper;
 using System.Runtime.InteropServices;
 
 namespace DRALAVIA

@@ -1,11 +1,9 @@
 using System;
 using System.Windows.Forms;
 using System.Runtime.InteropServices;
-using FreqLibrary;
 
 namespace DRALAVIA
 {
-    [GuidAttribute("C0594FE5-7B86-4A8C-878A-C854624FEEF0")]
     public partial class clsPresetModels
     {
         private static void Create_AKG_Models()

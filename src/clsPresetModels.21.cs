@@ -11,8 +11,7 @@ namespace DRALAVIA
 	/// The fixed GUID gives this class a stable COM identity, so it should stay the same across
 	/// builds.
 	/// </summary>
-	[System.Runtime.InteropServices.Guid("C0594FE5-7B86-4A8C-878A-C854624FEEF0")]
-	public class clsPresetModels
+	public partial class clsPresetModels
 	{
 		/// <summary>
 		/// Builds the PGX H6 preset and registers it in Program.PresetModels. Each call adds

@@ -6,20 +6,13 @@ using System.Xml.Serialization;
 namespace DRALAVIA
 {
     using modeType = System.Int32;
-    using static DRALAVIA.Globals;
-    using static DRALAVIA.clsConfiguration;
-    using static DRALAVIA.frmShiftLimits;
-    using static DRALAVIA.clsPlusLibrary;
-    using static DRALAVIA.clsIntermodAnalysis;
-    using static DRALAVIA.ApplicationGlobals.Enums;
     using static DRALAVIA.Program;
 
     /// <summary>
     /// The fixed Guid gives this class a stable COM identity. Changing it breaks any registration
     /// or external reference that relies on the current value.
     /// </summary>
-    [Guid("C0594FE5-7B86-4A8C-878A-C854624FEEF0")]
-    public class clsPresetModels
+    public partial class clsPresetModels
     {
         // Type Lectrosonics 185          VHF    Stock
 

@@ -11,8 +11,7 @@ namespace DRALAVIA
 	/// Fixed COM identity for this class, taken from the Guid attribute in
 	/// System.Runtime.InteropServices rather than generated at build time.
 	/// </summary>
-	[Guid("C0594FE5-7B86-4A8C-878A-C854624FEEF0")]
-	public class clsPresetModels
+	public partial class clsPresetModels
 	{
 		/// <summary>
 		/// Builds one prebuilt preset and adds it to Program.PresetModels. The table array is one

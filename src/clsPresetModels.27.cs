@@ -9,8 +9,7 @@ namespace DRALAVIA
     /// The class gathers the built-in equipment presets. Each private static method builds one
     /// receiver model and registers it in Program.PresetModels.
     /// </summary>
-    [GuidAttribute("C0594FE5-7B86-4A8C-878A-C854624FEEF0")]
-    public class clsPresetModels
+    public partial class clsPresetModels
     {
         /// <summary>
         /// Builds the 606–638 MHz, 256-channel model. Its table runs 16 banks of 16 channels, named

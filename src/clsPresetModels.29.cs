@@ -6,8 +6,7 @@ namespace DRALAVIA
 
     /// <summary> The public class containing the preset radio model information.
     /// </summary>
-    [Guid("C0594FE5-7B86-4A8C-878A-C854624FEEF0")]
-    public class clsPresetModels
+    public partial class clsPresetModels
     {
         #region Mipro ACT-7 5US Groups
 

@@ -4,8 +4,7 @@ namespace DRALAVIA
     /// Pins the GUID reported for this class, so it stays the same across builds. Changing it gives
     /// the type a different identity to anything that looks it up by GUID.
     /// </summary>
-    [System.Runtime.InteropServices.Guid("C0594FE5-7B86-4A8C-878A-C854624FEEF0")]
-    public class clsPresetModels
+    public partial class clsPresetModels
     {
         /// <summary>
         /// Builds the 5F Groups preset and registers it. Each call constructs and adds a fresh

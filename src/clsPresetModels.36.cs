@@ -8,8 +8,7 @@ namespace DRALAVIA
 	/// The fixed COM identity for this class. Changing it gives the class a different identity to
 	/// anything that binds to it by this value.
 	/// </summary>
-	[Guid("C0594FE5-7B86-4A8C-878A-C854624FEEF0")]
-	public class clsPresetModels
+	public partial class clsPresetModels
 	{
 		/// <summary>
 		/// Builds the MRK960 US-range model. It fills 840 group/channel presets between 470.2 and

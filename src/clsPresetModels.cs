@@ -1,9 +1,6 @@
 using System;
 using System.Drawing;
-using PTCRF;
-using DRALAVIA.Structures;
 using System.IO;
-using static DRALAVIA.Enums;
 
 namespace DRALAVIA
 {
@@ -62,7 +59,7 @@ namespace DRALAVIA
         private static void MergeModels(colModel PresetModels,  colModel v4Models)
         {
             // The loop runs over a copy made by ToList.
-            foreach (DRALAVIA.Structures.clsSystem Model in v4Models.ToList())
+            foreach (clsSystem Model in v4Models.ToList())
             {
                 // Models are matched by make, model and range text, not by ModelID, so a legacy
                 // model whose text matches an existing entry is skipped even if its definition
@@ -140,9 +137,9 @@ namespace DRALAVIA
         /// The Guid string must parse, or the Guid constructor throws and startup loading stops at
         /// this model.
         /// </summary>
-        private static void Create_Linear_Model(string Make, string Model, string Range, decimal FreqStart, decimal FreqEnd, decimal FreqStep, decimal Bandwidth, decimal IM3, decimal IM3tx3, decimal IM5, bool IsBasicEdition, string Guid, bool IsRadcom, Color Color = default)
+        private static void Create_Linear_Model(string Make, string Model, string Range, decimal FreqStart, decimal FreqEnd, decimal FreqStep, decimal Bandwidth, decimal IM3, decimal IM3tx3, decimal IM5, bool IsBasicEdition, string Guid, bool IsRadcom, Color Color = default, decimal IM7 = 0)
         {
-            var Sys = new DRALAVIA.Structures.clsSystem()
+            var Sys = new clsSystem()
             {
                 Make = Make,
                 Model = Model,
@@ -154,6 +151,7 @@ namespace DRALAVIA
                 IM3 = IM3,
                 IM3tx3 = IM3tx3,
                 IM5 = IM5,
+                IM7 = IM7,
                 ModelID = new Guid(Guid),
                 IsPrebuilt = true,
                 IsBasicEdition = IsBasicEdition,
@@ -168,7 +166,7 @@ namespace DRALAVIA
             // 0.025 gives 23.8 / 0.025 = 952, plus one is 953 frequencies, so the array length is
             // 954. The cast truncates, so a span that is not a whole number of steps drops the
             // partial step, and a FreqStep of zero throws DivideByZeroException.
-            Structures.udtPresets[] Presets = new Structures.udtPresets[(int)((FreqEnd - FreqStart) / FreqStep + decimal.One) + 1];
+            udtPresets[] Presets = new udtPresets[(int)((FreqEnd - FreqStart) / FreqStep + decimal.One) + 1];
 
             j = 1;
             // Slot 0 is left at its default value and only indices 1 through the upper bound are
@@ -186,6 +184,22 @@ namespace DRALAVIA
             Sys.LoadPresets(Presets);
             Program.PresetModels.add(ref Sys);
             Sys = null;
+        }
+
+        /// <summary>
+        /// The Lectrosonics block profiles: a basic-edition linear model with no bandwidth, named by
+        /// its range limits and ModelID, with optional spacings.
+        /// </summary>
+        private static void Create_Linear_Model(string Make, string Model, string Range, decimal LowerRangeLimit, decimal UpperRangeLimit, decimal FreqStep, string ModelID, decimal IM3 = 0, decimal IM3tx3 = 0, decimal IM5 = 0, decimal IM7 = 0, Color Color = default)
+        {
+            Create_Linear_Model(Make: Make, Model: Model, Range: Range, FreqStart: LowerRangeLimit, FreqEnd: UpperRangeLimit, FreqStep: FreqStep, Bandwidth: 0, IM3: IM3, IM3tx3: IM3tx3, IM5: IM5, IsBasicEdition: true, Guid: ModelID, IsRadcom: false, Color: Color, IM7: IM7);
+        }
+
+        /// <summary>
+        /// No file of the program holds the Rad models' data, so none are built.
+        /// </summary>
+        private static void Create_Rad_Models()
+        {
         }
 
         private static void Create_EV_Models()

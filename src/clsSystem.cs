@@ -1008,7 +1008,7 @@ namespace DRALAVIA
                 if (_PreBuilt != value)
                 {
                     _PreBuilt = value;
-                    OnPropertyChanged("PreBuilt");
+                    OnPropertyChanged(nameof(IsPrebuilt));
                     this.Dirty = true;
                 }
             }
@@ -1060,11 +1060,10 @@ namespace DRALAVIA
             get { return _Candidate; }
             set
             {
-                _Candidate = value;
                 if (value != _Candidate)
                 {
                     _Candidate = value;
-                    OnPropertyChanged("Candidate");
+                    OnPropertyChanged(nameof(isCandidate));
                     this.Dirty = true;
                 }
             }

@@ -1,5 +1,4 @@
 using System;
-using PLUSManaged;
 using System.Drawing;
 
 namespace DRALAVIA

@@ -62,6 +62,8 @@ namespace DRALAVIA
             }
         }
 
+        public void RefreshLicenseStatus(IClientLicense CurrentLicense) => RefreshLicenseStatus((com.softwarekey.Client.Licensing.License)CurrentLicense);
+
         public void RefreshLicenseStatus(com.softwarekey.Client.Licensing.License CurrentLicense)
         {
             if (ppManaged.IsDemo)

@@ -2284,7 +2284,7 @@ namespace DRALAVIA
                 }
                 if (tmpColDTV.Channel_Exists(strChannel))
                 {
-                    Classes.ATSC.clsDTV tmItem = tmpColDTV[strChannel];
+                    clsDTV tmItem = tmpColDTV[strChannel];
 
                     this.ttToolTip.SetToolTip(tmpChk, tmItem.Lowbound.ToString() + string.Format(DRALAVIA.Properties.Resources.frmtvstationsTtTooltip01, new string(' ', 1)) + tmItem.Highbound.ToString() + string.Format(DRALAVIA.Properties.Resources.frmtvstationsTtTooltip02, new string(' ', 1)));
                     tmpChk.Enabled = true;
@@ -2306,7 +2306,7 @@ namespace DRALAVIA
                 string strChannel = tmpChk.Text.Substring(3);
                 if (tmpColDTV.Channel_Exists(strChannel))
                 {
-                    Classes.ATSC.clsDTV tmItem = tmpColDTV[strChannel];
+                    clsDTV tmItem = tmpColDTV[strChannel];
 
                     this.ttToolTip.SetToolTip(tmpChk, tmItem.Lowbound.ToString() + string.Format(DRALAVIA.Properties.Resources.frmtvstationsTtTooltip01, new string(' ', 1)) + tmItem.Highbound.ToString() + string.Format(DRALAVIA.Properties.Resources.frmtvstationsTtTooltip02, new string(' ', 1)));
                     tmpChk.Enabled = true;
@@ -2374,7 +2374,7 @@ namespace DRALAVIA
 
                 if (tmpColNTSC.Channel_Exists(strChannel))
                 {
-                    Classes.clsNTSC tmItem = tmpColNTSC[strChannel];
+                    clsNTSC tmItem = tmpColNTSC[strChannel];
 
                     this.ttToolTip.SetToolTip(tmpChk, tmItem.LowBound.ToString() + string.Format(DRALAVIA.Properties.Resources.frmtvstationsTtTooltip01, new string(' ', 1)) + tmItem.HighBound.ToString() + string.Format(DRALAVIA.Properties.Resources.frmtvstationsTtTooltip02, new string(' ', 1)));
                     tmpChk.Enabled = true;
@@ -2397,7 +2397,7 @@ namespace DRALAVIA
 
                 if (tmpColNTSC.Channel_Exists(System.Convert.ToInt32(strChannel)))
                 {
-                    Classes.clsNTSC tmItem = tmpColNTSC[strChannel];
+                    clsNTSC tmItem = tmpColNTSC[strChannel];
 
                     this.ttToolTip.SetToolTip(tmpChk, tmItem.LowBound.ToString() + string.Format(DRALAVIA.Properties.Resources.frmtvstationsTtTooltip01, new string(' ', 1)) + tmItem.HighBound.ToString() + string.Format(DRALAVIA.Properties.Resources.frmtvstationsTtTooltip02, new string(' ', 1)));
                     tmpChk.Enabled = true;

@@ -26,7 +26,7 @@ namespace com.softwarekey.Client.WebService.XmlLicenseService.UpdateCheck {
         private string notesField;
         
         /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Serialization.XmlSchemaForm.Unqualified)]
+        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public UpdateAction updateType {
             get {
                 return this.updateTypeField;
@@ -37,7 +37,7 @@ namespace com.softwarekey.Client.WebService.XmlLicenseService.UpdateCheck {
         }
         
         /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Serialization.XmlSchemaForm.Unqualified)]
+        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public string version {
             get {
                 return this.versionField;
@@ -48,7 +48,7 @@ namespace com.softwarekey.Client.WebService.XmlLicenseService.UpdateCheck {
         }
         
         /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Serialization.XmlSchemaForm.Unqualified)]
+        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public System.DateTime releaseDate {
             get {
                 return this.releaseDateField;
@@ -70,7 +70,7 @@ namespace com.softwarekey.Client.WebService.XmlLicenseService.UpdateCheck {
         }
         
         /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Serialization.XmlSchemaForm.Unqualified)]
+        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public string notes {
             get {
                 return this.notesField;
