@@ -306,9 +306,7 @@ namespace DRALAVIA
                             // Each follow-up fragment carries up to I + 1 = 8 subsets. With 20
                             // subsets the fragment calls send 8 and then 5.
                             I = 7;
-                            // When a fragment fails, Sent has already advanced and Count is left
-                            // unchanged. The loop ends only after a later success sets Count to
-                            // zero.
+                            // A failed fragment ends the upload, which then stays unsubmitted.
                             while (Count != 0)
                             {
                                 if ((CSV_subsets.Count) > (I + Sent))
@@ -334,6 +332,7 @@ namespace DRALAVIA
                                     //Update counter
                                     Count = CSV_subsets.Count - Sent;
                                 }
+                                else break;
                             }
                             // WasSubmitted becomes true only once every subset has been accepted
                             // under the new record ID.
@@ -366,13 +365,14 @@ namespace DRALAVIA
 
         /// <summary>
         /// Fetches points in pages of 6000, starting at the number of points already held, until
-        /// the count the database reports is reached. If a fragment returns no points the count
-        /// does not grow and the loop does not end.
+        /// the count the database reports is reached, or until a fragment brings no new point.
         /// </summary>
         internal clsSweepDataSet DownloadSweepData(clsSweepDataSet SweepData)
         {
-            while (SweepData.DatabaseID != -1 && SweepData.Count < SweepData.DataPoints)
+            int Held = -1;
+            while (SweepData.DatabaseID != -1 && SweepData.Count < SweepData.DataPoints && SweepData.Count > Held)
             {
+                Held = SweepData.Count;
                 foreach (clsSweepDataPoint dp in DownloadSweepDataFragment(SweepData.DatabaseID, SweepData.Count, 6000))
                 {
                     SweepData.Add(dp);
@@ -409,7 +409,7 @@ namespace DRALAVIA
 
             // When the host is unreachable, or the service call throws, an empty collection is
             // returned, and listeners cannot tell this apart from having no nearby sweeps.
-            if (clsDownloadDataFromWeb.IsDestinationAvailable("http://ws.sweepservice.example"))
+            if (clsDownloadDataFromWeb.IsDestinationAvailable(Properties.Settings.Default.SweepServiceURL))
             {
                 using (DRALAVIA_Sweep_Service.SweepDataClient DRALAVIA_Client = new DRALAVIA_Sweep_Service.SweepDataClient())
                 {
@@ -677,9 +677,9 @@ namespace DRALAVIA
                         bool parsedLineIsFrequency = ParseSpectranLine(ref fields);
                         if (parsedLineIsFrequency == true)
                         {
-                            // ParseSpectranLine writes the first data column into fields[1] as a
+                            // ParseSpectranLine writes the first data column into fields[0] as a
                             // string.
-                            idxStart = int.Parse(fields[1]);
+                            idxStart = int.Parse(fields[0]);
 
                             // Update frequency buffer
                             Frequencies.Clear();
@@ -750,7 +750,7 @@ namespace DRALAVIA
                         indexFrequencyStart = idx;
                     }
                 }
-                fields[1] = Convert.ToString(indexFrequencyStart + 1);
+                fields[0] = Convert.ToString(indexFrequencyStart + 1);
             }
             else
             {

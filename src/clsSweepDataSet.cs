@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Globalization;
 using System.Linq;
 using System.Runtime.Serialization;
 using System.Windows.Forms;
@@ -126,15 +127,16 @@ namespace DRALAVIA
 
         #region ISerializable
         /// <summary>
-        /// The SOAP formatter takes no generic types, so the points are stored as two arrays.
+        /// The SOAP formatter takes no generic types, so the points are stored as two arrays. Mono's
+        /// SOAP reader loses typed decimal and DateTime values, so these go as text and ticks.
         /// </summary>
         protected clsSweepDataSet(SerializationInfo info, StreamingContext context)
         {
-            DateTime = info.GetDateTime("_DateTime");
+            DateTime = new DateTime(info.GetInt64("_DateTime"));
             DeviceName = info.GetString("_DeviceName");
             LocationName = info.GetString("_LocationName");
-            Latitude = (decimal?)info.GetValue("_Latitude", typeof(object));
-            Longitude = (decimal?)info.GetValue("_Longitude", typeof(object));
+            Latitude = ParseCoordinate(info.GetString("_Latitude"));
+            Longitude = ParseCoordinate(info.GetString("_Longitude"));
             IsOutdoors = info.GetBoolean("_IsOutdoors");
             IsExactLocation = info.GetBoolean("_IsExactLocation");
             AntennaType = info.GetInt32("_AntennaType");
@@ -152,11 +154,11 @@ namespace DRALAVIA
 
         public void GetObjectData(SerializationInfo info, StreamingContext context)
         {
-            info.AddValue("_DateTime", DateTime);
+            info.AddValue("_DateTime", DateTime.Ticks);
             info.AddValue("_DeviceName", DeviceName);
             info.AddValue("_LocationName", LocationName);
-            info.AddValue("_Latitude", Latitude);
-            info.AddValue("_Longitude", Longitude);
+            info.AddValue("_Latitude", Latitude?.ToString(CultureInfo.InvariantCulture));
+            info.AddValue("_Longitude", Longitude?.ToString(CultureInfo.InvariantCulture));
             info.AddValue("_IsOutdoors", IsOutdoors);
             info.AddValue("_IsExactLocation", IsExactLocation);
             info.AddValue("_AntennaType", AntennaType);
@@ -166,6 +168,11 @@ namespace DRALAVIA
             info.AddValue("_DatabaseID", DatabaseID);
             info.AddValue("_Frequencies", mcol.Keys.ToArray());
             info.AddValue("_Amplitudes", mcol.Values.Select(p => p.Amplitude).ToArray());
+        }
+
+        private static decimal? ParseCoordinate(string value)
+        {
+            return value == null ? (decimal?)null : decimal.Parse(value, CultureInfo.InvariantCulture);
         }
         #endregion
     }
