@@ -81,7 +81,7 @@ namespace DRALAVIA
             this.colDate.HeaderText = "Recorded";
             this.colDate.Name = "colDate";
             this.colDate.ReadOnly = true;
-            this.colDate.Width = 120;
+            this.colDate.Width = 130;
             // 
             // colDevice
             // 
@@ -97,7 +97,7 @@ namespace DRALAVIA
             this.colLocation.HeaderText = "Location";
             this.colLocation.Name = "colLocation";
             this.colLocation.ReadOnly = true;
-            this.colLocation.Width = 160;
+            this.colLocation.Width = 150;
             // 
             // colPoints
             // 

@@ -219,10 +219,7 @@ namespace DRALAVIA
             // missing or zero.
             Properties.Settings.Default.LongEW = cboLongEW.SelectedItem.ToString();
 
-            using (clsCoordination cc = clsCoordination.GetSingleton())
-            {
-                cc.Write_User_Parameters_To_My_Settings();
-            }
+            clsCoordination.GetSingleton().Write_User_Parameters_To_My_Settings();
         }
 
         private void SetMapURL()
