@@ -14,7 +14,8 @@ namespace DRALAVIA.Tests
 {
     public class SweepTests
     {
-        const string PSAv2Header = "Model Type: PSA2702\nSerial No: 1\nReference Level: -20dBm,\n{0}Trace: A\nUnits: dBm\n\n\n\n\n\n\n\n\n\n\n470.000,-75.5,\n470.025,-76.1,\n";
+        const string PSAv2Head = "Model Type: PSA2702\nSerial No: 1\nReference Level: -20dBm,\n";
+        const string PSAv2Tail = "Trace: A\nUnits: dBm\n\n\n\n\n\n\n\n\n\n\n470.000,-75.5,\n470.025,-76.1,\n";
 
         /// <summary>
         /// Imports the text as a file and answers OK to each dialog the import opens; returns the
@@ -57,16 +58,17 @@ namespace DRALAVIA.Tests
 
         [Theory]
         [InlineData("470.000,-95.5\n470.025,-96.1\n", "TTI PSA Series")]
-        [InlineData("v2", "TTI PSA v2 Series")]
+        [InlineData(PSAv2Head + PSAv2Tail, "TTI PSA v2 Series")]
         [InlineData("470.000, -95.5\n470.025, -96.1\n", "Signal Hound")]
         [InlineData("470.000,-95.50000\n470.025,-96.10000\n", "Rohde & Schwarz")]
         [InlineData("Trace Name,Analyzer\nDate,2024-05-01\nTime,14:30:00\n470000000,-95.5\n470025000,-96.1\n", "Keysight")]
         [InlineData("<ANRITSU>\nMODEL=MS2721B/1\nDATE=2024-05-01    14-30-00\nP_0=-95.5 , 470.000\nP_1=-96.1 , 470.025\n", "Anritsu MS2721B")]
         [InlineData("<?xml version=\"1.0\"?>\n<scan_data_source>\n<data_sets><data_set date=\"2024-05-01\" time=\"14:30:00\" start_freq=\"470000\" stop_freq=\"470025\" step_freq=\"25\"><v>-95.5</v><v>-96.1</v></data_set></data_sets>\n</scan_data_source>\n", "Wireless Workbench")]
         [InlineData("Date (Unit: dBm);Label;470.000 MHz;470.025 MHz\n2024.05.01 14:30:00;x;-95.5;-96.1\n", "Spectran")]
+        [InlineData("Date (Unit: dBm);470.000 MHz;470.025 MHz\n2024.05.01 14:30:00;-95.5;-96.1\n", "Spectran")]
         public void EachFormatImportsIntoOneSet(string text, string device)
         {
-            var (sets, _) = Import(text == "v2" ? string.Format(PSAv2Header, "") : text);
+            var (sets, _) = Import(text);
 
             clsSweepDataSet set = Assert.Single(sets.ToList);
             Assert.Equal(device, set.DeviceName);
@@ -85,7 +87,7 @@ namespace DRALAVIA.Tests
         [Fact]
         public void AnAbsoluteTraceGetsNoReferenceLevelOffset()
         {
-            var (sets, _) = Import(string.Format(PSAv2Header, "Prefs Trace CSV: absolute,\n"));
+            var (sets, _) = Import(PSAv2Head + "Prefs Trace CSV: absolute,\n" + PSAv2Tail);
 
             Assert.Equal("470:-75.5 470.025:-76.1", Points(sets.ToList.Single()));
         }
@@ -135,7 +137,9 @@ namespace DRALAVIA.Tests
             int port = 49152 + new Random().Next(10000);
             listener.Prefixes.Add("http://localhost:" + port + "/");
             listener.Start();
-            listener.BeginGetContext(r => { try { listener.EndGetContext(r).Response.Close(); } catch (Exception) { } }, null);
+            AsyncCallback answer = null;
+            answer = r => { try { listener.EndGetContext(r).Response.Close(); listener.BeginGetContext(answer, null); } catch (Exception) { } };
+            listener.BeginGetContext(answer, null);
             Properties.Settings.Default["SweepServiceURL"] = "http://localhost:" + port + "/";
             colSweepDataSets found = null;
             import.SweepDataAvailable += (s, e) => found = e;
@@ -153,6 +157,7 @@ namespace DRALAVIA.Tests
                 listener.Close();
             }
 
+            Assert.NotNull(found);
             clsSweepDataSet head = found.ToList.Single(s => s.LocationName == name);
             Assert.InRange(head.DistanceFromReference.Value, 1.0m, 1.2m);
             Assert.Equal(Points(set), Points(import.DownloadSweepData(head)));
