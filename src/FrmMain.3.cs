@@ -85,7 +85,7 @@ namespace DRALAVIA
         /// <remarks>This will display a confirmation message if no updates are available, optional.</remarks>
         private void Check_For_Version_Update(bool Supress_Confirmation)
         {
-            UpdateAction updateType = UpdateAction.NONE;
+            var updateType = com.softwarekey.Client.WebService.UpdateCheck.UpdateAction.None;
             string strVersion = string.Empty;
             DateTime releaseDate = new DateTime();
             string strNotes = string.Empty;
@@ -94,7 +94,7 @@ namespace DRALAVIA
             // when confirmation is not suppressed.
             if (ppManaged.Check_For_Version_Update(ref updateType, ref strVersion, ref releaseDate, ref strNotes, Supress_Confirmation))
             {
-                if (updateType == UpdateAction.NONE)
+                if (updateType == com.softwarekey.Client.WebService.UpdateCheck.UpdateAction.None)
                 {
                     if (!Supress_Confirmation)
                     {
