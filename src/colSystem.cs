@@ -192,8 +192,8 @@ namespace DRALAVIA
         }
 
         /// <summary>
-        /// Moves a system to its new frequency key. The new key is added before the old one is
-        /// dropped, so a frequency already in use throws and leaves the system where it was.
+        /// Moves a system to its new frequency key. A frequency already in use is refused: the
+        /// system gets its old frequency back and ArgumentException is thrown.
         /// </summary>
         private void System_PropertyChanged(object sender, PropertyChangedEventArgs e)
         {
@@ -208,8 +208,14 @@ namespace DRALAVIA
                 return;
             }
             decimal oldKey = mcol.Keys[i];
+            if (mcol.ContainsKey(system.Freq))
+            {
+                decimal taken = system.Freq;
+                system.Freq = oldKey;
+                throw new ArgumentException(string.Format(CultureInfo.CurrentCulture, "{0} MHz is already in use.", taken));
+            }
+            mcol.RemoveAt(i);
             mcol.Add(system.Freq, system);
-            mcol.Remove(oldKey);
         }
     }
 }
