@@ -8,7 +8,8 @@ namespace DRALAVIA
 {
     /// <summary>
     /// The show and customer header of a coordination, printed in the reports and bound by name to
-    /// the Show Info tab. Each change raises PropertyChanged as "Customer.&lt;property&gt;".
+    /// the Show Info tab. Each change raises PropertyChanged twice: with the property's name, for
+    /// the bound controls, and as "Customer.&lt;property&gt;", for the main window.
     /// </summary>
     [Serializable]
     public class clsCustomer : INotifyPropertyChanged, ISerializable
@@ -85,6 +86,7 @@ namespace DRALAVIA
             {
                 field = value;
                 Dirty = true;
+                PropertyChanged?.Invoke(this, new PropertyChangedEventArgs(name));
                 PropertyChanged?.Invoke(this, new PropertyChangedEventArgs("Customer." + name));
             }
         }
