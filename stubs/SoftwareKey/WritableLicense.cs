@@ -44,6 +44,11 @@ namespace com.softwarekey.Client.Licensing
         public bool WriteLicenseFile(string path)
         {
             Stamp();
+            return WriteFile(path);
+        }
+
+        private bool WriteFile(string path)
+        {
             try
             {
                 File.WriteAllText(path, Serialize(Values, Key));
@@ -126,16 +131,7 @@ namespace com.softwarekey.Client.Licensing
                 return false;
             }
             Load(alias.Contents);
-            try
-            {
-                File.WriteAllText(path, Serialize(Values, Key));
-                return true;
-            }
-            catch (Exception ex) when (ex is IOException || ex is UnauthorizedAccessException || ex is ArgumentException || ex is NotSupportedException)
-            {
-                LastError = new LicenseError(LicenseError.ERROR_CANNOT_WRITE_LICENSEFILE, LicenseError.EXT_CANNOT_WRITE, ex);
-                return false;
-            }
+            return WriteFile(path);
         }
     }
 }
