@@ -219,7 +219,7 @@ namespace DRALAVIA
             // missing or zero.
             Properties.Settings.Default.LongEW = cboLongEW.SelectedItem.ToString();
 
-            using (clsCoordination cc = clsCoordination.GetSingleton())
+            clsCoordination cc = clsCoordination.GetSingleton();
             {
                 cc.Write_User_Parameters_To_My_Settings();
             }

@@ -24,7 +24,7 @@ namespace DRALAVIA
                     }
                     if (Coord is object)
                     {
-                        Coord.Dispose();
+                        Coord.PropertyChanged -= PropertyChanged_EventHandler;
                     }
                 }
             }
