@@ -101,44 +101,21 @@ namespace DRALAVIA
         }
 
         /// <summary>
-        /// Downloads the data set shown as strTVDataName (its name without extensions) under the
-        /// name the index gives it; a ".zip" is unpacked into CommonAppDataPath.
+        /// Downloads the data set strTVDataName (its name without extension): the server offers it
+        /// as strTVDataName.zip, holding strTVDataName.tvDat2, which is unpacked into CommonAppDataPath.
         /// </summary>
         public void DownloadTVDataFile(string strTVDataName)
         {
-            string strIndexFile = Path.Combine(clsCoordination.CommonAppDataPath, Properties.Settings.Default.TVDataIndexFileName);
-            string strServerName = (File.Exists(strIndexFile) ? XDocument.Load(strIndexFile).Root.Elements().Select(Entry => (string)Entry.Attribute("name")) : Enumerable.Empty<string>())
-                .FirstOrDefault(strName => string.Equals(DataSetName(strName), strTVDataName, StringComparison.OrdinalIgnoreCase))
-                ?? strTVDataName + clsCoordination.TVDataExtension;
             try
             {
-                if (strServerName.EndsWith(".zip", StringComparison.OrdinalIgnoreCase))
-                {
-                    string strTempFile = DownloadFile(strServerName);
-                    Program.ExtractZipFile(strTempFile, clsCoordination.CommonAppDataPath);
-                    File.Delete(strTempFile);
-                }
-                else
-                {
-                    DownloadFileTo(strServerName, Path.Combine(clsCoordination.CommonAppDataPath, strServerName));
-                }
+                string strTempFile = DownloadFile(strTVDataName + ".zip");
+                Program.ExtractZipFile(strTempFile, clsCoordination.CommonAppDataPath);
+                File.Delete(strTempFile);
             }
             catch (Exception ex) when (ex is WebException || ex is IOException || ex is DRALAVIAZipParseException)
             {
                 MessageBox.Show(string.Format(Properties.Resources.frmtvwizardCmdDownloadMsgVal, Environment.NewLine, ex.Message), Properties.Resources.frmtvwizardCmdDownloadMsgTitle, MessageBoxButtons.OK, MessageBoxIcon.Error);
             }
-        }
-
-        private static string DataSetName(string strFileName)
-        {
-            foreach (string strExtension in new[] { ".zip", clsCoordination.TVDataExtension })
-            {
-                if (strFileName.EndsWith(strExtension, StringComparison.OrdinalIgnoreCase))
-                {
-                    strFileName = strFileName.Remove(strFileName.Length - strExtension.Length);
-                }
-            }
-            return strFileName;
         }
 
         /// <summary>
