@@ -201,8 +201,8 @@ namespace DRALAVIA
 
 			RibbonControl.Toolbar.RestoreLayoutFromRegistry("HKEY_CURRENT_USER\\Software\\VB and VBA Program Settings\\Intermodulation Analysis System .Net\\");
 
-			this.pnlGraphs.Visible = Settings.Default.GraphIMD;
-			this.rchkShowGraph.Checked = Settings.Default.GraphIMD;
+			this.pnlGraphs.Visible = Settings.Default.GraphEnable;
+			this.rchkShowGraph.Checked = Settings.Default.GraphEnable;
 
 			// The new, empty coordination is set up before the command line sets DataFileName, and
 			// before any file is read.
@@ -264,7 +264,7 @@ namespace DRALAVIA
 			{
 				msg.Show();
 				msg.Refresh();
-				rpJason.Visible = false;
+				rpGartatia.Visible = false;
 				rpgTestCode.Visible = false;
 				// Fires once after 5 seconds, because the Elapsed handler disables the timer
 				// first.

@@ -117,7 +117,7 @@ namespace DRALAVIA
         /// </summary>
         internal void Graph_Display()
         {
-            if (!Properties.Settings.Default.GraphIMD)
+            if (!Properties.Settings.Default.GraphEnable)
                 return;
 
             // Drawing is skipped while updates are suspended or data is loading, so the graph
