@@ -13,8 +13,6 @@ namespace DRALAVIA
 {
 	public partial class FrmMain : RibbonForm
 	{
-		private delegate void CheckForUpdatesMethod();
-
 		// The order of the items in cboPropertyStatus and cboLockStatus.
 		private static readonly clsSystem.CoordStatus[] PropertyStatuses = { clsSystem.CoordStatus.NORMAL, clsSystem.CoordStatus.CHANGED, clsSystem.CoordStatus.NOT_COORDINATED, clsSystem.CoordStatus.MANUALLY_ACCEPTED };
 		private static readonly LockStatus[] PropertyLocks = { LockStatus.INHERIT, LockStatus.LOCKED, LockStatus.UNLOCKED };
@@ -182,21 +180,34 @@ namespace DRALAVIA
 			Close();
 		}
 
-		private void rbtnSelectAllText_ItemClick(object sender, ItemClickEventArgs e)
+		/// <summary>
+		/// Selects the whole text of the box that has the focus, a ribbon editor included.
+		/// </summary>
+		private void SelectAllFocusedText()
 		{
-			if (RibbonControl.Manager.ActiveEditor != null)
+			Control Focused = this;
+			while (Focused is ContainerControl Container && Container.ActiveControl != null)
 			{
-				RibbonControl.Manager.ActiveEditor.SelectAll();
+				Focused = Container.ActiveControl;
 			}
-			else if (ActiveControl is TextBoxBase Box)
+			if (Focused is TextBoxBase Box)
 			{
 				Box.SelectAll();
 			}
+			else if (Focused is ComboBox Combo)
+			{
+				Combo.SelectAll();
+			}
+		}
+
+		private void rbtnSelectAllText_ItemClick(object sender, ItemClickEventArgs e)
+		{
+			SelectAllFocusedText();
 		}
 
 		private void BarItemTextEditor_ShownEditor(object sender, ItemClickEventArgs e)
 		{
-			RibbonControl.Manager.ActiveEditor?.SelectAll();
+			SelectAllFocusedText();
 		}
 
 		#endregion
@@ -328,9 +339,8 @@ namespace DRALAVIA
 		{
 			if (e.KeyCode == Keys.Enter)
 			{
-				CancelEventArgs Check = new CancelEventArgs();
-				NumericTextBox_Validating(sender, Check);
-				if (!Check.Cancel)
+				// Validating the box checks the entry and posts it to its ribbon item.
+				if (Validate())
 				{
 					Test_Manager();
 				}
