@@ -640,6 +640,18 @@ namespace DRALAVIA.Properties {
             }
         }
         
+        [global::System.Configuration.UserScopedSettingAttribute()]
+        [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
+        [global::System.Configuration.DefaultSettingValueAttribute("http://localhost/")]
+        public string SweepServiceURL {
+            get {
+                return ((string)(this["SweepServiceURL"]));
+            }
+            set {
+                this["SweepServiceURL"] = value;
+            }
+        }
+        
         [global::System.Configuration.ApplicationScopedSettingAttribute()]
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [global::System.Configuration.DefaultSettingValueAttribute("TVDataIndex.xml")]
