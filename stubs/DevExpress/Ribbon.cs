@@ -236,7 +236,12 @@ namespace DevExpress.XtraBars.Ribbon
 
         protected override void Dispose(bool disposing)
         {
-            if (disposing) Layouts.Changed -= LayoutChanged;
+            if (disposing)
+            {
+                Layouts.Changed -= LayoutChanged;
+                qatMenu?.Dispose();
+                foreach (BarItem item in Items) item.Dispose();
+            }
             base.Dispose(disposing);
         }
 
@@ -362,7 +367,12 @@ namespace DevExpress.XtraBars.Ribbon
             });
             if (button)
             {
-                var caption = new ItemButton { Text = "…", Bounds = new Rectangle(width - 18, Skin.ItemsHeight + 3, 16, Skin.CaptionHeight) };
+                var caption = new ItemButton { Name = "CaptionButton", Bounds = new Rectangle(width - 18, Skin.ItemsHeight + 3, 16, Skin.CaptionHeight) };
+                caption.Paint += (s, e) =>
+                {
+                    using (var pen = new Pen(Color.DimGray))
+                        e.Graphics.DrawLines(pen, new[] { new Point(4, 4), new Point(11, 11), new Point(11, 6), new Point(11, 11), new Point(6, 11) });
+                };
                 caption.Click += (s, e) => group.OnCaptionButtonClick();
                 panel.Controls.Add(caption);
                 caption.BringToFront();

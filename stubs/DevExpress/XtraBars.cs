@@ -254,9 +254,9 @@ namespace DevExpress.XtraBars
         internal virtual void Update(ItemView v)
         {
             v.Outer.Enabled = enabled;
-            Skin.Tips.SetToolTip(v.Outer, hint ?? "");
-            if (v.Outer is ItemButton b)
-                b.Show(caption + Arrow, b.Large ? LargeImage : SmallImage, RibbonStyle == RibbonItemStyles.SmallWithoutText);
+            bool hideText = RibbonStyle == RibbonItemStyles.SmallWithoutText;
+            Skin.Tips.SetToolTip(v.Outer, hint ?? (hideText ? caption : ""));
+            if (v.Outer is ItemButton b) b.Show(caption + Arrow, b.Large ? LargeImage : SmallImage, hideText);
         }
 
         internal ToolStripMenuItem MenuItem() => new ToolStripMenuItem(caption, Skin.Fit(SmallImage, 16))
@@ -382,6 +382,7 @@ namespace DevExpress.XtraBars
             {
                 if (Manager != null) Manager.ActiveEditor = new BarActiveEditor(this, repository, editor);
                 if (editor is TextBoxBase box) box.SelectAll();
+                else if (editor is ComboBox list) list.SelectAll();
                 ShownEditor?.Invoke(this, new ItemClickEventArgs(this, link));
             };
             editor.Leave += (s, e) =>
@@ -444,6 +445,11 @@ namespace DevExpress.XtraBars
             Menus.Fill(item.DropDownItems, Entries);
             return item;
         }
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing) menu?.Dispose();
+            base.Dispose(disposing);
+        }
     }
 
     public class BarButtonGroup : BarItem
@@ -475,6 +481,11 @@ namespace DevExpress.XtraBars
         public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection(false);
         internal virtual void Fill(ToolStripItemCollection items) => Menus.Fill(items, ItemLinks.Entries);
         internal void Show(Control owner, Point at) => Menus.Show(ref menu, owner, at, Fill);
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing) menu?.Dispose();
+            base.Dispose(disposing);
+        }
         void ISupportInitialize.BeginInit() { }
         void ISupportInitialize.EndInit() { }
     }
@@ -533,7 +544,8 @@ namespace DevExpress.XtraBars.Extensions
                 ContextMenuStrip created = menu = new ContextMenuStrip();
                 created.Closed += (s, e) => BarManager.OpenMenus.Remove(created);
             }
-            menu.Items.Clear();
+            foreach (ToolStripItem old in menu.Items.Cast<ToolStripItem>().ToArray())
+                if (old is ToolStripControlHost) menu.Items.Remove(old); else old.Dispose();
             fill(menu.Items);
             menu.Show(owner, at);
             if (!BarManager.OpenMenus.Contains(menu)) BarManager.OpenMenus.Add(menu);
