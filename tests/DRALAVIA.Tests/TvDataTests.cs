@@ -28,7 +28,6 @@ namespace DRALAVIA.Tests
                 Folder = Path.GetDirectoryName(Folder.TrimEnd(Path.DirectorySeparatorChar));
             }
             clsCoordination.FCC_Data_URL = new Uri(Path.Combine(Folder, "stubs", "TVData") + Path.DirectorySeparatorChar).AbsoluteUri;
-            Properties.Settings.Default.TVDataIndexFileName = "TVDataIndex.xml";
             DownloadedFiles = new[] { "TVDataIndex.xml", DataSet + clsCoordination.TVDataExtension, "ZipCodeList.csv" }
                 .Select(Name => Path.Combine(clsCoordination.CommonAppDataPath, Name)).ToArray();
         }
