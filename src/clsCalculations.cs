@@ -271,6 +271,7 @@ namespace DRALAVIA
             // Approval mode gathers every hit for the dialog instead of stopping at the first.
             blnApproveFreq = (!NoUI)?true:false;
             blnApproved = true;
+            HitList.Clear();
 
             if (testDirectHit(clsTestFreq.NewObject(TestFreq.Freq, TestFreq.Channel, 
                 TestFreq.Bandwidth, TestFreq.IM3, TestFreq.IM3tx3, TestFreq.IM5, TestFreq.IM7, TestFreq.Model, TestFreq.isRadcom), ref Coord))
@@ -518,8 +519,12 @@ namespace DRALAVIA
 
             foreach (var system in ReTest)
             {
-                // Systems that could not be placed are still kept, marked NOT_COORDINATED.
-                Coord.RFSystemCollection.Add(system.Clone()).Status = clsSystem.CoordStatus.NOT_COORDINATED;
+                // Systems that could not be placed are still kept, marked NOT_COORDINATED; one whose
+                // frequency a moved range system took is shifted by 0.1 kHz, as Import_Zone does.
+                var Kept = system.Clone();
+                while (Coord.RFSystemCollection.Items.ContainsKey(Kept.Freq))
+                    Kept.Increment_Freq_by_Offset();
+                Coord.RFSystemCollection.Add(Kept).Status = clsSystem.CoordStatus.NOT_COORDINATED;
             }
 
             Timer.Stop();
@@ -600,7 +605,7 @@ namespace DRALAVIA
                 {
                     foreach (var system in OriginalCollection)
                     {
-                        if (system.Freq != Convert.ToDecimal(Convert.ToSingle(System_Text, CultureInfo.InvariantCulture)))
+                        if (system.Freq != decimal.Parse(System_Text, CultureInfo.InvariantCulture))
                         {
                             CurrentSystemCollection.Add(system);
 
@@ -2017,7 +2022,7 @@ namespace DRALAVIA
 
                             //Color Carrier (TV)
                             if (Coord.TestColorCarrier)
-                                if (testIMDWindow(CandidateFreq, NTSCQuery2.Picture, Coord.EnableIMDWindow,
+                                if (testIMDWindow(CandidateFreq, NTSCQuery2.Color, Coord.EnableIMDWindow,
                                     Coord.IMDWindow, Coord.IMDWindow_3TX3, NTSCTestFreq))
                                 {
                                     var SearchName = " (" + NTSCQuery2.Channel + "C)";
@@ -2038,7 +2043,7 @@ namespace DRALAVIA
 
                             // END Color Carrier (TV)
                             // Audio (TV)
-                            if (testIMDWindow(CandidateFreq, NTSCQuery2.Picture, Coord.EnableIMDWindow,
+                            if (testIMDWindow(CandidateFreq, NTSCQuery2.Sound, Coord.EnableIMDWindow,
                                 Coord.IMDWindow, Coord.IMDWindow_3TX3, NTSCTestFreq))
                             {
                                 var SearchName = " (" + NTSCQuery2.Channel + "S)";
@@ -2336,9 +2341,9 @@ namespace DRALAVIA
             {
                 return Channel_Math(Channel_Width(AnalogBroadcastType), 2, 47, x);
             }
-            else if (x >= 174 & x <= 38)
+            else if (x >= 174 & x <= 238)
             {
-                return Channel_Math(Channel_Width(AnalogBroadcastType), 2, 174, x);
+                return Channel_Math(Channel_Width(AnalogBroadcastType), 5, 174, x);
             }
             else if (x >= 470 & x <= 862)
             {

@@ -973,6 +973,7 @@ namespace DRALAVIA
             if (OldCollections.Count - CountBack < 0) { CountBack = OldCollections.Count; }
 
             _RFSystemCollection = OldCollections[OldCollections.Count - CountBack];
+            _RFSystemCollection.PropertyChanged += new PropertyChangedEventHandler(Settings_PropertyChanged);
             for (int i = 1; i <= CountBack; i++)
             {
                 OldCollections.RemoveAt(OldCollections.Count - 1);
