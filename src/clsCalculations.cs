@@ -208,6 +208,7 @@ namespace DRALAVIA
                     NewSystem.IM3tx3 = Candidate.IM3tx3;
                     NewSystem.IM5 = Candidate.IM5;
                     NewSystem.IM7 = Candidate.IM7;
+                    NewSystem.isRadcom = Candidate.IsRadcom;
 
                     // Range settings are copied so that a later ReCalculate still treats the new
                     // system as a range system and can move it within the same range.

@@ -378,7 +378,9 @@ namespace DRALAVIA.Tests
         [Fact]
         public void Radcom_PairsClashAtThreeTimesTheFrequency()
         {
-            Place(180m).isRadcom = true;
+            clsSystem Radcom = Model("Generic", "Generic", " ");
+            Radcom.isRadcom = true;
+            Coord.Calculations.RangeSearch(180m, 180m, 1m, Coord, string.Empty, Radcom, true);   // a searched Radcom system at 180
             Place(600m).isRadcom = true;
 
             Assert.False(Fits(540.004m, true));   // 3 x 180 = 540
