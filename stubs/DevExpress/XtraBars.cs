@@ -170,6 +170,12 @@ namespace DevExpress.XtraBars
             FlatAppearance.MouseOverBackColor = Color.FromArgb(205, 230, 247);
             UseMnemonic = false;
         }
+        // A press on the ribbon closes the menus still open (Mono leaves them open on a click elsewhere).
+        protected override void OnMouseDown(MouseEventArgs e)
+        {
+            foreach (ToolStripDropDown menu in BarManager.OpenMenus.ToArray()) menu.Close();
+            base.OnMouseDown(e);
+        }
         internal void Show(string text, Image image, bool hideText)
         {
             Image = Skin.Fit(image, Large ? 32 : 16);

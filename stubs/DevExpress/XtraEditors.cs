@@ -117,8 +117,11 @@ namespace DevExpress.XtraEditors.Repository
 
         internal override void SetValue(Control editor, object value)
         {
-            Load((ComboBox)editor);
-            base.SetValue(editor, value);
+            var combo = (ComboBox)editor;
+            Load(combo);
+            int index = combo.FindStringExact(ValueText.Of(value));
+            combo.SelectedIndex = index;
+            if (index < 0) base.SetValue(editor, value);
         }
     }
 
