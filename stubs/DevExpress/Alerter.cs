@@ -10,6 +10,7 @@ namespace DevExpress.XtraBars.Alerter
 {
     public enum AlertFormLocation { TopLeft, TopRight, BottomLeft, BottomRight }
 
+    /// <summary>Shows alerts; each closes after 7 seconds or by its close button.</summary>
     public class AlertControl : Component
     {
         public AlertFormLocation FormLocation { get; set; } = AlertFormLocation.BottomRight;
@@ -49,12 +50,6 @@ namespace DevExpress.XtraBars.Alerter
             var timer = new Timer { Interval = 7000 };
             timer.Tick += (s, e) => form.Close();
             form.FormClosed += (s, e) => timer.Dispose();
-            if (ShowPinButton)
-            {
-                var pin = new Button { Text = "Pin", FlatStyle = FlatStyle.Flat, Bounds = new Rectangle(width - 62, 4, 32, 24) };
-                pin.Click += (s, e) => timer.Stop();
-                form.Controls.Add(pin);
-            }
             form.Paint += (s, e) => ControlPaint.DrawBorder(e.Graphics, form.ClientRectangle, Color.Gray, ButtonBorderStyle.Solid);
 
             Rectangle area = owner != null ? Screen.GetWorkingArea(owner) : Screen.PrimaryScreen.WorkingArea;

@@ -293,6 +293,7 @@ namespace DevExpress.XtraBars.Ribbon
                 var tab = new ItemButton { Text = p.Text, Size = new Size(Skin.TextWidth(p.Text) + 20, Skin.HeaderHeight - 2) };
                 if (p == page) { tab.BackColor = Color.White; tab.ForeColor = Skin.Accent; }
                 else if (category != null && category.Appearance.Options.UseBackColor) tab.BackColor = category.Appearance.BackColor;
+                if (category != null) Skin.Tips.SetToolTip(tab, category.Text);
                 RibbonPage target = p;
                 tab.Click += (s, e) => SelectedPage = target;
                 Add(left, tab);
