@@ -50,6 +50,11 @@ namespace DRALAVIA
             _Dirty = true;
         }
 
+        public void Remove(clsSystem Model)
+        {
+            mcol.Remove(Model);
+        }
+
         /// <summary>
         /// Whether a model with this make, model and range text is held.
         /// </summary>
