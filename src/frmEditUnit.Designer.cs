@@ -451,6 +451,7 @@ namespace DRALAVIA
             // 
             // colFreq
             // 
+            this.colFreq.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill;
             this.colFreq.HeaderText = "Frequency (MHz)";
             this.colFreq.Name = "colFreq";
             this.colFreq.Width = 150;
