@@ -95,7 +95,8 @@ namespace DRALAVIA
         }
 
         /// <summary>
-        /// Writes each changed user-defined model to "Make Model Range.def" in the model folder.
+        /// Writes each changed user-defined model back to the file it came from, or a new one to
+        /// "Make Model Range.def" in the model folder.
         /// </summary>
         private static void Save_Model_Data()
         {
@@ -103,7 +104,7 @@ namespace DRALAVIA
             foreach (clsSystem Model in Program.PresetModels.ToList().Where(User => !User.IsPrebuilt && (User.Dirty || User.UDM_Modified)))
             {
                 string FileName = Model.Model_and_Range_Text + ".def";
-                string ModelFile = Path.Combine(clsCoordination.PathModelInfo, Program.Clean_Filename(ref FileName));
+                string ModelFile = string.IsNullOrEmpty(Model.UDM_FileName) ? Path.Combine(clsCoordination.PathModelInfo, Program.Clean_Filename(ref FileName)) : Model.UDM_FileName;
                 using (var fs = new FileStream(ModelFile, FileMode.Create, FileAccess.Write))
                 {
                     new BinaryFormatter().Serialize(fs, new ArrayList { Model });
