@@ -301,7 +301,7 @@ namespace DRALAVIA
 			rchkRange.Checked = !SingleFreq;
 			bool Typed = TestSystem.PresetCount == 0;
 			rtbStart.Visibility = Shown(Typed);
-			rtbStart.Caption = SingleFreq ? Resources.frmmainLblFreq02 : Resources.frmmainLblFreq01;
+			rtbStart.Caption = SingleFreq ? Resources.frmmainLblFreq01 : Resources.frmmainLblFreq02;
 			rtbStop.Visibility = Shown(Typed && !SingleFreq);
 			rtbStep.Visibility = Shown(Typed && !SingleFreq);
 			rcboChannel.Visibility = Shown(!Typed && SingleFreq);
@@ -351,24 +351,16 @@ namespace DRALAVIA
 			}
 		}
 
+		/// <summary>
+		/// An empty box passes. The upper limit is checked by the test itself (ValidateFreqEntries).
+		/// </summary>
 		private void NumericTextBox_Validating(object sender, CancelEventArgs e)
 		{
-			const decimal MaxValue = 214747m;
 			string Entry = ((Control)sender).Text;
-			// An empty box passes.
-			if (string.IsNullOrWhiteSpace(Entry))
-			{
-				return;
-			}
-			if (!decimal.TryParse(Entry, out decimal Value))
+			if (!string.IsNullOrWhiteSpace(Entry) && !decimal.TryParse(Entry, out decimal _))
 			{
 				e.Cancel = true;
 				MessageBox.Show(this, Resources.frmmainNumericTextBoxValidatingMsgboxValue, Resources.frmmainNumericTextBoxValidatingMsgboxTitle, MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
-			}
-			else if (Value > MaxValue)
-			{
-				e.Cancel = true;
-				MessageBox.Show(this, string.Format(Resources.frmMainNumericTextValueTooLarge, MaxValue), Resources.frmmainNumericTextBoxValidatingMsgboxTitle, MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
 			}
 		}
 
