@@ -1400,7 +1400,6 @@ namespace DRALAVIA
             _isLoadingData = true; //Prevents some tedioius recalculations.
 
             bool Has_Zones = false;
-            _Active_Zones.Clear();
 
             int ProgressStep = 0;
             // If the manageable data from the Invoke is packaged as the collection
@@ -1424,6 +1423,8 @@ namespace DRALAVIA
                     break;
                 }
             }
+            // After the broadcast type, whose change recreates the default zones.
+            _Active_Zones.Clear();
 
             foreach (object item in appData)
             {
@@ -1658,6 +1659,26 @@ namespace DRALAVIA
                     }
                     mvarColor.ReplaceWith(XElement.Parse("<" + "_Color" + ">" + colordecoded.ToArgb() + "</" + "_Color" + ">"));
                 }
+            }
+
+            //===================================
+            // Untype decimals, dates and enums: Mono's SoapFormatter reads a typed xsd:decimal or
+            // enum as 0 and fails on xsd:dateTime; as text (an enum as its number),
+            // SerializationInfo converts them with the invariant culture.
+            //===================================
+            foreach (XAttribute xsiType in doc.Descendants().Attributes(XName.Get("type", "http://www.w3.org/2001/XMLSchema-instance")).ToList())
+            {
+                Type EnumType = typeof(clsCoordination).Assembly.GetType("DRALAVIA." + XmlConvert.DecodeName(xsiType.Value.Substring(xsiType.Value.IndexOf(':') + 1)));
+                if (EnumType != null && EnumType.IsEnum)
+                {
+                    xsiType.Parent.Value = Convert.ToInt32(Enum.Parse(EnumType, xsiType.Parent.Value)).ToString(CultureInfo.InvariantCulture);
+                }
+                else if (xsiType.Value != "xsd:decimal" && xsiType.Value != "xsd:dateTime")
+                {
+                    continue;
+                }
+                xsiType.Remove();
+                dirty = true;
             }
 
             //===================================
