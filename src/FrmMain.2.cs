@@ -328,6 +328,8 @@ namespace DRALAVIA
 					break;
 				case "NewCollections":
 				case "NewDataLoaded":
+					// New and Open replace the customer: the Show Info tab follows.
+					CustomerBindingSource.DataSource = Coord.Customer;
 					lvListView.Items.Clear();
 					Treeview_Init();
 					Graph_Display();
@@ -426,23 +428,23 @@ namespace DRALAVIA
 			}
 			else
 			{
-				// With no '/' at all, IndexOf gives -1 and loc becomes 0, so the first character
-				// of the command line is tested.
-				loc = System.Convert.ToInt16(CmdLn.IndexOf("/", StringComparison.OrdinalIgnoreCase) + 1);
-				if (System.Convert.ToString(CmdLn.Substring(loc, 1)).ToUpper() == "P")
+				// The switch follows the first " /": the program's own path comes first and holds
+				// '/' on Mono. With no switch, loc is 1 and nothing is taken.
+				loc = System.Convert.ToInt16(CmdLn.IndexOf(" /", StringComparison.OrdinalIgnoreCase) + 2);
+				if (loc > 1 && System.Convert.ToString(CmdLn.Substring(loc, 1)).ToUpper() == "P")
 				{
 					Coord.DataFileName = System.Convert.ToString(CmdLn.Substring(loc + 3 - 1)).Trim(' ');
 					Result = 'P';
 				}
-				if (System.Convert.ToString(CmdLn.Substring(loc, 1)).ToUpper() == "O")
+				if (loc > 1 && System.Convert.ToString(CmdLn.Substring(loc, 1)).ToUpper() == "O")
 				{
 					Coord.DataFileName = System.Convert.ToString(CmdLn.Substring(loc + 3 - 1)).Trim(' ');
 					Result = 'O';
 				}
 				if (!string.IsNullOrWhiteSpace(Coord.DataFileName))
 				{
-					// Only a trailing quote is removed here.
-					Coord.DataFileName = Coord.DataFileName.TrimEnd('"');
+					// A quoted path (with spaces) loses both quotes.
+					Coord.DataFileName = Coord.DataFileName.Trim('"');
 				}
 			}
 			return Result;

@@ -1193,12 +1193,14 @@ namespace DRALAVIA
             }
 
             string FNameToLoad = IsZipped ? Fs : Filename;
-            String FullFilePath = CleanSoapStream(FNameToLoad);
+            String FullFilePath = FNameToLoad;
 
             ArrayList appSettings = new ArrayList();
             FileStream fileStream = null;
             try
             {
+                // Inside the try: a damaged file fails here, in the XML reader.
+                FullFilePath = CleanSoapStream(FNameToLoad);
                 fileStream = new FileStream(FullFilePath, FileMode.Open, FileAccess.Read);
                 SoapFormatter soapFormatter = new SoapFormatter();
                 soapFormatter.Binder = new DRALAVIAClassBinder();
@@ -1214,7 +1216,7 @@ namespace DRALAVIA
             }
             finally
             {
-                fileStream.Close();
+                fileStream?.Close();
             }
 
             if (FullFilePath != FNameToLoad)
@@ -1454,6 +1456,7 @@ namespace DRALAVIA
                 else if (item.GetType() == Customer.GetType())
                 {
                     _Customer = (clsCustomer)item;
+                    _Customer.PropertyChanged += new PropertyChangedEventHandler(Settings_PropertyChanged);
                 }
                 else if (item.GetType() == tmpSystem.GetType())
                 {
