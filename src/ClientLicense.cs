@@ -64,7 +64,7 @@ namespace DRALAVIA
             Error = new com.softwarekey.Client.Licensing.LicenseError(LicenseError.NO_ERROR);
             // The installation status is checked online only when the vendor site is reachable;
             // offline, a revoked install is not detected here.
-            if (clsDownloadDataFromWeb.IsDestinationAvailable("http://secure.softwarekey.com"))
+            if (clsDownloadDataFromWeb.IsDestinationAvailable(Properties.Settings.Default.XmlActivationServiceUrl))
             {
               // Only a revoked installation fails here; other online check errors fall through to
               // the hardware match.

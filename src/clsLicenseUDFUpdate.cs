@@ -211,7 +211,7 @@ namespace DRALAVIA
         /// </summary>
         private int Submit_To_Server()
         {
-            var result = 0;
+            var result = -1;
             using (var service = new XmlLicenseService())
             {
                 if (service == null)

@@ -186,8 +186,8 @@ namespace DRALAVIA
             {
                 VirtualMachineValidation vmv = new VirtualMachineValidation(new SystemComponentInformation());
                 if (vmv.IsVirtual)
-                    return Path.Combine(Application.StartupPath, "VirtualTrialLicenseFile.xml");
-                return Path.Combine(Application.StartupPath, "TrialLicenseFile.xml");
+                    return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VirtualTrialLicenseFile.xml");
+                return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TrialLicenseFile.xml");
             }
         }
 
@@ -297,7 +297,7 @@ namespace DRALAVIA
 
         public static Version AssemblyVersion
         {
-            get { return Assembly.GetEntryAssembly().GetName().Version; }
+            get { return typeof(clsPlusManaged).Assembly.GetName().Version; }
         }
 
         #endregion
@@ -701,16 +701,8 @@ namespace DRALAVIA
         /// <returns></returns>
         private static bool CurrentVersionNewer(TrialLicense _TrialLicense)
         {
-            Version tryItVersion = Assembly.GetEntryAssembly().GetName().Version;
-            if (tryItVersion.Major > ((com.softwarekey.Client.Licensing.License)_TrialLicense).UserDefinedNumber1)
-                return true;
-            if (tryItVersion.Minor > ((com.softwarekey.Client.Licensing.License)_TrialLicense).UserDefinedNumber2)
-                return true;
-            if (tryItVersion.Build > ((com.softwarekey.Client.Licensing.License)_TrialLicense).UserDefinedNumber3)
-                return true;
-            if (tryItVersion.MinorRevision > ((com.softwarekey.Client.Licensing.License)_TrialLicense).UserDefinedNumber4)
-                return true;
-            return false;
+            var license = (com.softwarekey.Client.Licensing.License)_TrialLicense;
+            return AssemblyVersion > new Version(license.UserDefinedNumber1, license.UserDefinedNumber2, license.UserDefinedNumber3, license.UserDefinedNumber4);
         }
         #endregion
     }
