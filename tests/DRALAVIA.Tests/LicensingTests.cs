@@ -167,6 +167,19 @@ namespace DRALAVIA.Tests
         }
 
         [Fact]
+        public void ManualActivationRefusesAFileTheServerDidNotIssue()
+        {
+            using (var f = new frmActivateManually(pp))
+            {
+                f.Show();
+                f.txtLicenseFile.Text = "<License><Value Name=\"TriggerCode\">29</Value></License>";
+                Assert.Equal(new[] { Properties.Resources.frmActivateManuallyManualActivationDialogTitle }, Answering(DialogResult.OK, () => f.cmdActivate.PerformClick()));
+            }
+            Assert.True(pp.IsDemo);
+            Assert.False(pp.IsProfessional);
+        }
+
+        [Fact]
         public void TheUpdateCheckReportsTheServersRefusal()
         {
             var action = UpdateCheck.UpdateAction.None;
