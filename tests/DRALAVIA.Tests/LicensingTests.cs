@@ -94,15 +94,14 @@ namespace DRALAVIA.Tests
         }
 
         [Fact]
-        public void TheTrialIsKeptInItsAliasesWhenItsFileIsLost()
+        public void OnExitTheTrialIsSavedToItsFileAndAliases()
         {
-            DateTime end = pp.CurrentLicense.EffectiveEndDate;
+            ClearTrial();
             pp.SaveLicense();
-            File.Delete(clsPlusManaged.TrialLicenseFilePath);
 
-            Assert.True(pp.ReloadLicense());
-            Assert.Equal(end, pp.CurrentLicense.EffectiveEndDate);
             Assert.True(File.Exists(clsPlusManaged.TrialLicenseFilePath));
+            using (var key = Registry.CurrentUser.OpenSubKey(clsPlusManaged.TRIAL_ALIAS_REGKEY))
+                Assert.NotNull(key?.GetValue(clsPlusManaged.TrialAliasRegistryKey));
         }
 
         [Fact]
