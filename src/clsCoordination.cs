@@ -526,6 +526,7 @@ namespace DRALAVIA
                         {
                             _Active_Zones.CreateDefaultZones(AnalogBroadcastType);
                         }
+                        _Cellular_Blocks = new colCellularBlocks(_AnalogBroadcastType);
                     }
                 }
                 catch (Exception e)

@@ -91,9 +91,8 @@ namespace DRALAVIA
             // Block width is fixed at 5 MHz, whatever the block's own data holds.
             float Channel624 = Channel623 + 5F; //each block is 5.0 MHz wide
 
-            // Integer division: an intTop of 100 gives a strip 33 units high at the top of the
-            // band.
-            float BlockYOffset = intTop / 3;
+            // The strip is the top third of the band, also when intTop is below 3.
+            float BlockYOffset = intTop / 3F;
 
             picUHF.FillRectangle(new SolidBrush(BlockColor), Channel623, -intTop, 5F, BlockYOffset);
             // The label starts a third of the way into the 5 MHz block and is rounded to a whole

@@ -297,7 +297,7 @@ namespace DRALAVIA
 
         public static Version AssemblyVersion
         {
-            get { return Assembly.GetEntryAssembly().GetName().Version; }
+            get { return (Assembly.GetEntryAssembly() ?? Assembly.GetExecutingAssembly()).GetName().Version; }
         }
 
         #endregion

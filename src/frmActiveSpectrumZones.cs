@@ -52,7 +52,7 @@ namespace DRALAVIA
 
 			// These column names must match the bound item's property names; a missing column
 			// makes the indexer return null and this line throw.
-			dgvZones.Columns["IsVHF"].Visible = false;
+			dgvZones.Columns["isVHF"].Visible = false;
 			dgvZones.Columns["Dirty"].Visible = false;
 				
 			dgvZones.Columns ["Deny"].AutoSizeMode = DataGridViewAutoSizeColumnMode.ColumnHeader;
