@@ -299,5 +299,96 @@ namespace DRALAVIA.Tests
             Block.Enabled = false;
             Assert.Empty(Coord.Active_Zones.ToList);
         }
-    }
+    
+        [Fact]
+        public void CompleteReport_ListsTheStationsNearTheVenue_StarringThoseInTheCoordination()
+        {
+            string Folder = AppDomain.CurrentDomain.BaseDirectory;
+            while (!Directory.Exists(Path.Combine(Folder, "stubs", "TVData")))
+            {
+                Folder = Path.GetDirectoryName(Folder.TrimEnd(Path.DirectorySeparatorChar));
+            }
+            clsCoordination.FCC_Data_URL = new Uri(Path.Combine(Folder, "stubs", "TVData") + Path.DirectorySeparatorChar).AbsoluteUri;
+            string DataFile = Path.Combine(clsCoordination.CommonAppDataPath, "US_Colorado" + clsCoordination.TVDataExtension);
+            Files.Add(DataFile);
+            using (var Container = new clsBroadcastContainer())
+            {
+                Container.DownloadTVDataFile("US_Colorado");
+                Container.LoadFCCDataFromDisk_Async(DataFile);
+                DateTime Until = DateTime.Now.AddSeconds(20);
+                while (!Container.IsBroadcastDataAvailable && DateTime.Now < Until)
+                {
+                    Application.DoEvents();
+                }
+                Coord.FCCDataCollection = Container.BroadcastDataSearch(39.7525m, -104.9995m, "Denver", "5/1/2024");
+            }
+            Coord.FCCDataCollection.ToList().Single(Station => Station.Call_Sign == "KDRA-DT").Selected = true;
+            string File = TempFile(".html");
+
+            Answering(() => Reports.PreviewReport(Coord, (int)clsCoordination.PrintFormat_enum.MasterList_Complete, false, File));
+
+            XDocument Report = XDocument.Load(File);
+            Assert.Contains("Denver", Report.Root.Value);
+            foreach (clsBroadcastData Station in Coord.FCCDataCollection.ToList().Where(Station => Station.ServiceType != "Base"))
+            {
+                List<string> Cells = Report.Descendants().Single(Element => Element.Name.LocalName == "td" && Element.Value == Station.Call_Sign).Parent.Elements().Select(Cell => Cell.Value).ToList();
+                Assert.Equal(Station.Selected ? "*" : string.Empty, Cells[0]);
+                Assert.Equal(Station.Channel.ToString(), Cells[3]);
+            }
+        }
+
+        [Fact]
+        public void ReportRows_AreStyledByStatus_AndOutOfRangeOverridesIt()
+        {
+            Coord.RFSystemCollection.Add(600m, "Changed", "Generic", "Band", "Zone 1", false).Status = clsSystem.CoordStatus.CHANGED;
+            Coord.RFSystemCollection.Add(610m, "Accepted", "Generic", "Band", "Zone 1", false).Status = clsSystem.CoordStatus.MANUALLY_ACCEPTED;
+            clsSystem Outside = Coord.RFSystemCollection.Add(620m, "Outside", "Generic", "Band", "Zone 1", false);
+            Outside.Status = clsSystem.CoordStatus.CHANGED;
+            Outside.LowerRangeLimit = 630m;
+            Outside.UpperRangeLimit = 640m;
+            string File = TempFile(".html");
+
+            Answering(() => Reports.PreviewReport(Coord, (int)clsCoordination.PrintFormat_enum.MasterList, false, File));
+
+            XDocument Report = XDocument.Load(File);
+            Func<string, string> Style = Name => (string)Report.Descendants().Single(Element => Element.Name.LocalName == "td" && Element.Value == Name).Attribute("class");
+            Assert.Equal(new[] { "nothing", "ChangedCoord", "manual", "OutOfRange" }, new[] { "Lead vocal", "Changed", "Accepted", "Outside" }.Select(Style));
+        }
+
+        [Fact]
+        public void Report_OfAnEmptyCoordination_ListsNoFrequencies()
+        {
+            Coord.NewCoordination();
+            string File = TempFile(".html");
+
+            Answering(() => Reports.PreviewReport(Coord, (int)clsCoordination.PrintFormat_enum.MasterList_Combined, false, File));
+
+            XDocument Report = XDocument.Load(File);
+            Assert.Contains("0 frequencies listed", Report.Root.Value, StringComparison.OrdinalIgnoreCase);
+            Assert.DoesNotContain(Report.Descendants(), Element => Element.Name.LocalName == "table" && (string)Element.Attribute("class") == "Assignment");
+        }
+
+        [Fact]
+        public void Graph_DrawsEachOrderOfIMDProducts_OnlyWhenItsOptionIsOn()
+        {
+            Coord.IMD3hits.Add(700m);
+            Coord.IMD5hits.Add(720m);
+            Settings.Default.GraphIMD5 = false;
+
+            Bitmap Graph = DrawUHF();
+
+            Assert.True(HasColour(Graph, 700m, Settings.Default.IMD3_Color, 90));
+            Assert.False(HasColour(Graph, 720m, Settings.Default.IMD5_Color, 90));
+        }
+
+        [Theory]
+        [InlineData(509.5, "20")]
+        [InlineData(512.0, "20")]
+        [InlineData(512.001, "21")]
+        [InlineData(300.0, "-1")]
+        public void HoverChannel_IsTheTVChannelHoldingTheFrequency(double Freq, string Channel)
+        {
+            Assert.Equal(Channel, clsCalculations.Channel((decimal)Freq, clsCoordination.Analog_Broadcast_Type.NTSC));
+        }
+}
 }
