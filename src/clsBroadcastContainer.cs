@@ -73,7 +73,7 @@ namespace DRALAVIA
         private static string DownloadFile(string strFileName)
         {
             string strTempFile = Path.GetTempFileName();
-            using (var Client = new WebClient())
+            using (var Client = new WebClient { BaseAddress = new Uri(Application.StartupPath + "/").AbsoluteUri })
             {
                 Client.DownloadFile(clsCoordination.FCC_Data_URL + strFileName, strTempFile);
             }

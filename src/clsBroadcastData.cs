@@ -51,7 +51,7 @@ namespace DRALAVIA
         /// </summary>
         public Uri URL
         {
-            get { return new Uri(string.Format(CultureInfo.InvariantCulture, "http://www.bing.com/maps/default.aspx?cp={0}|{1}&lvl=15&style=h", Latitude, Longitude)); }
+            get { return new Uri(string.Format(CultureInfo.InvariantCulture, Program.MAPURLSTRING, Latitude, Longitude)); }
         }
 
         public string Distance_Unit_of_Measure

@@ -630,7 +630,7 @@ namespace DRALAVIA.Properties {
         
         [global::System.Configuration.UserScopedSettingAttribute()]
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        [global::System.Configuration.DefaultSettingValueAttribute("file:///usr/share/DRALAVIA/TVData/")]
+        [global::System.Configuration.DefaultSettingValueAttribute("TVData/")]
         public string TVDataDownloadURL {
             get {
                 return ((string)(this["TVDataDownloadURL"]));
