@@ -526,6 +526,7 @@ namespace DRALAVIA
                         {
                             _Active_Zones.CreateDefaultZones(AnalogBroadcastType);
                         }
+                        _Cellular_Blocks = new colCellularBlocks(_AnalogBroadcastType);
                     }
                 }
                 catch (Exception e)
@@ -1194,12 +1195,14 @@ namespace DRALAVIA
             }
 
             string FNameToLoad = IsZipped ? Fs : Filename;
-            String FullFilePath = CleanSoapStream(FNameToLoad);
+            String FullFilePath = FNameToLoad;
 
             ArrayList appSettings = new ArrayList();
             FileStream fileStream = null;
             try
             {
+                // Inside the try: a damaged file fails here, in the XML reader.
+                FullFilePath = CleanSoapStream(FNameToLoad);
                 fileStream = new FileStream(FullFilePath, FileMode.Open, FileAccess.Read);
                 SoapFormatter soapFormatter = new SoapFormatter();
                 soapFormatter.Binder = new DRALAVIAClassBinder();
@@ -1215,7 +1218,7 @@ namespace DRALAVIA
             }
             finally
             {
-                fileStream.Close();
+                fileStream?.Close();
             }
 
             if (FullFilePath != FNameToLoad)
@@ -1401,7 +1404,6 @@ namespace DRALAVIA
             _isLoadingData = true; //Prevents some tedioius recalculations.
 
             bool Has_Zones = false;
-            _Active_Zones.Clear();
 
             int ProgressStep = 0;
             // If the manageable data from the Invoke is packaged as the collection
@@ -1425,6 +1427,8 @@ namespace DRALAVIA
                     break;
                 }
             }
+            // After the broadcast type, whose change recreates the default zones.
+            _Active_Zones.Clear();
 
             foreach (object item in appData)
             {
@@ -1454,6 +1458,7 @@ namespace DRALAVIA
                 else if (item.GetType() == Customer.GetType())
                 {
                     _Customer = (clsCustomer)item;
+                    _Customer.PropertyChanged += new PropertyChangedEventHandler(Settings_PropertyChanged);
                 }
                 else if (item.GetType() == tmpSystem.GetType())
                 {
@@ -1659,6 +1664,26 @@ namespace DRALAVIA
                     }
                     mvarColor.ReplaceWith(XElement.Parse("<" + "_Color" + ">" + colordecoded.ToArgb() + "</" + "_Color" + ">"));
                 }
+            }
+
+            //===================================
+            // Untype decimals, dates and enums: Mono's SoapFormatter reads a typed xsd:decimal or
+            // enum as 0 and fails on xsd:dateTime; as text (an enum as its number),
+            // SerializationInfo converts them with the invariant culture.
+            //===================================
+            foreach (XAttribute xsiType in doc.Descendants().Attributes(XName.Get("type", "http://www.w3.org/2001/XMLSchema-instance")).ToList())
+            {
+                Type EnumType = typeof(clsCoordination).Assembly.GetType("DRALAVIA." + XmlConvert.DecodeName(xsiType.Value.Substring(xsiType.Value.IndexOf(':') + 1)));
+                if (EnumType != null && EnumType.IsEnum)
+                {
+                    xsiType.Parent.Value = Convert.ToInt32(Enum.Parse(EnumType, xsiType.Parent.Value)).ToString(CultureInfo.InvariantCulture);
+                }
+                else if (xsiType.Value != "xsd:decimal" && xsiType.Value != "xsd:dateTime")
+                {
+                    continue;
+                }
+                xsiType.Remove();
+                dirty = true;
             }
 
             //===================================
