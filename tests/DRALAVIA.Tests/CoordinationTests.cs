@@ -27,10 +27,6 @@ namespace DRALAVIA.Tests
             Coord.IMDWindow = 100m; Coord.IMDWindow_3TX3 = 40m;
             Coord.PictureLowSep = 0.75m; Coord.PictureHighSep = 1m; Coord.ColorSep = 0.4m;
             clsCalculations.HitList.Clear();
-            if (Program.PresetModels.Count == 0)
-            {
-                clsPresetModels.Create_Preset_Models();
-            }
         }
 
         private clsSystem Place(decimal Freq, string Name = "")
@@ -71,9 +67,19 @@ namespace DRALAVIA.Tests
             }
         }
 
-        private static clsSystem Model(string Make, string ModelName, string Range)
+        /// <summary>The Generic model: no range, no presets, the coordination's spacings.</summary>
+        private static clsSystem GenericModel()
         {
-            return Program.PresetModels.ToList().Single(M => M.Make == Make && M.Model == ModelName && M.Range == Range).Clone();
+            return new clsSystem { Make = "Generic", Model = "Generic", Range = " " };
+        }
+
+        /// <summary>The Shure PGX H6 range with eight of its channels.</summary>
+        private static clsSystem PgxH6()
+        {
+            var Model = new clsSystem { Make = "Shure", Model = "PGX", Range = "H6", LowerRangeLimit = 524.125m, UpperRangeLimit = 541.875m };
+            var Presets = new[] { ("", 0m), ("Ch 81", 524.125m), ("Ch 21", 524.175m), ("Ch 2", 527.35m), ("Ch 84", 528.375m), ("Ch 3", 529.425m), ("Ch 6", 535.05m), ("Ch 7", 538.3m), ("Ch 99", 541.875m) };
+            Model.LoadPresets(Presets.Select(P => new udtPresets { Ch = P.Item1, Freq = P.Item2 }).ToArray());
+            return Model;
         }
 
         private List<clsSystem> Candidates()
@@ -138,9 +144,9 @@ namespace DRALAVIA.Tests
         [Fact]
         public void PickModel_PresetChannelIsTested_OffPresetFrequencyIsNotTunable()
         {
-            clsSystem Pgx = Model("Shure", "PGX", "H6");
+            clsSystem Pgx = PgxH6();
             Pgx.SetPresetActive(1);
-            List<clsSystem> Ranges = Program.PresetModels.ListofRanges("Shure PGX");
+            var Ranges = new List<clsSystem> { GenericModel(), Pgx };
 
             Assert.True(Coord.Calculations.TestSingleFreq(Pgx, Coord, false));
             Assert.Equal("Ch 81", Coord.RFSystemCollection["524.125"].Channel);
@@ -154,7 +160,7 @@ namespace DRALAVIA.Tests
         public void RangeSearch_FillsTheSpanWithCompatibleCandidates()
         {
             Place(475m);
-            clsSystem Generic = Model("Generic", "Generic", " ");
+            clsSystem Generic = GenericModel();
             Generic.FreqStep = 0.025m;
 
             Assert.True(Coord.Calculations.RangeSearch(470m, 480m, 0.025m, Coord, string.Empty, Generic, true));
@@ -173,7 +179,7 @@ namespace DRALAVIA.Tests
         [Fact]
         public void RangeSearch_FromPresetsTakesOnlyTheModelsChannels()
         {
-            clsSystem Pgx = Model("Shure", "PGX", "H6");
+            clsSystem Pgx = PgxH6();
             Coord.PropertyChanged += (s, e) => Events.Add(e.PropertyName);
 
             Coord.RangeSearchExistingModel(Pgx);
@@ -378,7 +384,7 @@ namespace DRALAVIA.Tests
         [Fact]
         public void Radcom_PairsClashAtThreeTimesTheFrequency()
         {
-            clsSystem Radcom = Model("Generic", "Generic", " ");
+            clsSystem Radcom = GenericModel();
             Radcom.isRadcom = true;
             Coord.Calculations.RangeSearch(180m, 180m, 1m, Coord, string.Empty, Radcom, true);   // a searched Radcom system at 180
             Place(600m).isRadcom = true;
