@@ -236,7 +236,12 @@ namespace DevExpress.XtraBars.Ribbon
 
         protected override void Dispose(bool disposing)
         {
-            if (disposing) Layouts.Changed -= LayoutChanged;
+            if (disposing)
+            {
+                Layouts.Changed -= LayoutChanged;
+                qatMenu?.Dispose();
+                foreach (BarItem item in Items) item.Dispose();
+            }
             base.Dispose(disposing);
         }
 
@@ -288,6 +293,7 @@ namespace DevExpress.XtraBars.Ribbon
                 var tab = new ItemButton { Text = p.Text, Size = new Size(Skin.TextWidth(p.Text) + 20, Skin.HeaderHeight - 2) };
                 if (p == page) { tab.BackColor = Color.White; tab.ForeColor = Skin.Accent; }
                 else if (category != null && category.Appearance.Options.UseBackColor) tab.BackColor = category.Appearance.BackColor;
+                if (category != null) Skin.Tips.SetToolTip(tab, category.Text);
                 RibbonPage target = p;
                 tab.Click += (s, e) => SelectedPage = target;
                 Add(left, tab);
@@ -362,7 +368,12 @@ namespace DevExpress.XtraBars.Ribbon
             });
             if (button)
             {
-                var caption = new ItemButton { Text = "…", Bounds = new Rectangle(width - 18, Skin.ItemsHeight + 3, 16, Skin.CaptionHeight) };
+                var caption = new ItemButton { Name = "CaptionButton", Bounds = new Rectangle(width - 18, Skin.ItemsHeight + 3, 16, Skin.CaptionHeight) };
+                caption.Paint += (s, e) =>
+                {
+                    using (var pen = new Pen(Color.DimGray))
+                        e.Graphics.DrawLines(pen, new[] { new Point(4, 4), new Point(11, 11), new Point(11, 6), new Point(11, 11), new Point(6, 11) });
+                };
                 caption.Click += (s, e) => group.OnCaptionButtonClick();
                 panel.Controls.Add(caption);
                 caption.BringToFront();
