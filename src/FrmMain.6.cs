@@ -220,24 +220,20 @@ namespace DRALAVIA
 		}
 
 		/// <summary>
-		/// Refills a combo and selects its first item. The value is cleared first, so the
-		/// EditValueChanged chain runs even when the first item has the old text.
+		/// Refills a combo and selects Preferred when listed, else its first item. The value is
+		/// cleared first, so the EditValueChanged chain runs even when the selection keeps its text.
 		/// </summary>
-		private static void FillBarCombo(BarEditItem Item, RepositoryItemComboBox Editor, IEnumerable<string> Values)
+		private static void FillBarCombo(BarEditItem Item, RepositoryItemComboBox Editor, IEnumerable<string> Values, string Preferred = null)
 		{
 			Editor.Items.Clear();
 			Editor.Items.AddRange(Values.Distinct().ToArray());
 			Item.EditValue = null;
-			Item.EditValue = FirstItem(Editor);
+			Item.EditValue = Editor.Items.Contains(Preferred) ? Preferred : FirstItem(Editor);
 		}
 
 		private void Fill_cboMake()
 		{
-			FillBarCombo(rcboMake, rcboMakeEditor, Program.PresetModels.ToList().Select(Model => Model.Make));
-			if (rcboMakeEditor.Items.IndexOf("Generic") >= 0)
-			{
-				rcboMake.EditValue = "Generic";
-			}
+			FillBarCombo(rcboMake, rcboMakeEditor, Program.PresetModels.ToList().Select(Model => Model.Make), "Generic");
 		}
 
 		private void rcboMake_EditValueChanged(object sender, EventArgs e)
@@ -268,7 +264,11 @@ namespace DRALAVIA
 
 			TestSystem = Model.Clone();
 			rcboChannelEditor.Items.Clear();
-			rcboChannelEditor.Items.AddRange(TestSystem.PresetChannels.ToArray());
+			// A model without presets (Generic) has no preset array at all.
+			if (TestSystem.PresetCount > 0)
+			{
+				rcboChannelEditor.Items.AddRange(TestSystem.PresetChannels.ToArray());
+			}
 			rcboChannel.EditValue = FirstItem(rcboChannelEditor);
 			// A zero limit leaves the box as it was.
 			if (TestSystem.LowerRangeLimit != 0)
@@ -339,10 +339,13 @@ namespace DRALAVIA
 		{
 			if (e.KeyCode == Keys.Enter)
 			{
-				// Validating the box checks the entry and posts it to its ribbon item.
-				if (Validate())
+				CancelEventArgs Check = new CancelEventArgs();
+				NumericTextBox_Validating(sender, Check);
+				// The test runs once the key is handled, when the box has posted its value to its
+				// ribbon item.
+				if (!Check.Cancel)
 				{
-					Test_Manager();
+					BeginInvoke(new MethodInvoker(Test_Manager));
 				}
 			}
 			else

@@ -118,8 +118,8 @@ namespace DRALAVIA
             if (MakeModelRanges.Count() > 0)
             {
                 Color Mycolor = new Color();
-                // A GDI+ ExternalException is swallowed, which stops drawing at the failing range
-                // and keeps the ranges already drawn.
+                // A GDI+ error (Mono raises it as a plain Exception) is swallowed, which stops drawing
+                // at the failing range and keeps the ranges already drawn.
                 try
                 {
                     int intNewOffset = -5;
@@ -173,7 +173,7 @@ namespace DRALAVIA
                         y++;
                     }
                 }
-                catch (System.Runtime.InteropServices.ExternalException)
+                catch (Exception)
                 {
                 }
             }
