@@ -29,7 +29,8 @@ namespace DRALAVIA.Tests
 
         /// <summary>
         /// Runs Call and answers each dialog it opens: a file dialog takes File with the filter at
-        /// FilterIndex, an input box takes Input, any other dialog Answer. Returns their captions.
+        /// FilterIndex (no File cancels it), an input box takes Input (none cancels it), any other
+        /// dialog Answer. Returns their captions.
         /// </summary>
         private static List<string> Answering(Action Call, string File = null, int FilterIndex = 1, string Input = null, DialogResult Answer = DialogResult.OK)
         {
@@ -40,7 +41,11 @@ namespace DRALAVIA.Tests
                 {
                     Captions.Add(Dialog.Text);
                     Button Accept = Dialog.Controls.OfType<Button>().FirstOrDefault(b => b.Text == "Save" || b.Text == "Open");
-                    if (Accept != null)
+                    if (Accept != null && File == null)
+                    {
+                        Dialog.Controls.OfType<Button>().Single(b => b.Text == "Cancel").PerformClick();
+                    }
+                    else if (Accept != null)
                     {
                         List<ComboBox> Boxes = Dialog.Controls.OfType<ComboBox>().Where(b => b.GetType() == typeof(ComboBox)).ToList();
                         Boxes[0].SelectedIndex = FilterIndex - 1;
@@ -219,6 +224,122 @@ namespace DRALAVIA.Tests
             {
                 File.Delete(Model.UDM_FileName ?? DefFile);
             }
+        }
+        [Fact]
+        public void RecentFiles_KeepTheTwelveNewestAndComeBackFromTheSettings()
+        {
+            var MRU = new MRU_Manager();
+            for (int i = 1; i <= 13; i++)
+            {
+                string File = Path.Combine(Folder, i + ".dralavia");
+                MRU.Add(ref File);
+            }
+            string Again = Path.Combine(Folder, "13.dralavia");
+            MRU.Add(ref Again);
+
+            MRU.Write_MRU_List_To_My_Settings();
+            var Restored = new MRU_Manager();
+            Restored.Read_MRU_List_From_My_Settings();
+
+            Assert.Equal(Enumerable.Range(2, 12).Reverse().Select(i => Path.Combine(Folder, i + ".dralavia")), Restored.ToList);
+        }
+
+        [Fact]
+        public void OfferSaveData_CancelKeepsTheWork_YesSavesIt()
+        {
+            var Main = new FrmMain();
+            Coord.RFSystemCollection.Add(542.5m, "Lead vocal", "Generic", "Band", "Zone 1", false);
+            string File = Path.Combine(Folder, "offered.dralavia");
+
+            Assert.Single(Answering(() => Assert.False(Main.OfferSaveData()), Answer: DialogResult.Cancel));
+            Assert.False(System.IO.File.Exists(File));
+            Answering(() => Assert.True(Main.OfferSaveData()), File, Answer: DialogResult.Yes);
+
+            Assert.True(System.IO.File.Exists(File));
+            Assert.False(Coord.IsDirty);
+            Assert.Empty(Answering(() => Assert.True(Main.OfferSaveData())));
+        }
+
+        [Fact]
+        public void Open_AMissingFileOrNoName_ReturnsFalseAndKeepsTheCoordination()
+        {
+            Coord.RFSystemCollection.Add(542.5m, "Lead vocal", "Generic", "Band", "Zone 1", false);
+
+            Assert.False(Coord.Read_Data(Path.Combine(Folder, "gone.dralavia"), true));
+            Assert.False(Coord.Read_Data("", true));
+            bool Opened = true;
+            Assert.Single(Answering(() => Opened = Coord.Read_Data()));
+            Assert.False(Opened);
+
+            Assert.Equal(542.5m, Coord.RFSystemCollection.Single().Freq);
+        }
+
+        [Fact]
+        public void Open_ADamagedFileIsReported()
+        {
+            string File = Write("damaged.dralavia", "<SOAP-ENV:Envelope><SOAP-ENV:Body>");
+
+            List<string> Dialogs = Answering(() => Coord.Read_Data(File, true));
+
+            Assert.Single(Dialogs);
+            Assert.Empty(Coord.RFSystemCollection);
+        }
+
+        [Fact]
+        public void Save_IntoAMissingFolder_AsksForANameAndCancelWritesNothing()
+        {
+            Coord.RFSystemCollection.Add(542.5m, "Lead vocal", "Generic", "Band", "Zone 1", false);
+            string File = Path.Combine(Folder, "gone", "show.dralavia");
+
+            Assert.Equal(new[] { "Save As" }, Answering(() => Coord.Write_Data(File)));
+
+            Assert.False(System.IO.File.Exists(File));
+            Assert.Equal(string.Empty, Coord.DataFileName);
+            Assert.True(Coord.IsDirty);
+        }
+
+        [Fact]
+        public void ImportZone_CancellingTheNewNameImportsNothing_AnEmptyCoordinationTakesTheZoneAsItIs()
+        {
+            Coord.RFSystemCollection.Add(542.5m, "Lead vocal", "Generic", "Band", "Zone 1", false);
+            Coord.RFSystemCollection.Add(560m, "Guitar", "Generic", "Band", "Zone 1", false);
+            string File = Path.Combine(Folder, "zone.xml");
+            Answering(() => Coord.Export_Zone(Coord.RFSystemCollection), File);
+
+            Assert.Equal(new[] { Properties.Resources.baspersistanceOpenDialog, "Import Zone" }, Answering(() => Coord.Import_Zone(), File));
+            Assert.Equal(2, Coord.RFSystemCollection.Count);
+
+            Coord.NewCoordination();
+            Answering(() => Coord.Import_Zone(), File);
+            Assert.Equal(new[] { "Zone 1 542.5 NORMAL", "Zone 1 560 NORMAL" }, Coord.RFSystemCollection.Select(s => s.Zone + " " + s.Freq.ToString(System.Globalization.CultureInfo.InvariantCulture) + " " + s.Status));
+        }
+
+        [Fact]
+        public void ImportCSV_ARepeatedFrequencyStopsTheImportWithAMessage()
+        {
+            string File = Write("list.csv", "Stage Left\n470.125\n470.125\n480\n");
+
+            List<string> Dialogs = Answering(() => Assert.Equal(1, Coord.Read_Text_File(File, new List<clsSystem>(), ',')));
+
+            Assert.Equal(new[] { "Import Error" }, Dialogs);
+            Assert.Equal(470.125m, Coord.RFSystemCollection.Single().Freq);
+        }
+
+        [Fact]
+        public void UserModels_ADamagedDefFileIsSkippedWithAMessage_NoSavesNothing()
+        {
+            Write("damaged.def", "not a model");
+            var Loaded = new colModel();
+
+            Assert.Single(Answering(() => Assert.False(clsPresetModels.Open_Model_Data(ref Loaded, "", true, Folder))));
+            Assert.Equal(0, Loaded.Count);
+
+            clsSystem Model = new clsSystem { Make = "Acme", Model = "Unsaved", Range = "A" };
+            Program.PresetModels.add(ref Model);
+            Assert.Single(Answering(() => Assert.False(clsPresetModels.OfferSaveModels()), Answer: DialogResult.No));
+            Assert.Null(Model.UDM_FileName);
+            Program.PresetModels.Dirty = false;
+            Assert.Empty(Answering(() => Assert.False(clsPresetModels.OfferSaveModels())));
         }
     }
 }
