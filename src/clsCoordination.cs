@@ -526,6 +526,7 @@ namespace DRALAVIA
                         {
                             _Active_Zones.CreateDefaultZones(AnalogBroadcastType);
                         }
+                        _Cellular_Blocks = new colCellularBlocks(_AnalogBroadcastType);
                     }
                 }
                 catch (Exception e)
@@ -973,6 +974,7 @@ namespace DRALAVIA
             if (OldCollections.Count - CountBack < 0) { CountBack = OldCollections.Count; }
 
             _RFSystemCollection = OldCollections[OldCollections.Count - CountBack];
+            _RFSystemCollection.PropertyChanged += new PropertyChangedEventHandler(Settings_PropertyChanged);
             for (int i = 1; i <= CountBack; i++)
             {
                 OldCollections.RemoveAt(OldCollections.Count - 1);
