@@ -97,7 +97,20 @@ namespace DRALAVIA
             picUHF.FillRectangle(new SolidBrush(BlockColor), Channel623, -intTop, 5F, BlockYOffset);
             // The label starts a third of the way into the 5 MHz block and is rounded to a whole
             // unit. For example, a start of 617 gives 618.67, which becomes 619.
-            picUHF.DrawString(BlockName, new Font("Arial", 2F), new SolidBrush(Color.Black), new Point(Convert.ToInt32((Channel624 - Channel623) / 3F + Channel623), -intTop));
+            DrawLabel(picUHF, BlockName, new Font("Arial", 2F), new SolidBrush(Color.Black), new Point(Convert.ToInt32((Channel624 - Channel623) / 3F + Channel623), -intTop));
+        }
+
+        /// <summary>
+        /// Draws text in graph units, scaled with the graph. The text goes through a path because
+        /// Mono's GDI+ leaves the Graphics unusable after drawing a font under the graph's steep scale.
+        /// </summary>
+        private static void DrawLabel(Graphics Graph, string Text, Font Font, Brush Brush, Point At)
+        {
+            using (var Label = new System.Drawing.Drawing2D.GraphicsPath())
+            {
+                Label.AddString(Text, Font.FontFamily, (int)Font.Style, Font.SizeInPoints * Graph.DpiY / 72F, At, StringFormat.GenericDefault);
+                Graph.FillPath(Brush, Label);
+            }
         }
 
         internal static void Graph_ShowModelRanges(string Make, string Model, Graphics picVHF, Graphics picUHF)
@@ -162,12 +175,12 @@ namespace DRALAVIA
                             {
                                 picUHF.DrawLine(pen, a, b);
                                 // y = -8 puts the label above the four range rows.
-                                picUHF.DrawString(RangeItem.Range, new Font("Arial", 3F), new SolidBrush(Mycolor), new Point(Convert.ToInt32(RangeItem.LowerRangeLimit), -8));
+                                DrawLabel(picUHF, RangeItem.Range, new Font("Arial", 3F), new SolidBrush(Mycolor), new Point(Convert.ToInt32(RangeItem.LowerRangeLimit), -8));
                             }
                             else
                             {
                                 picVHF.DrawLine(pen, a, b);
-                                picVHF.DrawString(RangeItem.Range, new Font("Arial", 3F), new SolidBrush(Mycolor), new Point(Convert.ToInt32(RangeItem.LowerRangeLimit), -8));
+                                DrawLabel(picVHF, RangeItem.Range, new Font("Arial", 3F), new SolidBrush(Mycolor), new Point(Convert.ToInt32(RangeItem.LowerRangeLimit), -8));
                             }
                         }
                         y++;

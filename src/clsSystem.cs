@@ -1140,13 +1140,17 @@ namespace DRALAVIA
             get
             {
                 var list = new List<string>();
+                // A model without presets (Generic) may have no array, as PresetCount allows.
+                if (_ArrayOfPresets == null)
+                {
+                    return list;
+                }
                 var freqpresetdecimal = _ArrayOfPresets.ToList();
 
                 foreach (freqpreset_decimal fpd in freqpresetdecimal)
                 {
                     // Slots with no positive frequency are skipped, which always includes slot 0.
-                    // For example, 542.5 with channel "A1" gives "542.500, A1". A null array
-                    // throws.
+                    // For example, 542.5 with channel "A1" gives "542.500, A1".
                     if (fpd._PresetFreq > decimal.Zero)
                     {
                         list.Add(string.Format("{0}, {1}", fpd._PresetFreq.ToString("##0.000##"), fpd._PresetChannel));
