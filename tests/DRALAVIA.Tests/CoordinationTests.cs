@@ -27,10 +27,7 @@ namespace DRALAVIA.Tests
             Coord.IMDWindow = 100m; Coord.IMDWindow_3TX3 = 40m;
             Coord.PictureLowSep = 0.75m; Coord.PictureHighSep = 1m; Coord.ColorSep = 0.4m;
             clsCalculations.HitList.Clear();
-            if (Program.PresetModels.Count == 0)
-            {
-                clsPresetModels.Create_Preset_Models();
-            }
+            Presets.Build();
         }
 
         private clsSystem Place(decimal Freq, string Name = "")

@@ -126,10 +126,7 @@ namespace DRALAVIA.Tests
 
         private static void PresetModels()
         {
-            if (Program.PresetModels.Count == 0)
-            {
-                clsPresetModels.Create_Preset_Models();
-            }
+            Presets.Build();
         }
 
         [Fact]
