@@ -222,6 +222,7 @@ namespace DRALAVIA.Tests
             }
             finally
             {
+                Program.PresetModels.Remove(Model);
                 File.Delete(Model.UDM_FileName ?? DefFile);
             }
         }
@@ -338,6 +339,7 @@ namespace DRALAVIA.Tests
             Program.PresetModels.add(ref Model);
             Assert.Single(Answering(() => Assert.False(clsPresetModels.OfferSaveModels()), Answer: DialogResult.No));
             Assert.Null(Model.UDM_FileName);
+            Program.PresetModels.Remove(Model);
             Program.PresetModels.Dirty = false;
             Assert.Empty(Answering(() => Assert.False(clsPresetModels.OfferSaveModels())));
         }
