@@ -1621,7 +1621,7 @@ namespace DRALAVIA
             // Cleanup GUID's
             //===================================
             XDocument doc = new XDocument();
-            doc = XDocument.Load(FileName);
+            doc = XDocument.Load(FileName, LoadOptions.PreserveWhitespace);
             var mvarGuids = doc.Descendants("mvarGuid").ToList();
             if (mvarGuids.Count() > 0)
             {
@@ -1683,6 +1683,12 @@ namespace DRALAVIA
                     continue;
                 }
                 xsiType.Remove();
+                dirty = true;
+            }
+            // Mono's reader drops a text of blanks alone (the Generic model's range " "): as CDATA it stays.
+            foreach (XElement Blank in doc.Descendants().Where(Leaf => !Leaf.HasElements && Leaf.Value.Length > 0 && Leaf.Value.Trim().Length == 0).ToList())
+            {
+                Blank.ReplaceNodes(new XCData(Blank.Value));
                 dirty = true;
             }
 

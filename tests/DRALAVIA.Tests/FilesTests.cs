@@ -87,6 +87,7 @@ namespace DRALAVIA.Tests
         {
             Coord.RFSystemCollection.Add(542.5m, "Lead vocal", "Generic", "Band", "Zone 1", false).Status = clsSystem.CoordStatus.NOT_COORDINATED;
             Coord.RFSystemCollection.Add(560.125m, "Guitar", "Generic", "Unassigned", "Stage Left", false).LockStatus = LockStatus.LOCKED;
+            Coord.RFSystemCollection["542.5"].Range = " ";      // the Generic model's range
             Coord.Customer.ShowName = "Spring Show";
             Coord.NTSCCollection.Add(14);
             Coord.DTVCollection.Add(30);
@@ -100,6 +101,7 @@ namespace DRALAVIA.Tests
             Assert.Equal(new[] { 542.5m, 560.125m }, Coord.RFSystemCollection.Select(s => s.Freq));
             Assert.Equal(new[] { "Zone 1", "Stage Left" }, Coord.RFSystemCollection.Select(s => s.Zone));
             Assert.Equal(clsSystem.CoordStatus.NOT_COORDINATED, Coord.RFSystemCollection["542.5"].Status);
+            Assert.Equal(" ", Coord.RFSystemCollection["542.5"].Range);
             Assert.Equal(LockStatus.LOCKED, Coord.RFSystemCollection["560.125"].LockStatus);
             Assert.Equal("Spring Show", Coord.Customer.ShowName);
             Assert.Equal(0.35m, Coord.UHFIMD3);
