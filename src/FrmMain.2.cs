@@ -433,18 +433,18 @@ namespace DRALAVIA
 				loc = System.Convert.ToInt16(CmdLn.IndexOf(" /", StringComparison.OrdinalIgnoreCase) + 2);
 				if (loc > 1 && System.Convert.ToString(CmdLn.Substring(loc, 1)).ToUpper() == "P")
 				{
-					Coord.DataFileName = System.Convert.ToString(CmdLn.Substring(loc + 3 - 1)).Trim(' ');
+					Coord.DataFileName = System.Convert.ToString(CmdLn.Substring(loc + 3 - 1)).Trim(' ', '"');
 					Result = 'P';
 				}
 				if (loc > 1 && System.Convert.ToString(CmdLn.Substring(loc, 1)).ToUpper() == "O")
 				{
-					Coord.DataFileName = System.Convert.ToString(CmdLn.Substring(loc + 3 - 1)).Trim(' ');
+					Coord.DataFileName = System.Convert.ToString(CmdLn.Substring(loc + 3 - 1)).Trim(' ', '"');
 					Result = 'O';
 				}
 				if (!string.IsNullOrWhiteSpace(Coord.DataFileName))
 				{
-					// A quoted path (with spaces) loses both quotes.
-					Coord.DataFileName = Coord.DataFileName.Trim('"');
+					// Only a trailing quote is removed here.
+					Coord.DataFileName = Coord.DataFileName.TrimEnd('"');
 				}
 			}
 			return Result;

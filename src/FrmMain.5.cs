@@ -465,7 +465,8 @@ namespace DRALAVIA
                 }
             }
 
-            foreach (System.Windows.Forms.TreeNode Node in NodeX.Nodes)
+            // A copy: a zone node removed above must not make the loop skip the next one.
+            foreach (System.Windows.Forms.TreeNode Node in new ArrayList(NodeX.Nodes))
             {
                 this.ApplyNodeFormatting(Node);
             }

@@ -1869,7 +1869,7 @@ namespace DRALAVIA
             {
                 if (ImportCollection.Zone_List[0] == Zone)
                 {
-                    string[] TempName = Import_File.Split('\\');
+                    string[] TempName = Import_File.Split('\\', Path.DirectorySeparatorChar);
                     TempFile = TempName[TempName.GetUpperBound(0)];
                     if (TempFile.EndsWith(".xml", StringComparison.OrdinalIgnoreCase))
                     {

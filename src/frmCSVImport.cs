@@ -199,7 +199,7 @@ namespace DRALAVIA
 
 		private void cmdCancel_Click(System.Object sender, EventArgs e)
 		{
-			Dispose();
+			Close();
 		}
 
 		private void cmdImport_Click(System.Object sender, EventArgs e)
@@ -211,7 +211,7 @@ namespace DRALAVIA
 			int i = Read_CSV_Text_File(Program.PresetModels.ListofRanges(Source), clsDelimiter.DelimitChar(cboDelimiter.SelectedItem.ToString()));
 			MessageBox.Show(string.Format(Properties.Resources.frmcsvimportCmdImportMsgboxValue, i), Properties.Resources.frmcsvimportCmdImportMsgboxTitle, MessageBoxButtons.OK, MessageBoxIcon.Information);
 
-			Dispose();
+			Close();
 		}
 
 		/// <summary>
