@@ -186,7 +186,7 @@ namespace DRALAVIA
                         y++;
                     }
                 }
-                catch (Exception)
+                catch (System.Runtime.InteropServices.ExternalException)
                 {
                 }
             }
