@@ -76,9 +76,11 @@ namespace DRALAVIA.Tests
         }
 
         /// <summary>Writes the trial's aliases as expired (as a deactivation does) and drops the trial file.</summary>
-        static void ExpireTrial(int resets, int major = 1)
+        static void ExpireTrial(int resets, bool olderBuild = false)
         {
-            var trial = new TrialLicense(clsPlusManaged.LicenseFilePath, clsPlusManaged.TrialLicenseFilePath) { UserDefinedNumber1 = major, UserDefinedNumber5 = resets };
+            var trial = new TrialLicense(clsPlusManaged.LicenseFilePath, clsPlusManaged.TrialLicenseFilePath) { UserDefinedNumber5 = resets };
+            if (olderBuild)
+                trial.UserDefinedNumber1--;
             Assert.True(trial.CreateExpiredTrial());
             File.Delete(clsPlusManaged.TrialLicenseFilePath);
         }
@@ -128,7 +130,7 @@ namespace DRALAVIA.Tests
         [Fact]
         public void ANewerBuildGetsAFreshTrial()
         {
-            ExpireTrial(resets: 1, major: 0);
+            ExpireTrial(resets: 1, olderBuild: true);
 
             Assert.Empty(Answering(DialogResult.No, () => Assert.True(pp.ReloadLicense())));
             Assert.Equal(15, pp.Days_Left);
