@@ -102,7 +102,8 @@ namespace DevExpress.XtraBars.Ribbon
             if (pane == null) return;
             if (width > 0) pane.Width = width;
             pane.Visible = true;
-            host = host ?? new ToolStripControlHost(pane) { AutoSize = false };
+            // The pane keeps its form's font: the menu's larger one leaves no room for a line in its fixed-height labels.
+            host = host ?? new ToolStripControlHost(pane) { AutoSize = false, Font = pane.Font };
             host.Size = pane.Size;
             items.Add(new ToolStripSeparator());
             items.Add(host);
