@@ -1008,7 +1008,7 @@ namespace DRALAVIA
                 if (_PreBuilt != value)
                 {
                     _PreBuilt = value;
-                    OnPropertyChanged(nameof(IsPrebuilt));
+                    OnPropertyChanged("PreBuilt");
                     this.Dirty = true;
                 }
             }
@@ -1063,7 +1063,7 @@ namespace DRALAVIA
                 if (value != _Candidate)
                 {
                     _Candidate = value;
-                    OnPropertyChanged(nameof(isCandidate));
+                    OnPropertyChanged("Candidate");
                     this.Dirty = true;
                 }
             }
