@@ -131,8 +131,8 @@ namespace DRALAVIA
             if (MakeModelRanges.Count() > 0)
             {
                 Color Mycolor = new Color();
-                // A GDI+ error (Mono raises it as a plain Exception) is swallowed, which stops drawing
-                // at the failing range and keeps the ranges already drawn.
+                // A GDI+ ExternalException is swallowed, which stops drawing at the failing range
+                // and keeps the ranges already drawn.
                 try
                 {
                     int intNewOffset = -5;
