@@ -464,6 +464,8 @@ namespace DRALAVIA
 		{
 			// The list of loaded sweep sets, where each set's metadata opens.
 			Coord.SweepDataCollection.ShowCollectionForm();
+			// Sets hidden or shown in the list are redrawn as such when it closes.
+			Graph_Display();
 		}
 
 		private void rbtnShowFrmOptions_ItemClick(object sender, ItemClickEventArgs e)

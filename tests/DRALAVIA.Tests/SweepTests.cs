@@ -1,11 +1,9 @@
 using System;
-using System.Collections;
 using System.Collections.Generic;
 using System.Globalization;
 using System.IO;
 using System.Linq;
 using System.Net;
-using System.Runtime.Serialization.Formatters.Soap;
 using System.Threading;
 using System.Windows.Forms;
 using Xunit;
@@ -104,20 +102,28 @@ namespace DRALAVIA.Tests
         }
 
         [Fact]
-        public void ASetSurvivesTheSoapFileFormat()
+        public void ASavedCoordinationKeepsItsSweepSets()
         {
-            var set = new clsSweepDataSet { LocationName = "Hall", Latitude = 51.5m, AntennaType = 2 };
+            clsCoordination Coord = clsCoordination.GetSingleton();
+            Coord.NewCoordination();
+            var set = new clsSweepDataSet { LocationName = "Hall", Latitude = 51.5m, AntennaType = 2, IsHidden = true };
             set.Add(470f, -95.5f);
-            var soap = new SoapFormatter();
-            using (var stream = new MemoryStream())
+            Coord.SweepDataCollection.Add(set);
+            string file = Path.Combine(Path.GetTempPath(), Guid.NewGuid() + ".dralavia");
+            try
             {
-                soap.Serialize(stream, new ArrayList { set });
-                stream.Position = 0;
-                var back = (clsSweepDataSet)((ArrayList)soap.Deserialize(stream))[0];
-
-                Assert.Equal(("Hall", 51.5m, (decimal?)null, 2), (back.LocationName, back.Latitude, back.Longitude, back.AntennaType));
-                Assert.Equal("470:-95.5", Points(back));
+                Coord.Write_Data(file);
+                Coord.NewCoordination();
+                Assert.True(Coord.Read_Data(file, true));
             }
+            finally
+            {
+                File.Delete(file);
+            }
+
+            clsSweepDataSet back = Assert.Single(Coord.SweepDataCollection.ToList);
+            Assert.Equal(("Hall", 51.5m, (decimal?)null, 2, true), (back.LocationName, back.Latitude, back.Longitude, back.AntennaType, back.IsHidden));
+            Assert.Equal("470:-95.5", Points(back));
         }
 
         [Fact]
