@@ -260,7 +260,8 @@ namespace DevExpress.XtraBars
         internal virtual void Update(ItemView v)
         {
             v.Outer.Enabled = enabled;
-            bool hideText = RibbonStyle == RibbonItemStyles.SmallWithoutText;
+            // Image-only items show their caption while their image is a blank placeholder (1x1).
+            bool hideText = RibbonStyle == RibbonItemStyles.SmallWithoutText && SmallImage != null && SmallImage.Width > 1;
             Skin.Tips.SetToolTip(v.Outer, hint ?? (hideText ? caption : ""));
             if (v.Outer is ItemButton b) b.Show(caption + Arrow, b.Large ? LargeImage : SmallImage, hideText);
         }
