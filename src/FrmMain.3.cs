@@ -1,6 +1,7 @@
 using com.softwarekey.Client.WebService.XmlLicenseService.UpdateCheck;
 using System;
 using System.Diagnostics;
+using System.Globalization;
 using System.Linq;
 using System.Text;
 using System.Windows.Forms;
@@ -403,6 +404,9 @@ namespace DRALAVIA
                 cmsiGraphForceReCalcEntry.Text = string.Format(Properties.Resources.frmmainCmsiTVForceReCalcEntry, strIndex);
                 cmsiGraphForceReCalcEntry.Visible = true;
                 cmsiGraphChangeStatus.Text = string.Format(Properties.Resources.frmmainCmsiTVChangeStatus, strIndex);
+                cmsiGraphChangeStatus.Visible = true;
+                cmsiGraphRemoveEntry.Text = string.Format(Properties.Resources.frmmainCmsiTVRemoveEntry, strIndex);
+                cmsiGraphRemoveEntry.Visible = true;
                 ConfigChangeStatusSubMenu(TreeView.SelectedNode);
                 cmsiGraphRangeSearch.Text = string.Format(Properties.Resources.frmmainCmsiTVRangeSearch, System.Model, System.Range);
                 cmsiGraphRangeSearch.Visible = true;
@@ -565,6 +569,10 @@ namespace DRALAVIA
                     cmsiToggleCellularBlock.CheckState = CheckState.Unchecked;
                     cmsiToggleCellularBlock.Tag = null;
                 }
+            }
+            else
+            {
+                cmsiToggleCellularBlock.Visible = false;
             }
 
             // Symbiosis with SweepSignals
@@ -744,6 +752,36 @@ namespace DRALAVIA
                     var node = SearchTreeview(TreeView.Nodes[0], System);
                     ApplyNodeFormatting(node);
                 }
+            }
+        }
+
+        /// <summary>
+        /// The graph's status items do for the system under the cursor what the tree's items do
+        /// for a selected system.
+        /// </summary>
+        private void cMnuGraphSetStatus(object sender, EventArgs e)
+        {
+            if (cmsiGraphRangeSearch.Tag is clsSystem)
+            {
+                var System = (clsSystem)cmsiGraphRangeSearch.Tag;
+                clsSystem.CoordStatus NewStatus = sender == cMnuGraphSetStatusFreqChanged ? clsSystem.CoordStatus.CHANGED
+                    : sender == cMnuGraphSetStatusNotCoord ? clsSystem.CoordStatus.NOT_COORDINATED
+                    : sender == cMnuGraphSetStatusManuallyAccepted ? clsSystem.CoordStatus.MANUALLY_ACCEPTED
+                    : clsSystem.CoordStatus.NORMAL;
+                UpdateStatus(NewStatus, clsCalculations.System_Level.System, Convert.ToString(System.Freq, CultureInfo.InvariantCulture));
+            }
+        }
+
+        private void cmsiGraphRemoveEntry_Click(object sender, EventArgs e)
+        {
+            if (cmsiGraphRangeSearch.Tag is clsSystem)
+            {
+                // SearchTreeview finds the assignment node; the system's node under it is tagged
+                // with its key.
+                var System = (clsSystem)cmsiGraphRangeSearch.Tag;
+                string Key = Convert.ToString(System.Freq, CultureInfo.InvariantCulture);
+                TreeView.SelectedNode = SearchTreeview(TreeView.Nodes[0], System)?.Nodes.Cast<TreeNode>().FirstOrDefault(Node => Convert.ToString(Node.Tag) == Key);
+                cmsiTVRemoveEntry_Click(sender, e);
             }
         }
 

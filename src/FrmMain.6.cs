@@ -35,7 +35,7 @@ namespace DRALAVIA
 					return false;
 				case DialogResult.Yes:
 					Coord.Write_Data(Coord.DataFileName);
-					return true;
+					return !Coord.IsDirty;
 				default:
 					return true;
 			}
@@ -427,6 +427,7 @@ namespace DRALAVIA
 		private void rbtnImportZone_ItemClick(object sender, ItemClickEventArgs e)
 		{
 			Coord.Import_Zone();
+			Graph_Display();
 		}
 
 		private void rbtnImportCSV_ItemClick(object sender, ItemClickEventArgs e)

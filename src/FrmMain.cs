@@ -1546,21 +1546,25 @@ namespace DRALAVIA
             // 
             this.cMnuGraphSetStatusNormal.Name = "cMnuGraphSetStatusNormal";
             resources.ApplyResources(this.cMnuGraphSetStatusNormal, "cMnuGraphSetStatusNormal");
+            this.cMnuGraphSetStatusNormal.Click += new System.EventHandler(this.cMnuGraphSetStatus);
             // 
             // cMnuGraphSetStatusFreqChanged
             // 
             this.cMnuGraphSetStatusFreqChanged.Name = "cMnuGraphSetStatusFreqChanged";
             resources.ApplyResources(this.cMnuGraphSetStatusFreqChanged, "cMnuGraphSetStatusFreqChanged");
+            this.cMnuGraphSetStatusFreqChanged.Click += new System.EventHandler(this.cMnuGraphSetStatus);
             // 
             // cMnuGraphSetStatusManuallyAccepted
             // 
             this.cMnuGraphSetStatusManuallyAccepted.Name = "cMnuGraphSetStatusManuallyAccepted";
             resources.ApplyResources(this.cMnuGraphSetStatusManuallyAccepted, "cMnuGraphSetStatusManuallyAccepted");
+            this.cMnuGraphSetStatusManuallyAccepted.Click += new System.EventHandler(this.cMnuGraphSetStatus);
             // 
             // cMnuGraphSetStatusNotCoord
             // 
             this.cMnuGraphSetStatusNotCoord.Name = "cMnuGraphSetStatusNotCoord";
             resources.ApplyResources(this.cMnuGraphSetStatusNotCoord, "cMnuGraphSetStatusNotCoord");
+            this.cMnuGraphSetStatusNotCoord.Click += new System.EventHandler(this.cMnuGraphSetStatus);
             // 
             // cmsiGraphLockEntry
             // 
@@ -1593,6 +1597,7 @@ namespace DRALAVIA
             // 
             resources.ApplyResources(this.cmsiGraphRemoveEntry, "cmsiGraphRemoveEntry");
             this.cmsiGraphRemoveEntry.Name = "cmsiGraphRemoveEntry";
+            this.cmsiGraphRemoveEntry.Click += new System.EventHandler(this.cmsiGraphRemoveEntry_Click);
             // 
             // cmsiSeparator1
             // 

@@ -1211,10 +1211,12 @@ namespace DRALAVIA
             catch (SerializationException Exception)
             {
                 MessageBox.Show(string.Format(Properties.Resources.baspersistanceReadDataMsgboxValue01, Environment.NewLine, Exception.Message), string.Empty, MessageBoxButtons.OK, MessageBoxIcon.Error);
+                return false;
             }
             catch (XmlException xe)
             {
                 MessageBox.Show(string.Format(Properties.Resources.baspersistanceReadDataMsgboxValue02, Environment.NewLine, xe.Message), string.Empty, MessageBoxButtons.OK, MessageBoxIcon.Error);
+                return false;
             }
             finally
             {
@@ -1894,7 +1896,7 @@ namespace DRALAVIA
                 }
             }
 
-            if (RFSystemCollection.Count > 1)
+            if (RFSystemCollection.Count > 0)
             {
                 //Ported VBA Macro: File--> Append Zones to...
                 //Copies the imported system into a Temporary space with a

@@ -24,6 +24,11 @@ Public Class clsUpdateCheckOutput
             Convert.ToInt32(pReturnObject, CultureInfo.InvariantCulture)
         pReturnObject = Nothing
 
+        pReturnObject = m_pXML.SelectSingleNode("ProductID").InnerText
+        If pReturnObject IsNot Nothing Then m_iProductID =
+            Convert.ToInt32(pReturnObject, CultureInfo.InvariantCulture)
+        pReturnObject = Nothing
+
         pReturnObject = m_pXML.SelectSingleNode("Status").InnerText
         If pReturnObject IsNot Nothing Then m_strStatus = Convert.ToString(pReturnObject, CultureInfo.InvariantCulture)
         pReturnObject = Nothing
@@ -43,6 +48,9 @@ Public Class clsUpdateCheckOutput
             Convert.ToString(pReturnObject, CultureInfo.InvariantCulture)
         pReturnObject = Nothing
 
+        pReturnObject = m_pXML.SelectSingleNode("VersionLong").InnerText
+        If pReturnObject IsNot Nothing Then m_iVersionLong =
+            Convert.ToInt32(pReturnObject, CultureInfo.InvariantCulture)
         pReturnObject = Nothing
 
         pReturnObject = m_pXML.SelectSingleNode("ActionToTake").InnerText

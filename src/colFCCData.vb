@@ -58,7 +58,7 @@ Public Class colFCCData
         TheEntry.Latitude = Base_Lat
         TheEntry.Longitude = Base_Long
         TheEntry.FAC_Status_Date = Data_Date
-        TheEntry.VSD_Service = "Base"
+        TheEntry.ServiceType = "Base"
 
         If blnNewEntry Then mcol.Add("Base", TheEntry)
         mvarDirty = True
@@ -71,7 +71,7 @@ Public Class colFCCData
 
             Try
                 Item = mcol(Key)
-            Catch ex As ArgumentException
+            Catch ex As KeyNotFoundException
                 Item = Nothing
                 Exit Property
             End Try

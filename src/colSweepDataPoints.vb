@@ -46,12 +46,14 @@ Public Class colSweepDataPoints
 
     Public Sub Clear()
         mcol.Clear()
+        _MaxAmp = -1000.0F
+        _MinAmp = 1000
     End Sub
 
     Public Sub Add(Freq As Single, Amplitude As Single)
 
         If mcol.ContainsKey(Freq) Then
-            If Amplitude > _MaxAmp Then
+            If Amplitude > mcol(Freq).Amplitude Then
                 mcol(Freq).Amplitude = Amplitude
             End If
         Else
@@ -68,7 +70,7 @@ Public Class colSweepDataPoints
             Return
         End If
         If mcol.ContainsKey(DataPoint.Frequency) Then
-            If DataPoint.Amplitude > _MaxAmp Then
+            If DataPoint.Amplitude > mcol(DataPoint.Frequency).Amplitude Then
                 mcol(DataPoint.Frequency).Amplitude = DataPoint.Amplitude
             End If
         Else

@@ -8,7 +8,8 @@ namespace DRALAVIA
     /// <summary>
     /// Activates this installation from a licence file obtained by manual activation on another
     /// computer: the text is pasted or loaded, written as the licence file and the licence is
-    /// reloaded. A file the licence library does not accept leaves the program in its trial.
+    /// reloaded. A file the licence library does not accept leaves the program in its trial and
+    /// the licence file as it was.
     /// </summary>
     public partial class frmActivateManually : Form
     {
@@ -40,6 +41,7 @@ namespace DRALAVIA
         private void cmdActivate_Click(object sender, EventArgs e)
         {
             string Title = Resources.frmActivateManuallyManualActivationDialogTitle;
+            string Previous = File.Exists(clsPlusManaged.LicenseFilePath) ? File.ReadAllText(clsPlusManaged.LicenseFilePath) : null;
             bool Activated = ppManaged.License.SaveLicenseFile(txtLicenseFile.Text.Trim());
             if (Activated)
             {
@@ -54,6 +56,11 @@ namespace DRALAVIA
             }
             if (!Activated)
             {
+                // A refused text leaves the licence file as it was.
+                if (Previous == null)
+                    File.Delete(clsPlusManaged.LicenseFilePath);
+                else
+                    File.WriteAllText(clsPlusManaged.LicenseFilePath, Previous);
                 MessageBox.Show(string.Format(Resources.frmActivateOnlineActivationFailedWithError, Environment.NewLine, ppManaged.ErrorMsgString(ppManaged.License.LastError)), Title, MessageBoxButtons.OK, MessageBoxIcon.Warning);
                 return;
             }

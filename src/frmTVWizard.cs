@@ -840,14 +840,13 @@ namespace DRALAVIA
 
         private void lvResults_ItemCheck(object sender, ItemCheckEventArgs e)
         {
-            // ItemCheck fires before the change is committed, so Checked still holds the old state
-            // here; the stored Selected value is written from that old state.
+            // ItemCheck fires before the change is committed, so the new state is read from NewValue.
             if (!blnLVLoad)
             {
                 ListViewItem lvFCCItem = lvResults.Items[e.Index];
                 // Writes to BroadcastFacilities while Import_Data reads FCC_Data_Results; both are
                 // looked up by the same Tag key.
-                Coord.BroadcastContainer.BroadcastFacilities[lvFCCItem.Tag.ToString()].Selected = lvFCCItem.Checked;
+                Coord.BroadcastContainer.BroadcastFacilities[lvFCCItem.Tag.ToString()].Selected = e.NewValue == CheckState.Checked;
             }
         }
 

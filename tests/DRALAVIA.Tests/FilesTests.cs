@@ -256,6 +256,7 @@ namespace DRALAVIA.Tests
 
             Assert.Single(Answering(() => Assert.False(Main.OfferSaveData()), Answer: DialogResult.Cancel));
             Assert.False(System.IO.File.Exists(File));
+            Assert.Equal(2, Answering(() => Assert.False(Main.OfferSaveData()), Answer: DialogResult.Yes).Count);
             Answering(() => Assert.True(Main.OfferSaveData()), File, Answer: DialogResult.Yes);
 
             Assert.True(System.IO.File.Exists(File));
@@ -278,14 +279,16 @@ namespace DRALAVIA.Tests
         }
 
         [Fact]
-        public void Open_ADamagedFileIsReported()
+        public void Open_ADamagedFileIsReportedAndTheCoordinationKept()
         {
+            Coord.RFSystemCollection.Add(542.5m, "Lead vocal", "Generic", "Band", "Zone 1", false);
             string File = Write("damaged.dralavia", "<SOAP-ENV:Envelope><SOAP-ENV:Body>");
 
-            List<string> Dialogs = Answering(() => Coord.Read_Data(File, true));
+            List<string> Dialogs = Answering(() => Assert.False(Coord.Read_Data(File, true)));
 
             Assert.Single(Dialogs);
-            Assert.Empty(Coord.RFSystemCollection);
+            Assert.Equal(542.5m, Coord.RFSystemCollection.Single().Freq);
+            Assert.Equal(string.Empty, Coord.DataFileName);
         }
 
         [Fact]
@@ -302,7 +305,7 @@ namespace DRALAVIA.Tests
         }
 
         [Fact]
-        public void ImportZone_CancellingTheNewNameImportsNothing_AnEmptyCoordinationTakesTheZoneAsItIs()
+        public void ImportZone_CancellingTheNewNameImportsNothing_AnEmptyCoordinationTakesTheZoneAsItIs_ASingleSystemStays()
         {
             Coord.RFSystemCollection.Add(542.5m, "Lead vocal", "Generic", "Band", "Zone 1", false);
             Coord.RFSystemCollection.Add(560m, "Guitar", "Generic", "Band", "Zone 1", false);
@@ -315,6 +318,26 @@ namespace DRALAVIA.Tests
             Coord.NewCoordination();
             Answering(() => Coord.Import_Zone(), File);
             Assert.Equal(new[] { "Zone 1 542.5 NORMAL", "Zone 1 560 NORMAL" }, Coord.RFSystemCollection.Select(s => s.Zone + " " + s.Freq.ToString(System.Globalization.CultureInfo.InvariantCulture) + " " + s.Status));
+
+            Coord.NewCoordination();
+            Coord.RFSystemCollection.Add(600m, "Keys", "Generic", "Band", "Stage", false);
+            Answering(() => Coord.Import_Zone(), File);
+            Assert.Equal(new[] { 542.5m, 560m, 600m }, Coord.RFSystemCollection.Select(s => s.Freq));
+        }
+
+        [Fact]
+        public void ImportZone_FromTheMainWindow_RedrawsTheGraph()
+        {
+            Coord.RFSystemCollection.Add(542.5m, "Lead vocal", "Generic", "Band", "Zone 1", false);
+            string File = Path.Combine(Folder, "zone.xml");
+            Answering(() => Coord.Export_Zone(Coord.RFSystemCollection), File);
+            Coord.NewCoordination();
+            var Main = new FrmMain();
+            Main.pbUHFGraph.Image = null;
+
+            Answering(() => typeof(FrmMain).GetMethod("rbtnImportZone_ItemClick", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance).Invoke(Main, new object[] { null, null }), File);
+
+            Assert.NotNull(Main.pbUHFGraph.Image);
         }
 
         [Fact]

@@ -170,6 +170,7 @@ namespace DRALAVIA.Tests
         [Fact]
         public void ManualActivationRefusesAFileTheServerDidNotIssue()
         {
+            File.WriteAllText(clsPlusManaged.LicenseFilePath, "kept");
             using (var f = new frmActivateManually(pp))
             {
                 f.Show();
@@ -178,6 +179,7 @@ namespace DRALAVIA.Tests
             }
             Assert.True(pp.IsDemo);
             Assert.False(pp.IsProfessional);
+            Assert.Equal("kept", File.ReadAllText(clsPlusManaged.LicenseFilePath));
         }
 
         [Fact]

@@ -127,6 +127,8 @@ namespace DRALAVIA.Tests
                 {
                     Item.Checked = new[] { "KDRA-DT", "KMIC-TV", "K31DR-D" }.Contains(Item.SubItems[5].Text);
                 }
+                // What the wizard remembers for a later search follows the checks.
+                Assert.All(Wizard.lvResults.Items.Cast<ListViewItem>(), Item => Assert.Equal(Item.Checked, Coord.BroadcastContainer.BroadcastFacilities[Item.Tag.ToString()].Selected));
                 Wizard.OK_Button.PerformClick();        // Import
             }
 

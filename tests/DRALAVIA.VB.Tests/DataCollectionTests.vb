@@ -12,12 +12,18 @@ Public Class DataCollectionTests
             stations.Write_Data(fileName)
             Dim read = colFCCData.Read_TV_Data(fileName)
             Assert.Equal(1, read.Count)
-            Assert.Equal("Denver", read(1).City)
-            Assert.Equal(-104.99, read(1).Longitude)
+            Assert.Equal("Denver", read("Base").City)
+            Assert.Equal(-104.99, read("Base").Longitude)
         Finally
             File.Delete(fileName)
         End Try
         Assert.Null(colFCCData.Read_TV_Data(fileName))
+    End Sub
+
+    <Fact>
+    Public Sub AMissingStationIsNothing()
+        Dim stations As New colFCCData
+        Assert.Null(stations("XYZ"))
     End Sub
 
     <Fact>
@@ -33,6 +39,27 @@ Public Class DataCollectionTests
         Assert.Equal(-60.0F, points.ToList(0).Amplitude)
         Assert.Equal(-60.0F, points.MaxValue)
         Assert.Equal(-90.0F, points.MinValue)
+    End Sub
+
+    <Fact>
+    Public Sub ASecondReadingIsComparedWithItsOwnPoint()
+        Dim points As New colSweepDataPoints
+        points.Add(600.0F, -30.0F)
+        points.Add(500.0F, -60.0F)
+        points.Add(500.0F, -50.0F)
+        Assert.Equal(-50.0F, points.ToList(0).Amplitude)
+        points.Add(New clsSweepDataPoint(500.0F, -40.0F))
+        Assert.Equal(-40.0F, points.ToList(0).Amplitude)
+    End Sub
+
+    <Fact>
+    Public Sub ClearForgetsTheRange()
+        Dim points As New colSweepDataPoints
+        points.Add(500.0F, -60.0F)
+        points.Add(600.0F, -30.0F)
+        points.Clear()
+        Assert.Equal(0, points.MaxValue)
+        Assert.Equal(-100, points.MinValue)
     End Sub
 
 End Class
