@@ -1211,12 +1211,12 @@ namespace DRALAVIA
             catch (SerializationException Exception)
             {
                 MessageBox.Show(string.Format(Properties.Resources.baspersistanceReadDataMsgboxValue01, Environment.NewLine, Exception.Message), string.Empty, MessageBoxButtons.OK, MessageBoxIcon.Error);
-                return false;
+                appSettings = null;
             }
             catch (XmlException xe)
             {
                 MessageBox.Show(string.Format(Properties.Resources.baspersistanceReadDataMsgboxValue02, Environment.NewLine, xe.Message), string.Empty, MessageBoxButtons.OK, MessageBoxIcon.Error);
-                return false;
+                appSettings = null;
             }
             finally
             {
@@ -1232,6 +1232,12 @@ namespace DRALAVIA
             { if (IsZipped) { Directory.Delete(tempDirPath, true); } }
             catch (Exception)
             { }
+
+            // A file that could not be read has been reported; the open coordination stays.
+            if (appSettings == null)
+            {
+                return false;
+            }
 
             Store_Deserialized_Data_in_Collections(appSettings);
             DataFileName = Filename;
