@@ -222,7 +222,13 @@ namespace DRALAVIA
 			}
 			else if (cmdLn == 'O')
 			{
-				Coord.Read_Data(Coord.DataFileName, true);
+				// A file that could not be read leaves the coordination untitled, so Save asks for a name,
+				// and takes it off the recent files.
+				if (!Coord.Read_Data(Coord.DataFileName, true))
+				{
+					MRU.Remove(Coord.DataFileName);
+					Coord.DataFileName = string.Empty;
+				}
 				System.Windows.Forms.Application.DoEvents();
 				Treeview_Init();
 				System.Windows.Forms.Application.DoEvents();

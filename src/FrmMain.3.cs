@@ -250,6 +250,8 @@ namespace DRALAVIA
             }
             // The channel string kept here is what the NTSC and DTV click handlers act on.
             GraphContextMenuStrip.Tag = strChannel;
+            // Cellular blocks are offered on the UHF graph only; both graphs share this menu.
+            cmsiToggleCellularBlock.Visible = false;
 
             // Symbiosis with SweepSignals
             if (Coord.SweepDataCollection.Count > 0)

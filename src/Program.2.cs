@@ -94,6 +94,14 @@ namespace DRALAVIA
                 if (MRUUpdated != null) { MRUUpdated(); }
             }
         }
+        public void Remove(string FilePath)
+        {
+            // The stack is rebuilt oldest first, so the remaining paths keep their order.
+            List<string> Kept = colMRU.Where(xStr => xStr != FilePath).Reverse().ToList();
+            colMRU.Clear();
+            foreach (string xStr in Kept) { colMRU.Push(xStr); }
+            if (MRUUpdated != null) { MRUUpdated(); }
+        }
         /// <summary>
         /// Custom string for MRU list
         /// Display MRU file name as string list with file paths removed.
