@@ -449,8 +449,8 @@ namespace DRALAVIA
 				}
 				if (!string.IsNullOrWhiteSpace(Coord.DataFileName))
 				{
-					// Only a trailing quote is removed here.
-					Coord.DataFileName = Coord.DataFileName.TrimEnd('"');
+					// Leading and trailing quotes are removed here.
+					Coord.DataFileName = Coord.DataFileName.Trim('"');
 				}
 			}
 			return Result;
@@ -612,7 +612,7 @@ namespace DRALAVIA
 					}
 					// Start and stop may be entered in either order; the smaller becomes the lower
 					// limit.
-					if (System.Convert.ToDouble(rtbStart.EditValue, CultureInfo.InvariantCulture) < System.Convert.ToDouble(rtbStop.EditValue, CultureInfo.InvariantCulture))
+					if (System.Convert.ToDouble(rtbStart.EditValue, CultureInfo.CurrentCulture) < System.Convert.ToDouble(rtbStop.EditValue, CultureInfo.CurrentCulture))
 					{
 						TestSystem.LowerRangeLimit = System.Convert.ToDecimal(rtbStart.EditValue, CultureInfo.CurrentCulture);
 						TestSystem.UpperRangeLimit = System.Convert.ToDecimal(rtbStop.EditValue, CultureInfo.CurrentCulture);

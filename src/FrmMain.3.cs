@@ -280,7 +280,7 @@ namespace DRALAVIA
                     }
 
                     rchkSingle_ItemClick(null, null);
-                    sbPanel1.Caption = string.Format(Properties.Resources.frmmainSbPanel101, Convert.ToDouble(rtbStart.EditValue, System.Globalization.CultureInfo.InvariantCulture).ToString("###.000"), decNewFrequency.ToString("###.000"),
+                    sbPanel1.Caption = string.Format(Properties.Resources.frmmainSbPanel101, Convert.ToDouble(rtbStart.EditValue, System.Globalization.CultureInfo.CurrentCulture).ToString("###.000"), decNewFrequency.ToString("###.000"),
                                                                                               (-((Convert.ToDouble(rtbStart.EditValue) - (double)decNewFrequency))).ToString("###.000"));
                     rtbStop.EditValue = decNewFrequency.ToString("0.000");
                 }
@@ -601,7 +601,7 @@ namespace DRALAVIA
                     }
 
                     rchkSingle_ItemClick(null, null);
-                    sbPanel1.Caption = string.Format(Properties.Resources.frmmainSbPanel101, Convert.ToDouble(rtbStart.EditValue, System.Globalization.CultureInfo.InvariantCulture).ToString("###.000"), decNewFrequency.ToString("###.000"),
+                    sbPanel1.Caption = string.Format(Properties.Resources.frmmainSbPanel101, Convert.ToDouble(rtbStart.EditValue, System.Globalization.CultureInfo.CurrentCulture).ToString("###.000"), decNewFrequency.ToString("###.000"),
                                                                                             (-(Convert.ToDecimal(rtbStart.EditValue) - decNewFrequency)).ToString("###.000"));
                     rtbStop.EditValue = decNewFrequency.ToString("###.000");
                 }
