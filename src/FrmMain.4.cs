@@ -375,16 +375,16 @@ namespace DRALAVIA
           return;
         }
 
-        //If the user is renaming over the current zone, we'll need to delete the current zone and pre-exisitng renamed zone
+        //If the user is renaming over the current zone, we'll need to merge the renamed zone into the current zone
         if (e.Label == Coord.ActiveZoneName)
         {
           var blnDefaultAssignmentFound = false;
 
-          foreach (TreeNode zonenode in (TreeView.Nodes[0]).Nodes)          //Find the node that is being re-named to remove it from the treeview
+          foreach (TreeNode zonenode in (TreeView.Nodes[0]).Nodes)          //Find the current zone node that the renamed zone merges into
           {
             if (zonenode.Text == Coord.ActiveZoneName)
             {
-              zonenode.Remove();
+              tnNode = zonenode;
               break;
             }
           }
@@ -416,6 +416,18 @@ namespace DRALAVIA
               RFSystem.Zone = e.Label;
             }
           }
+        }
+
+        // Renaming onto the current zone moves this zone's systems under the existing current zone node.
+        if (tnNode != null)
+        {
+          foreach (clsSystem rfsys in Coord.RFSystemCollection.ToList().Where(system => !system.isCandidate && system.Zone == e.Label))
+          {
+            Treeview_Move_Node(Convert.ToString(rfsys.Freq, CultureInfo.InvariantCulture), e.Label, rfsys.Assignment);
+          }
+          e.CancelEdit = true;
+          e.Node.Remove();
+          return;
         }
 
         //If the user is renaming the first zone, only in this case will it be promoted as the current zone
@@ -452,14 +464,14 @@ namespace DRALAVIA
           return;
         }
 
-        //If the user is renaming over the default assignment, we'll need to delete the default assignment and recreated after done
+        //If the user is renaming over the default assignment, we'll need to merge this assignment into the existing default assignment
         if (e.Label == DEFAULTASSIGNMENT)
         {
-          foreach (TreeNode assignnode in TreeView.SelectedNode.Parent.Nodes)     //Find the node that is being re-named to remove it from the treeview
+          foreach (TreeNode assignnode in TreeView.SelectedNode.Parent.Nodes)     //Find the existing default assignment node to merge into
           {
             if (assignnode.Text == DEFAULTASSIGNMENT)
             {
-              assignnode.Remove();
+              tnNode = assignnode;
               break;
             }
           }
@@ -489,6 +501,17 @@ namespace DRALAVIA
               }
             }
           }
+        }
+
+        // Renaming onto the default assignment moves these systems under the existing default node.
+        if (e.Label == DEFAULTASSIGNMENT && tnNode != null)
+        {
+          foreach (clsSystem rfsys in Coord.RFSystemCollection.ToList().Where(system => !system.isCandidate && system.Zone == oldZone && system.Assignment == e.Label))
+          {
+            Treeview_Move_Node(Convert.ToString(rfsys.Freq, CultureInfo.InvariantCulture), oldZone, e.Label);
+          }
+          e.CancelEdit = true;
+          e.Node.Remove();
         }
       }
     }
@@ -591,7 +614,10 @@ namespace DRALAVIA
               {
                 Treeview_Move_Node(Convert.ToString(tmpRFEdit.Freq, CultureInfo.InvariantCulture), tmpRFEdit.Zone, tmpRFEdit.Assignment);
               }
-              FormatNode(TreeView.SelectedNode, frmEdit.UnitBeingEdited.Status);
+              else
+              {
+                FormatNode(TreeView.SelectedNode, frmEdit.UnitBeingEdited.Status);
+              }
             }
             frmEdit.Dispose();
           }
@@ -721,6 +747,11 @@ namespace DRALAVIA
 
     private void TreeView_DragOver(object sender, DragEventArgs e)
     {
+      if (!e.Data.GetDataPresent(DataFormats.StringFormat, true))
+      {
+        e.Effect = DragDropEffects.None;
+        return;
+      }
       var tmpLoc = TreeView.PointToClient(new Point(e.X, e.Y));
       var dNode = TreeView.GetNodeAt(tmpLoc);
       // Empty space, the root and TV station nodes refuse drops.
@@ -921,7 +952,7 @@ namespace DRALAVIA
       // Every system of the dragged zone is moved, whatever assignment it had.
       foreach (clsSystem rfsys in Coord.RFSystemCollection.ToList().Where(system => system.Zone == strZone))
       {
-        Treeview_Move_Node(Convert.ToString(rfsys.Freq, CultureInfo.InvariantCulture), tmpZone, tmpAssignment);
+        Treeview_Move_Node(Convert.ToString(rfsys.Freq, CultureInfo.InvariantCulture), tmpZone, string.IsNullOrEmpty(tmpAssignment) ? rfsys.Assignment : tmpAssignment);
       }
     }
 

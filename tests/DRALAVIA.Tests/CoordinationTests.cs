@@ -448,5 +448,45 @@ namespace DRALAVIA.Tests
             Assert.Equal((short)28, Coord.DTVCollection.ToList.Single().Channel);
             Assert.Equal((526.3571m, 532.9286m), (Math.Round(Coord.DTVCollection.ToList[0].Lowbound, 4), Math.Round(Coord.DTVCollection.ToList[0].Highbound, 4)));
         }
+
+        /// <summary>Renames the tree node at Path, zone then assignment, by an inline edit.</summary>
+        private static void Rename(FrmMain Main, string Label, params string[] Path)
+        {
+            TreeNode Node = Main.TreeView.Nodes[0];
+            foreach (string Text in Path) { Node = Node.Nodes.Cast<TreeNode>().First(Child => Child.Text == Text); }
+            Main.TreeView.SelectedNode = Node;
+            Main.TreeView.LabelEdit = true;
+            Node.BeginEdit();
+            Main.TreeView.Controls.OfType<TextBox>().Single().Text = Label;
+            Node.EndEdit(false);
+        }
+
+        /// <summary>Each assignment node with a system as "Zone/Assignment: frequencies".</summary>
+        private static List<string> Assignments(FrmMain Main)
+        {
+            return Main.TreeView.Nodes[0].Nodes.Cast<TreeNode>().Where(Zone => Zone.Tag == null).SelectMany(Zone => Zone.Nodes.Cast<TreeNode>())
+                .Where(Assignment => Assignment.Nodes.Count > 0)
+                .Select(Assignment => Assignment.Parent.Text + "/" + Assignment.Text + ": " + string.Join(" ", Assignment.Nodes.Cast<TreeNode>().Select(System => System.Tag))).ToList();
+        }
+
+        [Fact]
+        public void Tree_RenamingOntoTheActiveZoneOrTheDefaultAssignmentMerges_RenamingTheActiveZoneLeavesOneNode()
+        {
+            Place(542.5m);
+            Coord.RFSystemCollection.Add(560.125m, "Guitar", "Generic", "Band", "Stage Left", false);
+            var Main = new FrmMain();
+            Main.Treeview_Init();
+
+            Rename(Main, "Zone 1", "Stage Left");
+            Assert.Equal(new[] { "Zone 1/Unassigned: 542.5", "Zone 1/Band: 560.125" }, Assignments(Main));
+
+            Rename(Main, "Unassigned", "Zone 1", "Band");
+            Assert.Equal(new[] { "Zone 1/Unassigned: 542.5 560.125" }, Assignments(Main));
+
+            Rename(Main, "Main Stage", "Zone 1");
+            Assert.Equal(new[] { "Main Stage/Unassigned: 542.5 560.125" }, Assignments(Main));
+            Assert.Equal(1, Main.TreeView.Nodes[0].Nodes.Cast<TreeNode>().Count(Zone => Zone.Text == "Main Stage"));
+            Assert.Equal("Main Stage", Coord.ActiveZoneName);
+        }
     }
 }
