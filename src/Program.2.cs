@@ -28,6 +28,7 @@ namespace DRALAVIA
             // and "300 Kw" parse as 12.5 and 300.
             const string constTRIM = "Kw Miles miles km Km";
             char[] charArray = constTRIM.ToCharArray();
+            if (listviewX.SubItems.Count <= Column || listviewY.SubItems.Count <= Column) { return 1; }
             // Numeric comparison is used only when both cells parse; otherwise dates are tried,
             // then ordinal text.
             if (decimal.TryParse(listviewX.SubItems[Column].Text.Trim(charArray), System.Globalization.NumberStyles.Number, CultureInfo.InvariantCulture, out decimal decX) &&
