@@ -196,7 +196,7 @@ namespace DRALAVIA
 			clsPlusManaged PlusManaged = clsPlusManaged.GetSingleton();
 
 			XElement documentBody = XElement.Parse(string.Format("<table class=\"MainTable\"><tr><!--Main Body Area--><td><!--Title Block--><p style=\"text-align: center; font-size: larger;\">{0}<br/><strong>{1}</strong><br/><br/><font size=\"2\">{2}</font><br/><font style=\"font-size: large; text-decoration: underline\">{3}</font><br/>{4}</p><!--Contact Info Block--><table class=\"ContactTable\" width=\"100%\" border=\"0\" cellpadding=\"0\" cellspacing=\"0\"><tr><td width=\"110\">{5}:</td><td>{6}</td><td align=\"right\">{7} {8}</td></tr><tr><td width=\"110\">{9}</td><td>{10}</td><td align=\"right\">{11}</td></tr><tr><td width=\"110\" valign=\"top\">{12}: </td><td colspan=\"2\">{13}</td></tr></table><!--TV Channels Block--><p>{14}:({15}) <br/>{16}<br/>{17}</p></td></tr><tr><td><!--Report Body Elements-->{18}</td></tr><tr><td><!--Print Footer and close the file--><hr/><p style=\"text-align: center;\"><em>{19}:</em></p><p style=\"text-align: center; font-size=medium;\"><strong>{0}<br/>{20}<br/>{21}<br/>{22}</strong></p>{23}</td></tr></table>",
-				Coord.ppManaged.Reg_Name != null ? Coord.ppManaged.Reg_Name : string.Empty,
+				Coord.ppManaged.Reg_Name != null ? Coord.ppManaged.Reg_Name.HtmlEncode() : string.Empty,
 				Properties.Resources.basreportCreateReport01,
 				Properties.Resources.basreportPrintLineShowName,
 				Coord.Customer.ShowName != null ? Coord.Customer.ShowName.HtmlEncode() : string.Empty,
@@ -309,7 +309,7 @@ namespace DRALAVIA
 					System.Freq.ToString("##0.000##"),
 					System.Channel != null ? " <span style=\"color: white; font-size: 0pt;\">'</span>" : null,
 					System.Channel.HtmlEncode(),
-					System.Model_and_Range_Text,
+					System.Model_and_Range_Text.HtmlEncode(),
 					System.Zone.HtmlEncode(),
 					System.Assignment.HtmlEncode(),
 					System.Name.HtmlEncode(),
@@ -488,7 +488,7 @@ namespace DRALAVIA
 						oFCCData.FAC_Status,
 						oFCCData.State.HtmlEncode(),
 						oFCCData.City.HtmlEncode(),
-						oFCCData.HasFacilityURL ? XElement.Parse(string.Format("<td style=\"font - size: 10pt;\" align=\"left\"><a href=\"{0}\" target=\"_Blank\">{1}</a></td>", oFCCData.FacilityURL.OriginalString, oFCCData.Call_Sign)) : XElement.Parse(string.Format("<td style=\"font - size: 10pt;\" align=\"left\">{0}</td>", oFCCData.Call_Sign)),
+						oFCCData.HasFacilityURL ? XElement.Parse(string.Format("<td style=\"font - size: 10pt;\" align=\"left\"><a href=\"{0}\" target=\"_Blank\">{1}</a></td>", oFCCData.FacilityURL.OriginalString.HtmlEncode(), oFCCData.Call_Sign)) : XElement.Parse(string.Format("<td style=\"font - size: 10pt;\" align=\"left\">{0}</td>", oFCCData.Call_Sign)),
 						oFCCData.ERP,
 						oFCCData.FAC_Status_Date
 				));
@@ -536,7 +536,7 @@ namespace DRALAVIA
 						assignmentCount++;
 						XElement systemRowItem = XElement.Parse(string.Format("<span><td class=\"{0}\" style=\"border-left: 1 solid black;\">{1}</td><td class=\"{0}\">{2}</td><td class=\"{0}\">{3}{4}</td><td class=\"{0}\"><b>{5}</b></td></span>",
 											ItemStatusXML(currentSystem),
-											currentSystem.Model_and_Range_Text,
+											currentSystem.Model_and_Range_Text.HtmlEncode(),
 											currentSystem.Name.HtmlEncode(),
 											currentSystem.Channel != null ? "<span style=\"color: white; font-size: 0pt;\">'</span>" : null,
 											currentSystem.Channel != null ? currentSystem.Channel.HtmlEncode() : string.Empty,
@@ -645,15 +645,15 @@ namespace DRALAVIA
 					}
 
 					// What if there was an odd number, the last row won't have been added, so add it here if needed
-					if (systemRow.Elements().Count() > 0)
+					if (systemRow.Elements().Count() > 0 || assignmentCount % 2 == 1)
 					{
+						systemRow.Add(tCell1);
 						systemRow.Add(XElement.Parse("<td/>"));
-						systemRow.Add(XElement.Parse(string.Format("<td width=\"30\">{0}{1}</td>",
-									strRangeHolder,
-									strRange)));
+						systemRow.Add(XElement.Parse(string.Format("<td width=\"30\">{0}</td>",
+									strRangeHolder)));
 
 						assignmentTable.Add(systemRow);
-						PresetTable.Add(XElement.Parse(string.Format("<tr>{0}{1}</tr>", tCell1, tCell2)));
+						PresetTable.Add(XElement.Parse(string.Format("<tr>{0}<td/></tr>", tCell1)));
 					}
 				}
 				documentBody.Add(XElement.Parse(string.Format("<table><tr><td>{0}</td><td width=\"50\"/><td>{1}</td></tr></table>", assignmentTable, PresetTable)));
@@ -713,7 +713,7 @@ namespace DRALAVIA
 				"{32}<br/>" +
 				"{33}</span>",
 				Properties.Resources.basreportPrintLineModelParameters,
-				Model.Model_and_Range_Text,
+				Model.Model_and_Range_Text.HtmlEncode(),
 				Properties.Resources.basreportPrintLineManufacturerColon,
 				Model.Make.HtmlEncode(),
 				Properties.Resources.basreportPrintLineModel,

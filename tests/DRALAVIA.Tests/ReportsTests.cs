@@ -93,9 +93,12 @@ namespace DRALAVIA.Tests
         [InlineData(3)]
         [InlineData(4)]
         [InlineData(5)]
+        [InlineData(10)]
         public void SavedReport_HoldsTheSystemsAndTheirStatus(int Format)
         {
             string File = TempFile(".html");
+            // A third system in its assignment, with an ampersand in its make.
+            Coord.RFSystemCollection.Add(600.5m, "Solo", "Sound & Light", "Band", "Zone 1", false);
 
             Answering(() => Reports.PreviewReport(Coord, Format, false, File));
 
@@ -103,8 +106,9 @@ namespace DRALAVIA.Tests
             Assert.Contains("Spring Gala", Report.Root.Value);
             Assert.Contains("NTSC: 20", Report.Root.Value);
             Assert.NotEmpty(Cells(Report, "482.125"));
-            Assert.All(Cells(Report, "509.5"), Cell => Assert.Equal("No-Coord", (string)Cell.Ancestors().Select(a => a.Attribute("class")).First(a => a != null)));
+            Assert.All(Cells(Report, "509.5"), Cell => Assert.Equal("No-Coord", (string)Cell.AncestorsAndSelf().Select(a => a.Attribute("class")).First(a => a != null)));
             Assert.NotEmpty(Cells(Report, "509.5"));
+            Assert.NotEmpty(Cells(Report, "600.5"));
             Assert.Empty(Cells(Report, "533.375"));
         }
     
