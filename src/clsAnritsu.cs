@@ -309,14 +309,19 @@ namespace DRALAVIA
             if (!EnterRemoteMode())
                 return;
 
-            InitializeSweep(ToDo);
+            if (!InitializeSweep(ToDo))
+            {
+                ExitRemoteMode();
+                return;
+            }
             // Should force a delay for the switch and sweep to complete
             System.Threading.Thread.Sleep(ToDo.SweepDuration * 1000);
 
             // The wait above is SweepDuration seconds; for example 5 gives 5000 ms.
             Application.DoEvents();
 
-            EnterRemoteMode();
+            if (!EnterRemoteMode())
+                return;
 
             var Data = GetTrace(0);
 
@@ -391,6 +396,7 @@ namespace DRALAVIA
             var Port = new System.IO.Ports.SerialPort
             {
           
+                BaudRate = _BaudRate,
                 PortName = ComPort,
                 Parity = System.IO.Ports.Parity.None,
                 DataBits = 8,
@@ -542,7 +548,7 @@ namespace DRALAVIA
             }
             else
                 return response[response.Count - 1] == 0xFF;
-            return false;
+            return response[response.Count - 1] == 0xFF;
         }
 
         /// <summary>
@@ -631,7 +637,7 @@ namespace DRALAVIA
                     var dummy = Convert.ToByte(0);
                     // Inserts into the list it was given, so the caller's list also gains the
                     // leading byte.
-                    _RawData.Insert(0, dummy);  // Add a byte to get a 1 offset to match the Anritsu
+                    _RawData?.Insert(0, dummy);  // Add a byte to get a 1 offset to match the Anritsu
                     //in the documentation.
                 }
             }
