@@ -31,7 +31,7 @@ namespace DRALAVIA
             };
 
             // Entries run in ascending frequency order, not by group or channel label. A label
-            // listing two pairs, such as "7/4, 11/1" at 806.15, marks one frequency shared by
+            // listing two pairs, such as "7/4, 14/1" at 806.15, marks one frequency shared by
             // several group/channel slots, so it appears once rather than as duplicate rows. The
             // first element is a default struct, so index 0 holds no label and a zero frequency
             // ahead of the real table.
@@ -68,7 +68,7 @@ namespace DRALAVIA
             new udtPresets { Ch = "12/3", Freq = 805.9m },
             new udtPresets { Ch = "8/1", Freq = 806m},
             new udtPresets { Ch = "9/1", Freq = 806.025m },
-            new udtPresets { Ch = "7/4, 11/1", Freq = 806.15m},
+            new udtPresets { Ch = "7/4, 14/1", Freq = 806.15m},
             new udtPresets { Ch = "11/3", Freq = 806.2m },
             new udtPresets { Ch = "3/4", Freq = 806.425m },
             new udtPresets { Ch = "6/5", Freq = 806.85m },
