@@ -392,7 +392,7 @@ namespace DRALAVIA
             clsSystem objSystem = new clsSystem();
             // The upper limit 951.875 is the frequency of preset "9". Because the presets are not
             // in frequency order, the highest frequency is not the last entry.
-            objSystem.LowerRangeLimit = 944.2M;
+            objSystem.LowerRangeLimit = 944.125M;
             objSystem.UpperRangeLimit = 951.875M;
             objSystem.Bandwidth = 0.399M;
             objSystem.Make = "Renvelia";
