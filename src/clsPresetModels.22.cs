@@ -59,7 +59,7 @@ namespace DRALAVIA {
             Create_Linear_Model(Make: "Lectrosonics", Model: "25 KHz", Range: "Block 29", LowerRangeLimit: 742.4M, UpperRangeLimit: 767.975M, FreqStep: new decimal(0.025), ModelID: "{017A1CDB-E21F-4db2-B947-B875299BD121}", Color: Color.White);
             Create_Linear_Model(Make: "Lectrosonics", Model: "25 KHz", Range: "Block 30", LowerRangeLimit: 768M, UpperRangeLimit: 793.575M, FreqStep: new decimal(0.025), ModelID: "{95070B56-608A-4c6f-833D-BC6408742433}");
             Create_Linear_Model(Make: "Lectrosonics", Model: "25 KHz", Range: "Block 32", LowerRangeLimit: 819.2M, UpperRangeLimit: 844.775M, FreqStep: new decimal(0.025), ModelID: "{323B315A-51C4-4a68-B261-1393A73F8EE4}");
-            Create_Linear_Model(Make: "Lectrosonics", Model: "25 KHz", Range: "Block 33", LowerRangeLimit: 844M, UpperRangeLimit: 862.075M, FreqStep: new decimal(0.025), ModelID: "{D16F41A7-4A79-4396-97ED-E17F66FA5C11}");
+            Create_Linear_Model(Make: "Lectrosonics", Model: "25 KHz", Range: "Block 33", LowerRangeLimit: 844.8M, UpperRangeLimit: 862.075M, FreqStep: new decimal(0.025), ModelID: "{D16F41A7-4A79-4396-97ED-E17F66FA5C11}");
             Create_Linear_Model(Make: "Lectrosonics", Model: "25 KHz", Range: "Block 944", LowerRangeLimit: 944.1M, UpperRangeLimit: 951.975M, FreqStep: new decimal(0.025), ModelID: "{7FD9ADDB-F932-496e-B443-F71C2A1908FA}");
 
             // Each "3 Block" range covers three adjacent blocks on a 25 kHz raster. A1, for
