@@ -292,7 +292,7 @@ static void Lectrosonics_185()
     Presets[250].Freq = (decimal)196.3;
     Presets[251].Freq = (decimal)196.35;
     Presets[252].Freq = (decimal)196.4;
-    Presets[253].Freq = (decimal)198.45;
+    Presets[253].Freq = (decimal)196.45;
     Presets[254].Freq = (decimal)196.5;
     Presets[255].Freq = (decimal)196.525;
     Presets[256].Freq = (decimal)196.6;
