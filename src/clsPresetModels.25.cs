@@ -15,7 +15,7 @@ namespace DRALAVIA
             Quantum_QT256((decimal)665, (decimal)690, "Quantum", "Q5X", "Block #0", new Guid("{FCBEE26A-0B59-4ABD-B21F-F70174EB727F}"));
             Quantum_QT256((decimal)690, (decimal)715, "Quantum", "Q5X", "Block #1", new Guid("{A66E1BCB-8E7B-4C98-85DF-3ACEC33AE7FD}"));
             Quantum_QT256((decimal)715, (decimal)740, "Quantum", "Q5X", "Block #2", new Guid("{0887A772-5A61-47DD-9066-37FD2E4E9FC6}"));
-            Quantum_QT256((decimal)730, (decimal)765, "Quantum", "Q5X", "Block #3", new Guid("{82004395-B147-4418-B2C1-EF78D82EA2D1}"));
+            Quantum_QT256((decimal)740, (decimal)765, "Quantum", "Q5X", "Block #3", new Guid("{82004395-B147-4418-B2C1-EF78D82EA2D1}"));
 
             Quantum_QT256((decimal)650, (decimal)675, "Quantum", "Q5X", "Block 650", new Guid("{EAC9820C-8AEA-411B-B959-0BD8AE0230AC}"));
             Quantum_QT256((decimal)675, (decimal)700, "Quantum", "Q5X", "Block 675", new Guid("{3C62F82C-1CA8-4E90-84CF-628A077353EF}"));
