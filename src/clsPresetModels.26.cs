@@ -315,8 +315,8 @@ namespace DRALAVIA
 			clsSystem psyst = new clsSystem();
 			// 17 slots for 16 channels, with slot 0 unused.
 			udtPresets[] p = new udtPresets[17];
-			psyst.LowerRangeLimit = 606.125m;
-			psyst.UpperRangeLimit = 612.3m;
+			psyst.LowerRangeLimit = 606.05m;
+			psyst.UpperRangeLimit = 613.85m;
 			psyst.FreqStep = 25.0m / 1000.0m;
 			psyst.Make = "Micron";
 			psyst.Model = "Explorer 100 (16ch)";
