@@ -95,7 +95,7 @@ namespace DRALAVIA
             objPresets[17].Freq = new decimal(658125, 0, 0, false, 3);
 
             objPresets[18].Ch = "2/2";
-            objPresets[18].Freq = new decimal(6583, 0, 0, false, 1);
+            objPresets[18].Freq = new decimal(65825, 0, 0, false, 2);
 
             objPresets[19].Ch = "2/3";
             objPresets[19].Freq = new decimal(658375, 0, 0, false, 3);
@@ -314,7 +314,7 @@ namespace DRALAVIA
             objPresets[90].Freq = new decimal(66725, 0, 0, false, 2);
 
             objPresets[91].Ch = "6/11";
-            objPresets[91].Freq = new decimal(667325, 0, 0, false, 3);
+            objPresets[91].Freq = new decimal(667375, 0, 0, false, 3);
 
             objPresets[92].Ch = "6/12";
             objPresets[92].Freq = new decimal(6675, 0, 0, false, 1);
@@ -422,7 +422,7 @@ namespace DRALAVIA
             objPresets[126].Freq = new decimal(67175, 0, 0, false, 2);
 
             objPresets[127].Ch = "8/15";
-            objPresets[127].Freq = new decimal(67185, 0, 0, false, 2);
+            objPresets[127].Freq = new decimal(671875, 0, 0, false, 3);
 
             objPresets[128].Ch = "8/16";
             objPresets[128].Freq = new decimal(672);
@@ -440,7 +440,7 @@ namespace DRALAVIA
             objPresets[132].Freq = new decimal(6725, 0, 0, false, 1);
 
             objPresets[133].Ch = "9/5";
-            objPresets[133].Freq = new decimal(672675, 0, 0, false, 3);
+            objPresets[133].Freq = new decimal(672625, 0, 0, false, 3);
 
             objPresets[134].Ch = "9/6";
             objPresets[134].Freq = new decimal(67275, 0, 0, false, 2);
@@ -494,7 +494,7 @@ namespace DRALAVIA
             objPresets[150].Freq = new decimal(67475, 0, 0, false, 2);
 
             objPresets[151].Ch = "10/7";
-            objPresets[151].Freq = new decimal(6749, 0, 0, false, 1);
+            objPresets[151].Freq = new decimal(674875, 0, 0, false, 3);
 
             objPresets[152].Ch = "10/8";
             objPresets[152].Freq = new decimal(675);
@@ -809,7 +809,7 @@ namespace DRALAVIA
             objPresets[255].Freq = new decimal(687875, 0, 0, false, 3);
 
             objPresets[256].Ch = "16/16";
-            objPresets[256].Freq = new decimal(68825, 0, 0, false, 2);
+            objPresets[256].Freq = new decimal(688);
 
 
             // The table must be complete before LoadPresets, because the system is registered
