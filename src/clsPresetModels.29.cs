@@ -61,7 +61,7 @@ namespace DRALAVIA
             Presets[12].Ch = "G1/C12"; Presets[12].Freq = 615.4M;
             Presets[13].Ch = "G1/C13"; Presets[13].Freq = 618.025M;
             Presets[14].Ch = "G1/C14, G12/C43"; Presets[14].Freq = 622.225M;
-            Presets[15].Ch = "G1/C15, G4/C15"; Presets[15].Freq = 622.975M;
+            Presets[15].Ch = "G1/C15, G4/C14"; Presets[15].Freq = 622.975M;
             Presets[16].Ch = "G1/C16"; Presets[16].Freq = 624.175M;
             Presets[17].Ch = "G2/C1"; Presets[17].Freq = 554.525M;
             Presets[18].Ch = "G2/C2, G4/C1"; Presets[18].Freq = 555.025M;
