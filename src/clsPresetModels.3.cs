@@ -88,7 +88,7 @@ namespace DRALAVIA
 			var sysSony_UWP_42_44 = new clsSystem
 			{
 				LowerRangeLimit = 638.125m,
-				UpperRangeLimit = 654.875m,
+				UpperRangeLimit = 661.875m,
 				Make = "Sony",
 				Model = "UWP",
 				Range = "TV4245",
