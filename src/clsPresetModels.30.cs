@@ -24,7 +24,7 @@ namespace DRALAVIA
             // matches the highest entry in the table (G15/C48).
             l_Sys = new clsSystem()
             {
-                LowerRangeLimit = 626.275M,
+                LowerRangeLimit = 626.05M,
                 UpperRangeLimit = 697.95M,
                 FreqStep = 0.025M,
                 Make = "Mipro",
