@@ -308,10 +308,10 @@ namespace DRALAVIA
 					presets[81].Ch = "G5, C5";
 					presets[81].Freq = 497.75M;
 
-					presets[82].Ch = "G16, C8";
+					presets[82].Ch = "G16, C7";
 					presets[82].Freq = 498.025M;
 
-					presets[83].Ch = "G16, C7";
+					presets[83].Ch = "G16, C8";
 					presets[83].Freq = 499.05M;
 
 					presets[84].Ch = "G14, C8";
