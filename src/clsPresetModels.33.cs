@@ -452,7 +452,7 @@ namespace DRALAVIA
                 preArr[199].Freq = new decimal(601.525);
                 preArr[200].Ch = "G2, C12";
                 preArr[200].Freq = new decimal(601.55);
-                preArr[201].Ch = "G5, C12, G15/C16";
+                preArr[201].Ch = "G5, C12, G14/C16";
                 preArr[201].Freq = new decimal(601.7);
                 preArr[202].Ch = "G1, C12";
                 preArr[202].Freq = new decimal(601.8);
