@@ -217,7 +217,7 @@ namespace DRALAVIA
             clsSystem System = new clsSystem();
 
             System.LowerRangeLimit = 512.125M;
-            System.UpperRangeLimit = 528.875M;
+            System.UpperRangeLimit = 529.875M;
             System.Make = "Sennheiser";
             System.Model = " ";
             System.Range = "506-530 B";
