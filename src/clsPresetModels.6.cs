@@ -362,7 +362,7 @@ public partial class clsPresetModels
         presets[3].Ch = "(3)";
         presets[3].Freq = Convert.ToDecimal (639.375);
         presets[4].Ch = "(4)";
-        presets[4].Freq = Convert.ToDecimal (647.375);
+        presets[4].Freq = Convert.ToDecimal (640.375);
         presets[5].Ch = "(5)";
         presets[5].Freq = Convert.ToDecimal (641.875);
         presets[6].Ch = "(6)";
@@ -640,9 +640,9 @@ public partial class clsPresetModels
         {
             // This tests x from the previous pass before x is recomputed, so any move of firsFreq
             // affects only the current and later channels.
-            if (x == Convert.ToDecimal(607.995))
+            if (x == Convert.ToDecimal(607.975))
             {
-                firsFreq = firsFreq + Convert.ToDecimal(6.005);
+                firsFreq = firsFreq + Convert.ToDecimal(6.025);
             }
             // Each channel's frequency is computed from the base and the channel index, not
             // accumulated, so decimal rounding cannot build up across channels.
