@@ -17,7 +17,7 @@ namespace DRALAVIA
                 // The lower limit equals the lowest preset frequency in the table, 702.1 (entry
                 // 49). If a lower preset is added, this limit has to move with it.
                 withBlock.LowerRangeLimit = (decimal)702.1d;
-                withBlock.UpperRangeLimit = (decimal)725.8d;
+                withBlock.UpperRangeLimit = (decimal)725.9d;
                 withBlock.Make = "Shure";
                 withBlock.Model = "SLX";
                 withBlock.Range = "P4 Groups";
@@ -82,7 +82,7 @@ namespace DRALAVIA
                 arrPresets[21].Ch = "2/11";
                 arrPresets[21].Freq = (decimal)723.8d;
                 arrPresets[22].Ch = "2/12";
-                // This 725.8 entry is where UpperRangeLimit comes from.
+                // UpperRangeLimit comes from the 725.9 entry further down (entry 73).
                 arrPresets[22].Freq = (decimal)725.8d;
                 arrPresets[23].Ch = "3/1";
                 arrPresets[23].Freq = (decimal)703.65d;
@@ -130,7 +130,7 @@ namespace DRALAVIA
                 arrPresets[44].Freq = (decimal)723.25d;
                 arrPresets[45].Ch = "5/4";
                 arrPresets[45].Freq = (decimal)711.75d;
-                arrPresets[46].Ch = "5/5, 5/15";
+                arrPresets[46].Ch = "5/5, 15/5";
                 arrPresets[46].Freq = (decimal)714.5d;
                 arrPresets[47].Ch = "5/6";
                 arrPresets[47].Freq = (decimal)715.75d;
