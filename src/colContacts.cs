@@ -105,6 +105,7 @@ namespace DRALAVIA
             if (mcol.ContainsKey(ContactID))
             {
                 mcol[ContactID].Name = value;
+                Dirty = true;
             }
         }
 
@@ -124,6 +125,7 @@ namespace DRALAVIA
             if (mcol.ContainsKey(ContactID))
             {
                 mcol[ContactID].Organization = value;
+                Dirty = true;
             }
         }
 
@@ -143,6 +145,7 @@ namespace DRALAVIA
             if (mcol.ContainsKey(ContactID))
             {
                 mcol[ContactID].Phone = value;
+                Dirty = true;
             }
         }
 
@@ -162,6 +165,7 @@ namespace DRALAVIA
             if (mcol.ContainsKey(ContactID))
             {
                 mcol[ContactID].Email = value;
+                Dirty = true;
             }
         }
 
