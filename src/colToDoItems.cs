@@ -8,7 +8,7 @@ namespace DRALAVIA
     [Serializable]
     public class colToDoItems : IEnumerable
     {
-        List<clsToDo> mcol;
+        List<clsToDo> mcol = new List<clsToDo>();
 
         public void Add(Double StartFreq, Double StopFreq, bool PeakHold, int SweepDuration, int Anritsu)
         {
@@ -29,8 +29,7 @@ namespace DRALAVIA
         }
         public void Clear()
         {
-            // Clear is also the only place mcol is created, so Add, Count and the indexer throw
-            // NullReferenceException until it has been called once.
+            // Clear replaces mcol with a new, empty list.
             mcol = new List<clsToDo>();
         }
 
