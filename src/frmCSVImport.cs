@@ -147,7 +147,7 @@ namespace DRALAVIA
 		/// </summary>
 		public static frmCSVImport DefaultInstance {
 			get {
-				if (_DefaultInstance == null) {
+				if (_DefaultInstance == null || _DefaultInstance.IsDisposed) {
 					_DefaultInstance = new frmCSVImport();
 				}
 				return _DefaultInstance;
