@@ -1353,8 +1353,8 @@ namespace DRALAVIA
         private bool TextBoxesContainErrors()
         {
             // Catches a VHF end below its own start or overlapping into the UHF range. The text is
-            // parsed with the invariant culture, so a decimal point is expected here.
-            if (Convert.ToDecimal(txtVHFEnd.Text, CultureInfo.InvariantCulture) < Convert.ToDecimal(txtVHFStart.Text, CultureInfo.InvariantCulture) || Convert.ToDouble(txtVHFEnd.Text, CultureInfo.InvariantCulture) > Convert.ToDouble(txtUHFStart.Text, CultureInfo.InvariantCulture))
+            // parsed with the current culture, matching how the boxes are formatted.
+            if (Convert.ToDecimal(txtVHFEnd.Text, CultureInfo.CurrentCulture) < Convert.ToDecimal(txtVHFStart.Text, CultureInfo.CurrentCulture) || Convert.ToDouble(txtVHFEnd.Text, CultureInfo.CurrentCulture) > Convert.ToDouble(txtUHFStart.Text, CultureInfo.CurrentCulture))
             {
                 MessageBox.Show(DRALAVIA.Properties.Resources.frmoptionsPersistChangesMsgboxValue01);
                 TabControl.SelectedTab = TabPage.GetTabPageOfComponent(txtVHFEnd);
@@ -1363,7 +1363,7 @@ namespace DRALAVIA
             }
             // Mirrors the VHF check from the UHF side. Any equal boundary values pass, because
             // only strict inequalities fail.
-            if (Convert.ToDecimal(txtUHFStart.Text, CultureInfo.InvariantCulture) > Convert.ToDecimal(txtUHFEnd.Text, CultureInfo.InvariantCulture) || Convert.ToDouble(txtUHFStart.Text, CultureInfo.InvariantCulture) < Convert.ToDouble(txtVHFEnd.Text, CultureInfo.InvariantCulture))
+            if (Convert.ToDecimal(txtUHFStart.Text, CultureInfo.CurrentCulture) > Convert.ToDecimal(txtUHFEnd.Text, CultureInfo.CurrentCulture) || Convert.ToDouble(txtUHFStart.Text, CultureInfo.CurrentCulture) < Convert.ToDouble(txtVHFEnd.Text, CultureInfo.CurrentCulture))
             {
                 MessageBox.Show(DRALAVIA.Properties.Resources.frmoptionsPersistChangesMsgboxValue02);
                 TabControl.SelectedTab = TabPage.GetTabPageOfComponent(txtUHFStart);
@@ -1371,7 +1371,7 @@ namespace DRALAVIA
                 return true;
             }
             // After the first rule has passed, this condition cannot be true.
-            if (Convert.ToDecimal(txtVHFStart.Text, CultureInfo.InvariantCulture) > Convert.ToDecimal(txtVHFEnd.Text, CultureInfo.InvariantCulture))
+            if (Convert.ToDecimal(txtVHFStart.Text, CultureInfo.CurrentCulture) > Convert.ToDecimal(txtVHFEnd.Text, CultureInfo.CurrentCulture))
             {
                 MessageBox.Show(DRALAVIA.Properties.Resources.frmoptionsPersistChangesMsgboxValue03);
                 TabControl.SelectedTab = TabPage.GetTabPageOfComponent(txtVHFStart);
@@ -1379,7 +1379,7 @@ namespace DRALAVIA
                 return true;
             }
             // After the second rule has passed, this condition cannot be true.
-            if (Convert.ToDecimal(txtUHFEnd.Text, CultureInfo.InvariantCulture) < Convert.ToDecimal(txtUHFStart.Text, CultureInfo.InvariantCulture))
+            if (Convert.ToDecimal(txtUHFEnd.Text, CultureInfo.CurrentCulture) < Convert.ToDecimal(txtUHFStart.Text, CultureInfo.CurrentCulture))
             {
                 MessageBox.Show(DRALAVIA.Properties.Resources.frmoptionsPersistChangesMsgboxValue04);
                 TabControl.SelectedTab = TabPage.GetTabPageOfComponent(txtUHFEnd);
@@ -1499,8 +1499,8 @@ namespace DRALAVIA
             Properties.Settings.Default.GraphTVChLines = cbDisplayTVChLines.Checked;
             Properties.Settings.Default.GraphSweepData = cbSweepData.Checked;
             Properties.Settings.Default.GraphModelFreqRange = cbModelFreqRange.Checked;
-            // These four use the current culture, while TextBoxesContainErrors parses the same
-            // text with the invariant culture.
+            // These four use the current culture, as TextBoxesContainErrors does for the same
+            // text.
             Properties.Settings.Default.VHFGraphLow = Convert.ToDecimal(txtVHFStart.Text);
             Properties.Settings.Default.VHFGraphHigh = Convert.ToDecimal(txtVHFEnd.Text);
             Properties.Settings.Default.UHFGraphLow = Convert.ToDecimal(txtUHFStart.Text);
