@@ -2076,6 +2076,9 @@ namespace DRALAVIA
 				chk = (System.Windows.Forms.CheckBox)tmpLoopVar_chk;
                 strChannel = chk.Text.Substring(3);
                 if (chk.Checked) {
+                    if (clsCoordination.GetSingleton().AnalogBroadcastType == clsCoordination.Analog_Broadcast_Type.PAL_Aus & strChannel == "09A") {
+                        strChannel = "-2";
+                    }
                     clsCoordination.GetSingleton().DTVCollection.Add(System.Convert.ToInt16(strChannel));
                 }
 				else {

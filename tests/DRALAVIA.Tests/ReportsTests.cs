@@ -185,6 +185,16 @@ namespace DRALAVIA.Tests
 
             List<string> Cells = Row(LastReport(), "14");
             Assert.Equal(new[] { "14", "470-476" }, Cells.Take(2));
+
+            // Australia's digital 9A is channel -2.
+            Coord.AnalogBroadcastType = clsCoordination.Analog_Broadcast_Type.PAL_Aus;
+            using (var Stations = new frmTVStations())
+            {
+                Stations.Show();
+                Channel(Stations.DTV_VHFGroup, "09A").Checked = true;
+                Stations.cmdOK.PerformClick();
+            }
+            Assert.Contains((short)-2, Coord.DTVCollection.ToList.Select(Channel => Channel.Channel));
         }
 
         [Fact]
