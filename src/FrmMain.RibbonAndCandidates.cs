@@ -350,7 +350,7 @@ namespace DRALAVIA
 			}
 			else
 			{
-				e.SuppressKeyPress = Program.IsNumericOrControl(e);
+				e.SuppressKeyPress = Program.IsNotNumericOrControl(e);
 			}
 		}
 

@@ -112,7 +112,7 @@ namespace DRALAVIA
         /// the comma, minus and period keys return false and pass through; any other key beeps and
         /// returns true.
         /// </summary>
-        public static bool IsNumericOrControl(KeyEventArgs e)
+        public static bool IsNotNumericOrControl(KeyEventArgs e)
         {
             if ((e.KeyCode == Keys.V) && e.Control ||
                 (e.KeyCode == Keys.A) && e.Control ||

@@ -99,7 +99,7 @@ namespace DRALAVIA
 
         private void NumericTextBox_KeyDown(object sender, KeyEventArgs e)
         {
-            e.SuppressKeyPress = Program.IsNumericOrControl(e);
+            e.SuppressKeyPress = Program.IsNotNumericOrControl(e);
         }
 		private void textBox_TextChanged(object sender, EventArgs e)
 		{

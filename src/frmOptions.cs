@@ -1811,11 +1811,11 @@ namespace DRALAVIA
         }
 
         /// <summary>
-        /// The key is suppressed whenever Program.IsNumericOrControl returns true for it.
+        /// The key is suppressed whenever Program.IsNotNumericOrControl returns true for it.
         /// </summary>
         private void TextBox_KeyDown(object sender, KeyEventArgs e)
         {
-            e.SuppressKeyPress = Program.IsNumericOrControl(e);
+            e.SuppressKeyPress = Program.IsNotNumericOrControl(e);
         }
 
         /// <summary>

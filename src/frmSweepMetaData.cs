@@ -171,9 +171,9 @@ namespace DRALAVIA
 
         private void TextBox_KeyDown(object sender, KeyEventArgs e)
         {
-            // Keys are suppressed according to Program.IsNumericOrControl, so only keystrokes it
+            // Keys are suppressed according to Program.IsNotNumericOrControl, so only keystrokes it
             // allows reach the coordinate boxes.
-            e.SuppressKeyPress = Program.IsNumericOrControl(e);
+            e.SuppressKeyPress = Program.IsNotNumericOrControl(e);
         }
 
         private void TxtLocationName_KeyPress(object sender, KeyPressEventArgs e)

@@ -390,7 +390,7 @@ namespace DRALAVIA
         private void NumericTextBox_KeyDown(object sender, KeyEventArgs e)
         {
             // 3.5.7 moved the Function to Program since it is used throughout the app
-            e.SuppressKeyPress = Program.IsNumericOrControl(e);
+            e.SuppressKeyPress = Program.IsNotNumericOrControl(e);
         }
 
         private void NumericTextBox_GotFocus(object sender, EventArgs e)
