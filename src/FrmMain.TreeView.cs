@@ -378,32 +378,13 @@ namespace DRALAVIA
         //If the user is renaming over the current zone, we'll need to merge the renamed zone into the current zone
         if (e.Label == Coord.ActiveZoneName)
         {
-          var blnDefaultAssignmentFound = false;
-
-          foreach (TreeNode zonenode in (TreeView.Nodes[0]).Nodes)          //Find the current zone node that the renamed zone merges into
+          e.CancelEdit = true;
+          foreach (clsSystem rfsys in Coord.RFSystemCollection.ToList().Where(system => !system.isCandidate && system.Zone == oldLabel))
           {
-            if (zonenode.Text == Coord.ActiveZoneName)
-            {
-              tnNode = zonenode;
-              break;
-            }
+            Treeview_Move_Node(Convert.ToString(rfsys.Freq, CultureInfo.InvariantCulture), e.Label, rfsys.Assignment);
           }
-
-          foreach (TreeNode assignnode in TreeView.SelectedNode.Nodes)          //Make sure the default node has a default assignment node
-          {
-            if (assignnode.Text == DEFAULTASSIGNMENT)
-            {
-              blnDefaultAssignmentFound = true;
-              break;
-            }
-          }
-
-          var tnAssignment = new TreeNode();
-          if (!blnDefaultAssignmentFound)
-          {
-            tnAssignment = TreeView.SelectedNode.Nodes.Add(DEFAULTASSIGNMENT);
-            FormatNode(tnAssignment);
-          }
+          e.Node.Remove();
+          return;
         }
 
         //Move all systems to new name and delete node
@@ -416,18 +397,6 @@ namespace DRALAVIA
               RFSystem.Zone = e.Label;
             }
           }
-        }
-
-        // Renaming onto the current zone moves this zone's systems under the existing current zone node.
-        if (tnNode != null)
-        {
-          foreach (clsSystem rfsys in Coord.RFSystemCollection.ToList().Where(system => !system.isCandidate && system.Zone == e.Label))
-          {
-            Treeview_Move_Node(Convert.ToString(rfsys.Freq, CultureInfo.InvariantCulture), e.Label, rfsys.Assignment);
-          }
-          e.CancelEdit = true;
-          e.Node.Remove();
-          return;
         }
 
         //If the user is renaming the first zone, only in this case will it be promoted as the current zone
@@ -475,6 +444,18 @@ namespace DRALAVIA
               break;
             }
           }
+
+          // Renaming onto an existing default assignment moves these systems under that node.
+          if (tnNode != null)
+          {
+            e.CancelEdit = true;
+            foreach (clsSystem rfsys in Coord.RFSystemCollection.ToList().Where(system => !system.isCandidate && system.Zone == oldZone && system.Assignment == oldLabel))
+            {
+              Treeview_Move_Node(Convert.ToString(rfsys.Freq, CultureInfo.InvariantCulture), oldZone, e.Label);
+            }
+            e.Node.Remove();
+            return;
+          }
         }
 
         //Same setup as above, if we delete the default assignment sometimes the label edit code breaks
@@ -501,17 +482,6 @@ namespace DRALAVIA
               }
             }
           }
-        }
-
-        // Renaming onto the default assignment moves these systems under the existing default node.
-        if (e.Label == DEFAULTASSIGNMENT && tnNode != null)
-        {
-          foreach (clsSystem rfsys in Coord.RFSystemCollection.ToList().Where(system => !system.isCandidate && system.Zone == oldZone && system.Assignment == e.Label))
-          {
-            Treeview_Move_Node(Convert.ToString(rfsys.Freq, CultureInfo.InvariantCulture), oldZone, e.Label);
-          }
-          e.CancelEdit = true;
-          e.Node.Remove();
         }
       }
     }
