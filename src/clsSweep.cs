@@ -265,7 +265,7 @@ namespace DRALAVIA
                     // Point frequencies step by span divided by one less than the point count, so
                     // the last key lands on StopFreq. SortedList.Add throws on a duplicate key,
                     // which happens if StartFreq equals StopFreq and there is more than one point.
-                    aTraceData.Add(Convert.ToDecimal(StartFreq + (StopFreq - StartFreq) / (NumberOfDataPoints > 1 ? NumberOfDataPoints - 1 : 1) * count), Convert.ToDecimal((ByteConversion.BytesTodouble(ByteConversion.CreateDataWord(ref _RawData, (351 + (count * 4)), 4)) - 270000) / 1000.0));
+                    aTraceData.Add(Convert.ToDecimal(StartFreq + (StopFreq - StartFreq) / (Datapoints > 1 ? Datapoints - 1 : 1) * count), Convert.ToDecimal((ByteConversion.BytesTodouble(ByteConversion.CreateDataWord(ref _RawData, (351 + (count * 4)), 4)) - 270000) / 1000.0));
                 }
                 return aTraceData;
             }
