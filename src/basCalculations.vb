@@ -685,7 +685,7 @@ Module basCalculations
         'Test against broadcasts
         rDTV = New clsDTV
         For Each rDTV In DTV
-            If (lngTestFreq + lngTestBandwidth >= rDTV.mvarLowBound) And (lngTestFreq - lngTestBandwidth <= rDTV.mvarHighBound) Then
+            If (lngTestUpperFreq >= rDTV.mvarLowBound) And (lngTestLowerFreq <= rDTV.mvarHighBound) Then
                 'Direct hit.  Return "True" to check the next test freq.
                 testDirectHit = True
                 ' In first-hit mode the function returns at the first conflict. In collect mode it
@@ -1429,9 +1429,9 @@ Module basCalculations
         For Each rsysTV1 In NTSC
 
             For Each rsysTV2 In NTSC
-                ChkPBand = True
                 ' F3 cycles through TV2's picture, colour and sound carriers in turn.
                 For F3IMDBand = 1 To 3
+                    ChkPBand = True
                     If F3IMDBand = 1 Then
                         F3 = rsysTV2.PictureBaseValue
                         F3Name = " (" & rsysTV2.Channel & "P)"

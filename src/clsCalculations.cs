@@ -1976,10 +1976,9 @@ namespace DRALAVIA
             foreach (clsNTSC NTSCQuery2 in Coord.NTSCCollection.ToList)
             foreach (clsNTSC NTSCQuery in Coord.NTSCCollection.ToList)
             {
-                Colors = true;
-
                 for (var i = 1; i <= 3; i++)
                 {
+                    Colors = true;
                     switch (i)
                     {
                         case 1:

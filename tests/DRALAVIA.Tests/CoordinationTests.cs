@@ -358,6 +358,8 @@ namespace DRALAVIA.Tests
             Assert.True(Fits(478.408m));
             Coord.RFSystemCollection.Remove(Coord.RFSystemCollection["478.408"]);
             Assert.True(Fits(474.8m));
+            Coord.NTSCCollection.Add(18);  // sound 499.75
+            Assert.False(Fits(523.75m));   // 2 x sound 18 - sound 14, still tested without the colour carrier
         }
 
         [Fact]
