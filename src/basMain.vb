@@ -49,7 +49,7 @@ Module basMain
         Dim strCommand As String
         Dim intChar As Short
 
-        strCommand = Environment.CommandLine
+        strCommand = Microsoft.VisualBasic.Interaction.Command()
 
         If Len(strCommand) = 0 Then
             DataFileName = ""
@@ -80,8 +80,8 @@ Module basMain
 
             ' If no switch matched, the function returns the default Char value.
             If DataFileName = "" Then Exit Function
-            ' This strips the closing quote of a quoted path.
-            DataFileName = DataFileName.TrimEnd(""""c)
+            ' This strips the opening and closing quotes of a quoted path.
+            DataFileName = DataFileName.Trim(""""c)
         End If
 
     End Function
