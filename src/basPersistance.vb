@@ -192,13 +192,16 @@ Module basPersistance
             strFilenameToDeserialize = Filename 'We need to deserialize the orig file.
         End If
 
-        Dim strCleanFilename As String = CleanSoapStream(strFilenameToDeserialize)
-
-        Dim fs As New IO.FileStream(strCleanFilename, IO.FileMode.Open, IO.FileAccess.Read)
+        Dim strCleanFilename As String = strFilenameToDeserialize
+        Dim blnReadFailed As Boolean = True
+        Dim fs As IO.FileStream = Nothing
         Dim f As New SoapFormatter
 
         Try
+            strCleanFilename = CleanSoapStream(strFilenameToDeserialize)
+            fs = New IO.FileStream(strCleanFilename, IO.FileMode.Open, IO.FileAccess.Read)
             alData = f.Deserialize(fs)
+            blnReadFailed = False
         Catch eSig As SerializationException
             MsgBox("Failed to deserialize." _
                         & ControlChars.NewLine & "Reason: " & eSig.Message & ControlChars.NewLine & ControlChars.NewLine _
@@ -209,13 +212,14 @@ Module basPersistance
                         & "Reason: " & eXml.Message & ControlChars.NewLine & ControlChars.NewLine _
                         & ControlChars.NewLine & "Please try another copy of the file or contact support@vendor.example for additional assistance.")
         Finally
-            fs.Close()
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
         If strCleanFilename <> strFilenameToDeserialize Then
             If IO.File.Exists(strCleanFilename) Then IO.File.Delete(strCleanFilename)
         End If
         If blnIsZipfile Then IO.Directory.Delete(strUnzippedFolder, True)
+        If blnReadFailed Then Return False
 
         frmMain.subNew()
         flgOpenReturn = True
@@ -382,8 +386,8 @@ Module basPersistance
             ElseIf Result = MsgBoxResult.No Then
                 OfferSaveData = True
             Else
-                OfferSaveData = True
                 Write_Data(DataFileName)
+                OfferSaveData = Not IsDirty()
             End If
         Else
             OfferSaveData = True
@@ -524,7 +528,7 @@ Module basPersistance
                     Next
                     If Not isCurrentModel Then
                         CollectionOfModels.add(loadingModel)
-                        newModel.Dirty = False
+                        loadingModel.Dirty = False
                     End If
                 End If
             Next
@@ -539,7 +543,9 @@ Module basPersistance
 
         For Each NewModel As clsSystem In colModels
             If NewModel.Guid = GuidToSearchFor Then
-                strFileName = Setting.pathModelInfo & NewModel.Model_and_Range_Text & ".def"
+                strFileName = NewModel.Model_and_Range_Text & ".def"
+                Clean_Filename(strFileName)
+                strFileName = Setting.pathModelInfo & strFileName
                 Try
                     My.Computer.FileSystem.DeleteFile(strFileName, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
                     Return True
@@ -683,7 +689,7 @@ Module basPersistance
             End If
         Next
 
-        If RFSystems.Count > 1 Then
+        If RFSystems.Count > 0 Then
             For Each newInstance In colImport
                 Do
                     flgClearDupe = False
