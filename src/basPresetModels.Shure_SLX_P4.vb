@@ -25,7 +25,7 @@ Partial Module basPresetModels
         ' Each entry holds one frequency with every group/channel slot that uses it, written as
         ' group/channel and separated by commas. For example, 707.2 below serves channel 3 of both
         ' group 1 and group 2.
-        FreqPresets(1).Ch = "1/1, 10/1, 1" : FreqPresets(1).Freq = 702.2
+        FreqPresets(1).Ch = "1/1, 10/1" : FreqPresets(1).Freq = 702.2
         FreqPresets(2).Ch = "1/2" : FreqPresets(2).Freq = 704.2
         FreqPresets(3).Ch = "1/3, 2/3" : FreqPresets(3).Freq = 707.2
         FreqPresets(4).Ch = "1/4" : FreqPresets(4).Freq = 709.425
@@ -59,7 +59,7 @@ Partial Module basPresetModels
         FreqPresets(27).Ch = "3/5" : FreqPresets(27).Freq = 712.45
         FreqPresets(28).Ch = "3/6" : FreqPresets(28).Freq = 715.125
         FreqPresets(29).Ch = "3/7" : FreqPresets(29).Freq = 717.025
-        FreqPresets(30).Ch = "3/8, 6/7" : FreqPresets(30).Freq = 718.5
+        FreqPresets(30).Ch = "3/8, 7/7" : FreqPresets(30).Freq = 718.5
         FreqPresets(31).Ch = "3/9" : FreqPresets(31).Freq = 720.6
         FreqPresets(32).Ch = "3/10" : FreqPresets(32).Freq = 722.25
         FreqPresets(33).Ch = "3/11" : FreqPresets(33).Freq = 723.475
@@ -77,7 +77,7 @@ Partial Module basPresetModels
         FreqPresets(44).Ch = "4/10" : FreqPresets(44).Freq = 723.25
 
         FreqPresets(45).Ch = "5/4" : FreqPresets(45).Freq = 711.75
-        FreqPresets(46).Ch = "5/5, 5/15" : FreqPresets(46).Freq = 714.5
+        FreqPresets(46).Ch = "5/5, 15/5" : FreqPresets(46).Freq = 714.5
         FreqPresets(47).Ch = "5/6" : FreqPresets(47).Freq = 715.75
         FreqPresets(48).Ch = "5/9" : FreqPresets(48).Freq = 722.5
 
@@ -117,7 +117,7 @@ Partial Module basPresetModels
         FreqPresets(79).Ch = "9/8" : FreqPresets(79).Freq = 719.0
         FreqPresets(80).Ch = "9/9" : FreqPresets(80).Freq = 720.225
         FreqPresets(81).Ch = "9/10" : FreqPresets(81).Freq = 722.775
-        FreqPresets(82).Ch = "9/11 15/ 9" : FreqPresets(82).Freq = 724.7
+        FreqPresets(82).Ch = "9/11, 15/9" : FreqPresets(82).Freq = 724.7
 
         FreqPresets(83).Ch = "10/2" : FreqPresets(83).Freq = 703.3
         ' One frequency can serve several groups: 704.7 is 10/3, 14/2 and 15/2 at once.
@@ -172,7 +172,7 @@ Partial Module basPresetModels
             ' These limits are literals and are not computed from the table, so editing
             ' FreqPresets leaves them unchanged.
             .LowerRangeLimit = 702.1
-            .UpperRangeLimit = 725.8
+            .UpperRangeLimit = 725.9
 
             .Make = "Shure"
             .Model = "SLX"

@@ -33,10 +33,9 @@ namespace DRALAVIA
                 // raised.
                 var arrPresets = new udtPresets[123 + 1];
                 // Ch lists every "group/channel" pair that shares this frequency, separated by
-                // commas. So one entry stands for channel 1 of group 1, channel 1 of group 10 and
-                // a third label. Each Freq is therefore stored once, even when several groups use
-                // it.
-                arrPresets[1].Ch = "1/1, 10/1, 1";
+                // commas. So one entry stands for channel 1 of group 1 and channel 1 of group 10.
+                // Each Freq is therefore stored once, even when several groups use it.
+                arrPresets[1].Ch = "1/1, 10/1";
                 arrPresets[1].Freq = (decimal)702.2d;
                 arrPresets[2].Ch = "1/2";
                 arrPresets[2].Freq = (decimal)704.2d;
@@ -98,7 +97,7 @@ namespace DRALAVIA
                 arrPresets[28].Freq = (decimal)715.125d;
                 arrPresets[29].Ch = "3/7";
                 arrPresets[29].Freq = (decimal)717.025d;
-                arrPresets[30].Ch = "3/8, 6/7";
+                arrPresets[30].Ch = "3/8, 7/7";
                 arrPresets[30].Freq = (decimal)718.5d;
                 arrPresets[31].Ch = "3/9";
                 arrPresets[31].Freq = (decimal)720.6d;
@@ -204,7 +203,7 @@ namespace DRALAVIA
                 arrPresets[80].Freq = (decimal)720.225d;
                 arrPresets[81].Ch = "9/10";
                 arrPresets[81].Freq = (decimal)722.775d;
-                arrPresets[82].Ch = "9/11 15/ 9";
+                arrPresets[82].Ch = "9/11, 15/9";
                 arrPresets[82].Freq = (decimal)724.7d;
                 arrPresets[83].Ch = "10/2";
                 arrPresets[83].Freq = (decimal)703.3d;
