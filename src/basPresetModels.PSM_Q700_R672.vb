@@ -277,7 +277,7 @@ Partial Module basPresetModels
 
         Dim Preset As clsSystem
         Dim Freq As Single
-        Const LowerLimit As Single = 944.2
+        Const LowerLimit As Single = 944.125
         Const UpperLimit As Single = 951.875
 
         ReDim FreqPresets(16)
