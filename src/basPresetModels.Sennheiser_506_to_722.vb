@@ -75,7 +75,7 @@ Partial Module basPresetModels
         FreqPresets(16).Freq = 526.15
 
         cls.LowerRangeLimit = 512.125
-        cls.UpperRangeLimit = 528.875
+        cls.UpperRangeLimit = 529.875
 
         cls.Make = "Senn"
         cls.Model = " "
