@@ -244,9 +244,9 @@ Partial Module basPresetModels
         Next ix
 
         TuningSystem = New clsSystem
-        ' LowerLimit was shifted inside the loop, so once the gap is taken this stores 554.005,
-        ' not 548.
-        TuningSystem.LowerRangeLimit = LowerLimit
+        ' LowerLimit may have been shifted inside the loop, so the range start of 548 is stored
+        ' directly.
+        TuningSystem.LowerRangeLimit = 548
         TuningSystem.UpperRangeLimit = UpperLimit
         TuningSystem.FreqStep = fStep
         TuningSystem.Make = "Senn"
