@@ -350,9 +350,9 @@ Module basReport
                     Next
 
                     ' Runs only when the last row is partly filled. Each pass adds an empty
-                    ' four-cell group and raises intColNumber until it reaches constCOLUMN_COUNT.
+                    ' four-cell group and raises intColNumber until it passes constCOLUMN_COUNT.
                     If intColNumber > 1 Then
-                        Do While intColNumber <> constCOLUMN_COUNT
+                        Do While intColNumber <= constCOLUMN_COUNT
                             intColNumber += 1
                             PrintLine(intFileNum, "<td></td><td></td><td></td><td class=""CellDivider"">&nbsp;</td>")
                         Loop
@@ -989,9 +989,9 @@ Module basReport
         PrintLine(intFileNum, "</tr>")
 
         ' BaseChannel is indexed from 1, and the list is split in half. With 68 channels, rows
-        ' hold 1-34 on the left and 35-68 on the right. CInt rounds halves to even, so 67 channels
-        ' give 34 rows and the last right-hand cell is blank.
-        For intChan1 = 1 To CInt(BaseChannel.Count / 2)
+        ' hold 1-34 on the left and 35-68 on the right. An odd count gives the left column the
+        ' extra row, so 67 channels give 34 rows and the last right-hand cell is blank.
+        For intChan1 = 1 To (BaseChannel.Count + 1) \ 2
 
             If intChan1 <= BaseChannel.Count Then
                 Channel = BaseChannel(intChan1)
@@ -1008,8 +1008,8 @@ Module basReport
                 chan1sound = "&nbsp;"
             End If
 
-            If intChan1 + CInt(BaseChannel.Count / 2) <= BaseChannel.Count Then
-                Channel = BaseChannel(intChan1 + CInt(BaseChannel.Count / 2))
+            If intChan1 + (BaseChannel.Count + 1) \ 2 <= BaseChannel.Count Then
+                Channel = BaseChannel(intChan1 + (BaseChannel.Count + 1) \ 2)
                 chan2str = Channel.Channel_String
                 chan2band = Channel.LowBound & "-" & Channel.HighBound
                 chan2pic = Channel.Picture.ToString(CultureInfo.CurrentCulture)
