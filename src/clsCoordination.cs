@@ -2209,6 +2209,7 @@ namespace DRALAVIA
             CopyDestination.ColorSep = ColorSep;
             CopyDestination.IMDWindow = IMDWindow;
             CopyDestination.EnableIMDWindow = EnableIMDWindow;
+            CopyDestination.IMDWindow_3TX3 = IMDWindow_3TX3;
             CopyDestination.Enable3TXIMDWindow = Enable3TXIMDWindow;
         }
 

@@ -1351,6 +1351,7 @@ Friend Class clsParameters
          .glngColorSep = glngColorSep
          .glngIMDWindow = glngIMDWindow
          .gblnEnableIMDWindow = gblnEnableIMDWindow
+         .glng3TXIMDWindow = glng3TXIMDWindow
          .gblnEnable3TXIMDWindow = gblnEnable3TXIMDWindow
       End With
    End Sub
@@ -1430,7 +1431,7 @@ Friend Class clsParameters
       Try
          ' to avoid issues with "ToSingle", keep numbers simple! e.g. no grouping characters
          If GetSetting(strProduct, strSection, strKey, CType(DefaultValue, String)).Contains(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator) Then
-            GetSingleFromRegistry = DefaultValue
+            Throw New InvalidCastException()
          End If
 
          GetSingleFromRegistry = CSng(GetSetting(strProduct, strSection, strKey, CType(DefaultValue, String)))
