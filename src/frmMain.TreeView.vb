@@ -36,7 +36,7 @@ Partial Friend Class frmMain
             If optSingle.Checked Then
                 ' Val gives 0 for empty or non-numeric text, so both are rejected like a zero
                 ' frequency.
-                If Val(txtFreq.Text) = 0 Then
+                If Not IsNumeric(txtFreq.Text) OrElse Val(txtFreq.Text) = 0 Then
                     Beep()
                     txtFreq.Focus()
                     Exit Sub
@@ -66,12 +66,12 @@ Partial Friend Class frmMain
                 End If
                 If Val(txtFreqStep.Text) = 0 Then
                     Beep()
-                    txtFreq.Focus()
+                    txtFreqStep.Focus()
                     Exit Sub
                 End If
                 ' The limits are swapped when needed so the lower limit never exceeds the upper
                 ' one.
-                If Convert.ToDouble(txtFreq.Text, CultureInfo.InvariantCulture) < Convert.ToDouble(txtEndFreq.Text, CultureInfo.InvariantCulture) Then
+                If Convert.ToDouble(txtFreq.Text, CultureInfo.CurrentCulture) < Convert.ToDouble(txtEndFreq.Text, CultureInfo.CurrentCulture) Then
                     TestSystem.LowerRangeLimit = CSng(txtFreq.Text)
                     TestSystem.UpperRangeLimit = CSng(txtEndFreq.Text)
                 Else
