@@ -791,7 +791,7 @@ namespace DRALAVIA
 
         //If the dropnode is a third level, we want to move the selected Node to that zone and Assignment;
         case 2:
-          if (tmpAssignment == Dropnode.Text && tmpZone == Dropnode.Parent.Text) { return; }
+          if (strResult[0] == "F" && Coord.RFSystemCollection[Freq] is clsSystem Dropped && Dropped.Assignment == Dropnode.Text && Dropped.Zone == Dropnode.Parent.Text) { return; }
           tmpZone = Dropnode.Parent.Text;
           tmpAssignment = Dropnode.Text;
           break;

@@ -19,6 +19,11 @@ Partial Friend Class frmMain
         ' Selecting the node under the cursor highlights the drop target while dragging.
         TreeView.SelectedNode = TreeView.GetNodeAt(TargetPoint)
 
+        If MyNode Is Nothing Then
+            e.Effect = DragDropEffects.None
+            Exit Sub
+        End If
+
         ' The root and the TV category nodes refuse drops.
         Select Case CStr(MyNode.Tag)
             Case "root"
@@ -61,6 +66,8 @@ Partial Friend Class frmMain
         TargetPoint = TreeView.PointToClient(New Point(e.X, e.Y))
         MyNode = TreeView.GetNodeAt(TargetPoint)
 
+        If MyNode Is Nothing Then Exit Sub
+
         'make sure they aren't trying to drop it on a zone or assignment that doesn't exist
         Select Case CStr(MyNode.Tag)
             Case "root", "TV Stations", "DTV", "NTSC"
@@ -73,10 +80,10 @@ Partial Friend Class frmMain
                 'zone drop
                 NewZone = StringParts(1)
                 'prompt for a move on all entries from the zone
-                If CStr(MyNode.Parent.Tag.ToString) = "root" Then
+                If CStr(MyNode.Parent.Tag) = "root" Then
                     If NewZone = CStr(MyNode.Text) Then Exit Sub
                     oldZone = CStr(MyNode.Text)
-                ElseIf CStr(MyNode.Parent.Parent.Tag.ToString) = "root" Then
+                ElseIf CStr(MyNode.Parent.Parent.Tag) = "root" Then
                     oldZone = CStr(MyNode.Parent.Text)
                     oldAssignment = CStr(MyNode.Text)
                 Else
@@ -95,9 +102,9 @@ Partial Friend Class frmMain
                         ' an assignment or frequency node, every system is merged into that one
                         ' assignment.
                         If String.IsNullOrEmpty(oldAssignment) Then
-                            Treeview_Move_Node(CStr(tempsystem.Freq), oldZone, tempsystem.Assignment)
+                            Treeview_Move_Node(Convert.ToString(tempsystem.Freq, CultureInfo.InvariantCulture), oldZone, tempsystem.Assignment)
                         Else
-                            Treeview_Move_Node(CStr(tempsystem.Freq), oldZone, oldAssignment)
+                            Treeview_Move_Node(Convert.ToString(tempsystem.Freq, CultureInfo.InvariantCulture), oldZone, oldAssignment)
                         End If
                     End If
                 Next tempsystem
@@ -111,14 +118,14 @@ Partial Friend Class frmMain
                 NewZone = assignmentParts(0) 'zone is the 1st piece
                 NewAssignment = assignmentParts(1) 'assignment is the 2nd piece
 
-                If CStr(MyNode.Parent.Tag.ToString) = "root" Then
+                If CStr(MyNode.Parent.Tag) = "root" Then
                     'this node has a parent of zone; see if the target zone and assignment is different from the old
                     If NewZone = CStr(MyNode.Text) Then Exit Sub
 
                     oldAssignment = NewAssignment
                     oldZone = CStr(MyNode.Text)
 
-                ElseIf CStr(MyNode.Parent.Parent.Tag.ToString) = "root" Then
+                ElseIf CStr(MyNode.Parent.Parent.Tag) = "root" Then
                     If CStr(MyNode.Parent.Text) = NewZone And CStr(MyNode.Text) = NewAssignment Then
                         Exit Sub
                     End If
@@ -150,7 +157,7 @@ Partial Friend Class frmMain
                     ' A frequency dropped on a zone node goes into the default assignment.
                     NewAssignment = clsParameters.DEFAULTASSIGNMENT
                 ElseIf CStr(MyNode.Parent.Parent.Tag) = "root" Then
-                    If NewAssignment = MyNode.Text And NewZone = MyNode.Parent.Text Then
+                    If StringParts(0) = "F" AndAlso basMain.RFSystems.Item(OldFrequency).Assignment = MyNode.Text AndAlso basMain.RFSystems.Item(OldFrequency).Zone = MyNode.Parent.Text Then
                         Exit Sub
                     End If
                     NewZone = MyNode.Parent.Text
@@ -355,6 +362,7 @@ Partial Friend Class frmMain
             ' FullPath element 0 is the root text and element 1 is the zone, so selecting any node
             ' below a zone exports the whole zone.
             ZoneParts = SelectedZone.FullPath.Split("\"c)
+            If ZoneParts.Length < 2 Then Exit Sub
             strZone = CStr(ZoneParts(1))
             ' Candidates are left out. Nothing is exported when the zone has no facilities.
             For Each ZoneSystem In RFSystems
@@ -426,6 +434,7 @@ Partial Friend Class frmMain
                 TreeView.SelectedNode.Remove()
             End If
             Graph_Display()
+            UpdateFreqCount()
             Exit Sub
         ElseIf CStr(TreeView.SelectedNode.Parent.Parent.Tag) = "root" Then
             'get the zone and assignment to remove and all nodes with the assignment
@@ -455,6 +464,7 @@ Partial Friend Class frmMain
                 TreeView.SelectedNode.Remove()
             End If
             Graph_Display()
+            UpdateFreqCount()
             Exit Sub
         ElseIf CStr(TreeView.SelectedNode.Parent.Parent.Parent.Tag) = "root" Then
             'remove this entry
