@@ -492,7 +492,7 @@ namespace DRALAVIA
 
             if (zoneNode == null)
             {
-                zoneNode = TreeView.TopNode.Nodes.Add(System.Zone);
+                zoneNode = TreeView.Nodes[0].Nodes.Add(System.Zone);
                 this.FormatNode(zoneNode, clsSystem.CoordStatus.NORMAL);
                 zoneNode.Expand();
                 academyNode = zoneNode.Nodes.Add(System.Assignment);
@@ -557,7 +557,7 @@ namespace DRALAVIA
                 reload = true;
             }
 
-            System.Windows.Forms.TreeNode tmpNode = this.TreeView.SelectedNode;
+            System.Windows.Forms.TreeNode tmpNode = this.TreeView.SelectedNode ?? this.TreeView.Nodes[0];
             string s = null;
             if (tmpNode == null)
                 return;
@@ -586,10 +586,7 @@ namespace DRALAVIA
 
         private void cMnuTVSetStatus(object sender, System.EventArgs e)
         {
-            if (this.TreeView.SelectedNode == null)
-                return;
-
-            System.Windows.Forms.TreeNode tmpNode = this.TreeView.SelectedNode;
+            System.Windows.Forms.TreeNode tmpNode = this.TreeView.SelectedNode ?? this.TreeView.Nodes[0];
             string theSystemText = string.Empty;
             if (tmpNode == null)
                 return;

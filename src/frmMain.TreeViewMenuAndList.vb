@@ -272,8 +272,6 @@ Partial Friend Class frmMain
         'and will set the font color based on the frequencies status
         'it is also used to remove inactive zones from the treeview
 
-        Dim tNode As TreeNode
-
         Dim sTag As String = ""
         If NodeX.Tag IsNot Nothing Then sTag = NodeX.Tag.ToString
         ' Divider nodes keep their look, but their children are still visited below.
@@ -297,8 +295,8 @@ Partial Friend Class frmMain
             FormatNode(NodeX, 0)
         End If
 
-        For Each tNode In NodeX.Nodes
-            ApplyNodeFormatting(tNode)
+        For i As Integer = NodeX.Nodes.Count - 1 To 0 Step -1
+            ApplyNodeFormatting(NodeX.Nodes(i))
         Next
     End Function
 
@@ -318,7 +316,7 @@ Partial Friend Class frmMain
 
         'hidden rfsystem tree is zone|assignment|model|frequency
         If thisZone Is Nothing Then
-            thisZone = Me.TreeView.TopNode.Nodes.Add(System.Zone)
+            thisZone = Me.TreeView.Nodes(0).Nodes.Add(System.Zone)
 
             FormatNode(thisZone, 0)
             thisZone.Expand()
@@ -392,7 +390,7 @@ EndIfSearch:
         ' apart.
         If (TypeOf sender Is ToolStripMenuItem AndAlso CType(sender, ToolStripMenuItem).Name = cmsiTVForceReCalcEntry.Name) Then ForceReCalc = True
 
-        SysY = TreeView.SelectedNode
+        SysY = If(TreeView.SelectedNode, TreeView.Nodes(0))
         If SysY Is Nothing Then Exit Sub
 
         ' The key depends on the level. It is the zone name, or "zone\assignment" (zone Zone 2
@@ -414,13 +412,11 @@ EndIfSearch:
     End Sub
     Private Sub cMnuTVSetStatus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cMnuTVSetStatusNormal.Click, cMnuTVSetStatusFreqChanged.Click, cMnuTVSetStatusNotCoord.Click
 
-        If TreeView.SelectedNode Is Nothing Then Exit Sub
-
         Dim SysY As TreeNode
         Dim NewStatus As Integer
         Dim SysTN As String = ""
 
-        SysY = TreeView.SelectedNode
+        SysY = If(TreeView.SelectedNode, TreeView.Nodes(0))
         If SysY Is Nothing Then Exit Sub
 
         ' Level 0 is the root, whose tag is passed on. At level 2 an untagged node is an
@@ -555,6 +551,7 @@ EndIfSearch:
         Dim ListViewItem As ListViewItem
 
         lvListView.Items.Clear()
+        If lvListView.Columns.ContainsKey("Zone") Then lvListView.Columns.RemoveByKey("Zone")
         lvListView.BeginUpdate()
         For Each tSystem In RFSystems
             If tSystem.Candidate Then
@@ -582,13 +579,13 @@ EndIfSearch:
                 ListViewItem.Tag = CStr(tSystem.Freq.ToString(System.Globalization.CultureInfo.InvariantCulture))
                 ' Counts the candidates shown, for the label below.
                 sZone = sZone + 1
-                ' The Zone column is added when a candidate lies outside the active zone and
-                ' removed when one lies inside it.
+                ' The Zone column is added when a candidate lies outside the active zone. It is
+                ' removed at the start of each rebuild.
                 If tSystem.Zone <> Setting.Active_Zone Then
                     If lvListView.Columns.ContainsKey("Zone") = False Then lvListView.Columns.Add("Zone", "Zone")
                     ListViewItem.SubItems.Add(tSystem.Zone)
                 Else
-                    If lvListView.Columns.ContainsKey("Zone") Then lvListView.Columns.RemoveByKey("Zone")
+                    ListViewItem.SubItems.Add("")
                 End If
 
                 lvListView.Items.Add(ListViewItem)

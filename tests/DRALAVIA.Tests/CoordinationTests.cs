@@ -490,5 +490,18 @@ namespace DRALAVIA.Tests
             Assert.Equal(1, Main.TreeView.Nodes[0].Nodes.Cast<TreeNode>().Count(Zone => Zone.Text == "Main Stage"));
             Assert.Equal("Main Stage", Coord.ActiveZoneName);
         }
+
+        [Fact]
+        public void Tree_StatusChosenOverEmptySpaceAppliesToEverySystem()
+        {
+            Place(542.5m).Status = clsSystem.CoordStatus.NOT_COORDINATED;
+            Coord.RFSystemCollection.Add(560.125m, "Guitar", "Generic", "Band", "Stage Left", false).Status = clsSystem.CoordStatus.CHANGED;
+            var Main = new FrmMain();
+            Main.Treeview_Init();
+            Main.TreeView.SelectedNode = null;
+
+            Main.cMnuTVSetStatusNormal.PerformClick();
+            Assert.All(Coord.RFSystemCollection, System => Assert.Equal(clsSystem.CoordStatus.NORMAL, System.Status));
+        }
     }
 }
