@@ -130,8 +130,13 @@ namespace DRALAVIA
             System.Drawing.Drawing2D.Matrix matUHF = new System.Drawing.Drawing2D.Matrix();
             System.Drawing.Drawing2D.Matrix matVHF = new System.Drawing.Drawing2D.Matrix();
 
-            var bmpUHF = new System.Drawing.Bitmap (pbUHFGraph.Width, pbUHFGraph.Height, pbUHFGraph.CreateGraphics());
-            var bmpVHF = new System.Drawing.Bitmap(pbVHFGraph.Width, pbVHFGraph.Height, pbVHFGraph.CreateGraphics());
+            System.Drawing.Bitmap bmpUHF, bmpVHF;
+            using (var BoxUHF = pbUHFGraph.CreateGraphics())
+            using (var BoxVHF = pbVHFGraph.CreateGraphics())
+            {
+                bmpUHF = new System.Drawing.Bitmap(pbUHFGraph.Width, pbUHFGraph.Height, BoxUHF);
+                bmpVHF = new System.Drawing.Bitmap(pbVHFGraph.Width, pbVHFGraph.Height, BoxVHF);
+            }
 
             using (var grphVHF = System.Drawing.Graphics.FromImage(bmpVHF))
             {
@@ -172,9 +177,13 @@ namespace DRALAVIA
                 }
             }
             // The new bitmaps are assigned only after all drawing is finished, so the picture
-            // boxes never show a half-drawn graph.
+            // boxes never show a half-drawn graph. The bitmaps they replace are released.
+            var OldVHF = pbVHFGraph.Image;
+            var OldUHF = pbUHFGraph.Image;
             pbVHFGraph.Image = bmpVHF;
             pbUHFGraph.Image = bmpUHF;
+            OldVHF?.Dispose();
+            OldUHF?.Dispose();
         }
 
         private void pbUHFGraph_SizeChanged(object sender, EventArgs e)

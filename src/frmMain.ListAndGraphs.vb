@@ -66,8 +66,12 @@ Partial Friend Class frmMain
         FreqLine = Nothing
 
         ' Create Bitmap objects the same size as visible graph area
-        bmVHFGraphTemp = New Bitmap(pbVHFGraph.Width, pbVHFGraph.Height, pbVHFGraph.CreateGraphics())
-        bmUHFGraphTemp = New Bitmap(pbUHFGraph.Width, pbUHFGraph.Height, pbUHFGraph.CreateGraphics())
+        Using gVHF As Graphics = pbVHFGraph.CreateGraphics()
+            bmVHFGraphTemp = New Bitmap(pbVHFGraph.Width, pbVHFGraph.Height, gVHF)
+        End Using
+        Using gUHF As Graphics = pbUHFGraph.CreateGraphics()
+            bmUHFGraphTemp = New Bitmap(pbUHFGraph.Width, pbUHFGraph.Height, gUHF)
+        End Using
 
         ' A width of 0 draws one pixel wide whatever the transform scale, which keeps lines thin
         ' after scaling.
@@ -301,13 +305,18 @@ Partial Friend Class frmMain
         ' Drawing goes to off-screen bitmaps first, so each box shows only the finished graph. The
         ' Graphics objects are released after the images are assigned, and the bitmaps stay with
         ' the picture boxes.
+        Dim oldVHFImage As Image = pbVHFGraph.Image
+        Dim oldUHFImage As Image = pbUHFGraph.Image
         pbVHFGraph.Image = bmVHFGraphTemp
         pbUHFGraph.Image = bmUHFGraphTemp
+        If oldVHFImage IsNot Nothing Then oldVHFImage.Dispose()
+        If oldUHFImage IsNot Nothing Then oldUHFImage.Dispose()
 
         sc.Dispose()
         d1.Dispose()
 
         Pen.Dispose()
+        ActiveCh.Dispose()
 
 
     End Sub
@@ -433,7 +442,7 @@ Partial Friend Class frmMain
                 End If
                 optFreqRange.Checked = True
 
-                sbPanel1.Text = "Range - Start " & Format(Convert.ToDouble(txtFreq.Text, System.Globalization.CultureInfo.InvariantCulture), "###.000") & "   End " & Format((sglP), "###.000") & "   Span " & Format(-(CDbl(txtFreq.Text) - sglP), "###.000")
+                sbPanel1.Text = "Range - Start " & Format(Convert.ToDouble(txtFreq.Text, System.Globalization.CultureInfo.CurrentCulture), "###.000") & "   End " & Format((sglP), "###.000") & "   Span " & Format(-(CDbl(txtFreq.Text) - sglP), "###.000")
                 txtEndFreq.Text = Format((sglP), "###.000")
                 txtEndFreq.Focus()
             Else
