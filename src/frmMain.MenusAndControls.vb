@@ -109,11 +109,11 @@ Partial Friend Class frmMain
 
         If OfferSaveData() Then
             subNew()
-        End If
 
-        UpdateTitle()
-        Treeview_Init()
-        Me.lvListView.Items.Clear()
+            UpdateTitle()
+            Treeview_Init()
+            Me.lvListView.Items.Clear()
+        End If
 
     End Sub
 
@@ -409,6 +409,7 @@ Partial Friend Class frmMain
         frm.ShowDialog()
         ' Refilling the model list resets the selection to "Generic".
         Fill_cboModel()
+        frm.Dispose()
 
     End Sub
 
@@ -482,6 +483,8 @@ Partial Friend Class frmMain
                 ' Assign constants:
                 Dim delimiter As String = ","
 
+                Dim fileRows As New List(Of KeyValuePair(Of Single, Single))
+
                 ' Create new TextFieldParser.
                 Try
 
@@ -496,18 +499,22 @@ Partial Friend Class frmMain
                             ' are numeric, so header and blank lines are skipped. AndAlso checks
                             ' the length before either field is indexed.
                             If currentRow.Length >= 2 AndAlso (IsNumeric(currentRow(0)) And IsNumeric(currentRow(1))) Then
-                                colSweepData.Add(CSng(currentRow(0)), CSng(currentRow(1)))
+                                fileRows.Add(New KeyValuePair(Of Single, Single)(CSng(currentRow(0)), CSng(currentRow(1))))
                             End If
                         Loop
                     End Using
+
+                    For Each kv As KeyValuePair(Of Single, Single) In fileRows
+                        colSweepData.Add(kv.Key, kv.Value)
+                    Next
 
                 Catch ex As Exception
                     Dim strTest As String = String.Format("An error occurred while importing the data from the file. {0}The error message is: {1}", vbNewLine, ex.Message)
                     MsgBox(strTest, MsgBoxStyle.Exclamation, "Data Import Error")
 
-                    ' A failure in any one file clears all sweep data gathered so far, including
-                    ' rows from files already read, and the loop then moves on to the next file.
-                    colSweepData.Clear()
+                    ' A failure in one file discards only that file's rows, and the loop then
+                    ' moves on to the next file.
+                    fileRows.Clear()
                 End Try
             End If
         Next
@@ -669,8 +676,9 @@ Partial Friend Class frmMain
 
         ' A zero step falls back to the model's FreqStep. "0.000##" shows 0.025 as "0.025" and
         ' 0.0125 as "0.0125".
-        If Convert.ToDouble(txtFreqStep.Text, Globalization.CultureInfo.InvariantCulture) = 0 Then txtFreqStep.Text = TestSystem.FreqStep
-        txtFreqStep.Text = Format(Convert.ToDouble(txtFreqStep.Text, Globalization.CultureInfo.CurrentCulture), "0.000##")
+        Dim dblStep As Double
+        If Not Double.TryParse(txtFreqStep.Text, Globalization.NumberStyles.Float, Globalization.CultureInfo.CurrentCulture, dblStep) OrElse dblStep = 0 Then dblStep = TestSystem.FreqStep
+        txtFreqStep.Text = Format(dblStep, "0.000##")
 
     End Sub
 
