@@ -91,11 +91,11 @@ namespace DRALAVIA
 
 		private void FrmMain_FormClosing(object sender, FormClosingEventArgs e)
 		{
-			// Cancelling the close does not stop the steps below; settings, the licence and
-			// temp-file cleanup run even when the form stays open.
+			// Cancelling the close leaves the form open, so the steps below wait for the real close.
 			if (!OfferSaveData())
 			{
 				e.Cancel = true;
+				return;
 			}
 
 			clsPresetModels.OfferSaveModels();

@@ -47,7 +47,10 @@ Partial Friend Class frmMain
 
     Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         ' The close is cancelled when OfferSaveData returns False.
-        If Not OfferSaveData() Then e.Cancel = True
+        If Not OfferSaveData() Then
+            e.Cancel = True
+            Exit Sub
+        End If
         OfferSaveModels()
         Setting.Write_Settings_to_Registry()
 

@@ -256,6 +256,12 @@ namespace DRALAVIA.Tests
 
             Assert.Single(Answering(() => Assert.False(Main.OfferSaveData()), Answer: DialogResult.Cancel));
             Assert.False(System.IO.File.Exists(File));
+            // Cancelling the close keeps the window, so the user models are not offered yet.
+            var Closing = new FormClosingEventArgs(CloseReason.UserClosing, false);
+            Program.PresetModels.Dirty = true;
+            Assert.Single(Answering(() => typeof(FrmMain).GetMethod("FrmMain_FormClosing", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance).Invoke(Main, new object[] { Main, Closing }), Answer: DialogResult.Cancel));
+            Program.PresetModels.Dirty = false;
+            Assert.True(Closing.Cancel);
             Assert.Equal(2, Answering(() => Assert.False(Main.OfferSaveData()), Answer: DialogResult.Yes).Count);
             Answering(() => Assert.True(Main.OfferSaveData()), File, Answer: DialogResult.Yes);
 
