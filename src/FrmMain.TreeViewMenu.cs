@@ -478,7 +478,7 @@ namespace DRALAVIA
         /// </summary>
         private System.Windows.Forms.TreeNode CreateNodeTree(clsSystem System)
         {
-            System.Windows.Forms.TreeNode academyNode = null;
+            System.Windows.Forms.TreeNode assignmentNode = null;
             System.Windows.Forms.TreeNode zoneNode = null;
 
             // If two zone nodes share the same text, the last one found is used.
@@ -495,10 +495,10 @@ namespace DRALAVIA
                 zoneNode = TreeView.Nodes[0].Nodes.Add(System.Zone);
                 this.FormatNode(zoneNode, clsSystem.CoordStatus.NORMAL);
                 zoneNode.Expand();
-                academyNode = zoneNode.Nodes.Add(System.Assignment);
-                this.FormatNode(academyNode, clsSystem.CoordStatus.NORMAL);
-                academyNode.Expand();
-                return academyNode;
+                assignmentNode = zoneNode.Nodes.Add(System.Assignment);
+                this.FormatNode(assignmentNode, clsSystem.CoordStatus.NORMAL);
+                assignmentNode.Expand();
+                return assignmentNode;
             }
             foreach (System.Windows.Forms.TreeNode tmpNode in zoneNode.Nodes)
             {
@@ -507,10 +507,10 @@ namespace DRALAVIA
                     return tmpNode;
                 }
             }
-            academyNode = zoneNode.Nodes.Add(System.Assignment);
-            this.FormatNode(academyNode, clsSystem.CoordStatus.NORMAL);
-            academyNode.Expand();
-            return academyNode;
+            assignmentNode = zoneNode.Nodes.Add(System.Assignment);
+            this.FormatNode(assignmentNode, clsSystem.CoordStatus.NORMAL);
+            assignmentNode.Expand();
+            return assignmentNode;
         }
 
         private void cmsiTVAddZone_Click(System.Object sender, System.EventArgs e)
