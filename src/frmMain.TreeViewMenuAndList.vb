@@ -546,7 +546,7 @@ EndIfSearch:
     End Sub
     Public Sub Listview_Update()
         Dim hConflicts As String
-        Dim sZone As Integer = 0
+        Dim intCandidates As Integer = 0
         Dim tSystem As clsSystem
         Dim ListViewItem As ListViewItem
 
@@ -578,7 +578,7 @@ EndIfSearch:
                 ' RFSystems.Item as the key when the item is moved.
                 ListViewItem.Tag = CStr(tSystem.Freq.ToString(System.Globalization.CultureInfo.InvariantCulture))
                 ' Counts the candidates shown, for the label below.
-                sZone = sZone + 1
+                intCandidates = intCandidates + 1
                 ' The Zone column is added when a candidate lies outside the active zone. It is
                 ' removed at the start of each rebuild.
                 If tSystem.Zone <> Setting.Active_Zone Then
@@ -592,7 +592,7 @@ EndIfSearch:
             End If
         Next
         lvListView.EndUpdate()
-        lblListView.Text = sZone & " Candidates"
+        lblListView.Text = intCandidates & " Candidates"
         Graph_Display()
 
     End Sub
