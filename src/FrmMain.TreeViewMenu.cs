@@ -591,7 +591,6 @@ namespace DRALAVIA
             if (tmpNode == null)
                 return;
 
-            //RT2803 Adding check to see which node is selected
             switch (tmpNode.Level)
             {
                 // At level 0 the root's Tag is passed on, and UpdateStatus widens it to all
