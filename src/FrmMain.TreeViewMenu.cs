@@ -559,8 +559,6 @@ namespace DRALAVIA
 
             System.Windows.Forms.TreeNode tmpNode = this.TreeView.SelectedNode ?? this.TreeView.Nodes[0];
             string s = null;
-            if (tmpNode == null)
-                return;
 
             // The key passed on is the zone text at level 1, "zone\assignment" at level 2, and the
             // system's Tag at level 3. Any other level passes an empty string.
@@ -588,8 +586,6 @@ namespace DRALAVIA
         {
             System.Windows.Forms.TreeNode tmpNode = this.TreeView.SelectedNode ?? this.TreeView.Nodes[0];
             string theSystemText = string.Empty;
-            if (tmpNode == null)
-                return;
 
             switch (tmpNode.Level)
             {

@@ -391,7 +391,6 @@ EndIfSearch:
         If (TypeOf sender Is ToolStripMenuItem AndAlso CType(sender, ToolStripMenuItem).Name = cmsiTVForceReCalcEntry.Name) Then ForceReCalc = True
 
         SysY = If(TreeView.SelectedNode, TreeView.Nodes(0))
-        If SysY Is Nothing Then Exit Sub
 
         ' The key depends on the level. It is the zone name, or "zone\assignment" (zone Zone 2
         ' with assignment Stage gives "Zone 2\Stage"), or the frequency tag of a level 3 node.
@@ -417,7 +416,6 @@ EndIfSearch:
         Dim SysTN As String = ""
 
         SysY = If(TreeView.SelectedNode, TreeView.Nodes(0))
-        If SysY Is Nothing Then Exit Sub
 
         ' Level 0 is the root, whose tag is passed on. At level 2 an untagged node is an
         ' assignment, while NTSC and DTV tags mark divider nodes.
