@@ -304,7 +304,7 @@ Partial Friend Class frmMain
 
         ' Drawing goes to off-screen bitmaps first, so each box shows only the finished graph. The
         ' Graphics objects are released after the images are assigned, and the bitmaps stay with
-        ' the picture boxes.
+        ' the picture boxes until the next redraw replaces and disposes them.
         Dim oldVHFImage As Image = pbVHFGraph.Image
         Dim oldUHFImage As Image = pbUHFGraph.Image
         pbVHFGraph.Image = bmVHFGraphTemp

@@ -512,9 +512,8 @@ Partial Friend Class frmMain
                     Dim strTest As String = String.Format("An error occurred while importing the data from the file. {0}The error message is: {1}", vbNewLine, ex.Message)
                     MsgBox(strTest, MsgBoxStyle.Exclamation, "Data Import Error")
 
-                    ' A failure in one file discards only that file's rows, and the loop then
-                    ' moves on to the next file.
-                    fileRows.Clear()
+                    ' The rows are added only once the whole file is read, so a failure in one
+                    ' file leaves out only that file's rows, and the loop moves on to the next file.
                 End Try
             End If
         Next
