@@ -777,6 +777,9 @@ namespace DRALAVIA
       string tmpAssignment = string.Empty;
       string Freq = strResult[1];
 
+      var tmpSystem = Coord.RFSystemCollection[Freq];
+      if (tmpSystem == null) { return; }                          //The system is no longer present in the collection
+
       switch (Dropnode.Level)
       {
         //Handled exception for drag drop on first level node
@@ -791,7 +794,7 @@ namespace DRALAVIA
 
         //If the dropnode is a third level, we want to move the selected Node to that zone and Assignment;
         case 2:
-          if (strResult[0] == "F" && Coord.RFSystemCollection[Freq] is clsSystem Dropped && Dropped.Assignment == Dropnode.Text && Dropped.Zone == Dropnode.Parent.Text) { return; }
+          if (strResult[0] == "F" && tmpSystem.Assignment == Dropnode.Text && tmpSystem.Zone == Dropnode.Parent.Text) { return; }
           tmpZone = Dropnode.Parent.Text;
           tmpAssignment = Dropnode.Text;
           break;
@@ -802,9 +805,6 @@ namespace DRALAVIA
           tmpAssignment = Dropnode.Parent.Text;
           break;
       }
-
-      var tmpSystem = Coord.RFSystemCollection[Freq];
-      if (tmpSystem == null) { return; }                          //The system is no longer present in the collection
 
       if (GetUserApprovalToCrossZone(tmpSystem.Zone, tmpZone) == DialogResult.Cancel) { return; }
 
