@@ -195,7 +195,7 @@ Module basPersistance
         Dim strCleanFilename As String = strFilenameToDeserialize
         Dim blnReadFailed As Boolean = True
         Dim fs As IO.FileStream = Nothing
-        Dim f As New SoapFormatter
+        Dim f As New SoapFormatter With {.Binder = New DataFileBinder}
 
         Try
             strCleanFilename = CleanSoapStream(strFilenameToDeserialize)
@@ -639,7 +639,7 @@ Module basPersistance
         Dim strCleanFilename As String = CleanSoapStream(strFileName)
 
         Dim fs As New IO.FileStream(strCleanFilename, IO.FileMode.Open, IO.FileAccess.Read)
-        Dim f As New Runtime.Serialization.Formatters.Soap.SoapFormatter
+        Dim f As New Runtime.Serialization.Formatters.Soap.SoapFormatter With {.Binder = New DataFileBinder}
         Try
             alData = f.Deserialize(fs)
         Catch e As Runtime.Serialization.SerializationException
@@ -940,6 +940,22 @@ Module basPersistance
 
         Return SystemModel
     End Function
+
+    ''' <summary>
+    ''' Lets a coordination or zone file build only the program's own types (DRALAVIA.*) and the
+    ''' ArrayList that holds them; any other type is refused.
+    ''' </summary>
+    Private Class DataFileBinder
+        Inherits SerializationBinder
+
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            If typeName = GetType(ArrayList).FullName Then Return GetType(ArrayList)
+            Dim DataType As Type = Nothing
+            If typeName.StartsWith("DRALAVIA.", StringComparison.Ordinal) Then DataType = GetType(DataFileBinder).Assembly.GetType(typeName, False)
+            If DataType Is Nothing Then Throw New SerializationException("The file holds a type that is not one of the program's data types: " & typeName)
+            Return DataType
+        End Function
+    End Class
 
 End Module
 End Namespace

@@ -165,7 +165,7 @@ Public Class colFCCData
         End If
 
         Dim fs As New FileStream(Filename, FileMode.Open, FileAccess.Read)
-        Dim formatter As New BinaryFormatter
+        Dim formatter As New BinaryFormatter With {.Binder = New DRALAVIAClassBinder}
         Try
             TVS_Read = CType(formatter.Deserialize(fs), ArrayList)
         Catch e As SerializationException

@@ -285,16 +285,25 @@ namespace DRALAVIA.Tests
         }
 
         [Fact]
-        public void Open_ADamagedFileIsReportedAndTheCoordinationKept()
+        public void Open_ADamagedFileOrOneHoldingAnotherTypeIsReportedAndTheCoordinationKept()
         {
             Coord.RFSystemCollection.Add(542.5m, "Lead vocal", "Generic", "Band", "Zone 1", false);
-            string File = Write("damaged.dralavia", "<SOAP-ENV:Envelope><SOAP-ENV:Body>");
+            string Damaged = Write("damaged.dralavia", "<SOAP-ENV:Envelope><SOAP-ENV:Body>");
+            string OtherType = Write("uri.dralavia",
+                "<SOAP-ENV:Envelope xmlns:xsi=\"http://www.w3.org/2001/XMLSchema-instance\" xmlns:xsd=\"http://www.w3.org/2001/XMLSchema\" xmlns:SOAP-ENC=\"http://schemas.xmlsoap.org/soap/encoding/\" xmlns:SOAP-ENV=\"http://schemas.xmlsoap.org/soap/envelope/\" xmlns:clr=\"http://schemas.microsoft.com/clr/\" SOAP-ENV:encodingStyle=\"http://schemas.xmlsoap.org/soap/encoding/\">\n<SOAP-ENV:Body>\n" +
+                "<a1:ArrayList id=\"ref-1\" xmlns:a1=\"http://schemas.microsoft.com/clr/ns/System.Collections\"><_items href=\"#ref-2\"/><_size>1</_size><_version>1</_version></a1:ArrayList>\n" +
+                "<SOAP-ENC:Array id=\"ref-2\" SOAP-ENC:arrayType=\"xsd:anyType[1]\"><item href=\"#ref-3\"/></SOAP-ENC:Array>\n" +
+                "<a2:Uri id=\"ref-3\" xmlns:a2=\"http://schemas.microsoft.com/clr/nsassem/System/System%2C%20Version%3D4.0.0.0%2C%20Culture%3Dneutral%2C%20PublicKeyToken%3Db77a5c561934e089\"><AbsoluteUri>http://example.org/</AbsoluteUri></a2:Uri>\n" +
+                "</SOAP-ENV:Body></SOAP-ENV:Envelope>");
 
-            List<string> Dialogs = Answering(() => Assert.False(Coord.Read_Data(File, true)));
+            foreach (string File in new[] { Damaged, OtherType })
+            {
+                List<string> Dialogs = Answering(() => Assert.False(Coord.Read_Data(File, true)));
 
-            Assert.Single(Dialogs);
-            Assert.Equal(542.5m, Coord.RFSystemCollection.Single().Freq);
-            Assert.Equal(string.Empty, Coord.DataFileName);
+                Assert.Single(Dialogs);
+                Assert.Equal(542.5m, Coord.RFSystemCollection.Single().Freq);
+                Assert.Equal(string.Empty, Coord.DataFileName);
+            }
         }
 
         [Fact]

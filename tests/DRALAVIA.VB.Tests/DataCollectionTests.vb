@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.Runtime.Serialization.Formatters.Binary
+Imports System.Windows.Forms
 Imports DRALAVIA
 
 Public Class DataCollectionTests
@@ -14,6 +16,22 @@ Public Class DataCollectionTests
             Assert.Equal(1, read.Count)
             Assert.Equal("Denver", read("Base").City)
             Assert.Equal(-104.99, read("Base").Longitude)
+
+            ' A file holding any other type is refused with a message, and no station is read.
+            Using fs As New FileStream(fileName, FileMode.Create)
+                Call New BinaryFormatter().Serialize(fs, New ArrayList From {New Uri("http://example.org/")})
+            End Using
+            Dim messages As New List(Of String)
+            Dim answer As EventHandler = Sub(s, e)
+                                             For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).ToList()
+                                                 messages.Add(box.Text)
+                                                 box.DialogResult = DialogResult.OK
+                                             Next
+                                         End Sub
+            AddHandler Application.Idle, answer
+            Assert.Equal(0, colFCCData.Read_TV_Data(fileName).Count)
+            RemoveHandler Application.Idle, answer
+            Assert.Single(messages)
         Finally
             File.Delete(fileName)
         End Try
