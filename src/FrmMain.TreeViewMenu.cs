@@ -69,9 +69,6 @@ namespace DRALAVIA
 
         private void cmsiTVRemoveEntry_Click(System.Object sender, System.EventArgs e)
         {
-            // Graph redraws are held off while systems are removed one by one. A single redraw
-            // follows at the end.
-            this._SuspendGraphUpdates = true;
             string zoneName = null;
             string assignmentName = null;
             System.Windows.Forms.TreeNode NewNode = null;
@@ -90,6 +87,10 @@ namespace DRALAVIA
             // The root and TV-station nodes cannot be removed.
             if ((Tag == "root") || (Tag == "TV Stations") || (Tag == "NTSC") || (Tag == "DTV"))
                 return;
+
+            // Graph redraws are held off while systems are removed one by one. A single redraw
+            // follows at the end.
+            this._SuspendGraphUpdates = true;
 
             // The depth below the root decides what is removed. A parent tagged root means a zone,
             // a grandparent means an assignment, and a great-grandparent means a single system.

@@ -503,5 +503,21 @@ namespace DRALAVIA.Tests
             Main.cMnuTVSetStatusNormal.PerformClick();
             Assert.All(Coord.RFSystemCollection, System => Assert.Equal(clsSystem.CoordStatus.NORMAL, System.Status));
         }
+
+        [Fact]
+        public void Tree_DeleteOnTheRootRemovesNothing_TheGraphStillRedraws()
+        {
+            Place(542.5m);
+            var Main = new FrmMain();
+            Main.Treeview_Init();
+            Main.TreeView.SelectedNode = Main.TreeView.Nodes[0];
+
+            Main.cmsiTVRemoveEntry.PerformClick();
+            Main.pbUHFGraph.Image = null;
+            Main.Graph_Display();
+
+            Assert.Single(Coord.RFSystemCollection);
+            Assert.NotNull(Main.pbUHFGraph.Image);
+        }
     }
 }
