@@ -627,7 +627,7 @@ Partial Module basPresetModels
         thisGear.UpperRangeLimit = 649.975
         thisGear.Basic_Edition = True
 
-        thisGear.Guid = New Guid("5BD1B52F-DD2F-4dec-AE22-F715B3FBD82E")
+        thisGear.Guid = New Guid("9A3677EE-CFCF-421F-9CB8-25E4ABCD23BF")
         thisGear.IsPrebuilt = True
 
         PresetModels.add(thisGear)

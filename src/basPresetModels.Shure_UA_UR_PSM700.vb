@@ -476,7 +476,7 @@ Partial Module basPresetModels
             .Make = "Shure"
             .Model = "UHF-R"
             .Range = "R9"
-            Dim guid As New System.Guid("{D8F8B638-E209-4025-A855-97B139A5F889}")
+            Dim guid As New System.Guid("{F2A0735E-8093-4155-9955-844250063442}")
             .Guid = guid
             .LoadPresets()
             .IsPrebuilt = True

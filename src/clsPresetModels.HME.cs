@@ -35,7 +35,7 @@ namespace DRALAVIA
             // 0.025 higher, at 650.
             Create_Linear_Model("HME", "Pro 850", "9 RX", (decimal)632, Math.Round((decimal)649.975, 3), (decimal).025, 0M, 0M, 0M, 0M, false, "{2DA29E2B-4789-4b08-BE4F-CC89E40FFC4D}", Color.Orange);
             HME_850_9_Pre();
-            Create_Linear_Model("HME", "Pro 850", "A RX", (decimal)650, Math.Round((decimal)667.975, 3), (decimal).025, 0M, 0M, 0M, 0M, false, "{10D13ABA-88E7-4764-A608-FC5082F2ED71}", Color.White);
+            Create_Linear_Model("HME", "Pro 850", "A RX", (decimal)650, Math.Round((decimal)667.975, 3), (decimal).025, 0M, 0M, 0M, 0M, false, "{E52BD4D8-E919-4ff9-8BED-117911B7C5C5}", Color.White);
             HME_850_A_Pre();
             Create_Linear_Model("HME", "Pro 850", "C RX", (decimal)686, Math.Round((decimal)703.975, 3), (decimal).025, 0M, 0M, 0M, 0M, false, "{B52B140D-E1E6-4ad6-BE68-AE58BD391F82}", Color.Yellow);
             HME_850_C_Pre();
@@ -283,7 +283,7 @@ namespace DRALAVIA
                 LowerRangeLimit = (decimal)632,
                 UpperRangeLimit = Math.Round((decimal)649.975, 3),
                 IsBasicEdition = true,
-                ModelID = Guid.Parse("{5BD1B52F-DD2F-4dec-AE22-F715B3FBD82E}"),
+                ModelID = Guid.Parse("{9A3677EE-CFCF-421F-9CB8-25E4ABCD23BF}"),
                 IsPrebuilt = true
             };
             // Every frequency must be a whole 0.025 step inside 632–649.975. For example, P1 = 632

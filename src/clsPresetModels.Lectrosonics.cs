@@ -25,7 +25,7 @@ namespace DRALAVIA {
             Lectrosonics_blk_X(FreqStart: 470.1M, FreqEnd: 495.6M, Block: "Block 470", ModelID: "{7e7cda44-8f95-4c1a-aedc-b1f804df3a5d}");
             Lectrosonics_blk_X(FreqStart: 486.4M, FreqEnd: 511.9M, Block: "Block 19", ModelID: "{D8F8B638-E209-4025-A855-97B139A5F889}");
             Lectrosonics_blk_X(FreqStart: 512, FreqEnd: 537.5M, Block: "Block 20", ModelID: "{D205DD98-90C4-4b99-B0DD-703DD679F05C}", Color: Color.Black);
-            Lectrosonics_blk_X(FreqStart: 537.6M, FreqEnd: 563.1M, Block: "Block 21", ModelID: "{D205DD98-90C4-4b99-B0DD-703DD679F05C}", Color: Color.Brown);
+            Lectrosonics_blk_X(FreqStart: 537.6M, FreqEnd: 563.1M, Block: "Block 21", ModelID: "{92EE29DB-DD5D-4186-845F-1AFEC44FF6B6}", Color: Color.Brown);
             Lectrosonics_blk_X(FreqStart: 563.2M, FreqEnd: 588.7M, Block: "Block 22", ModelID: "{CB9030EC-74DD-452b-9E05-DAF78C560139}", Color: Color.Red);
             Lectrosonics_blk_X(FreqStart: 588.8M, FreqEnd: 607.9M, Block: "Block 23", ModelID: "{2E400C2D-4FE2-4f2e-9E0A-02A385744DD9}", Color: Color.Orange);
             Lectrosonics_blk_X(FreqStart: 614.4M, FreqEnd: 639.9M, Block: "Block 24", ModelID: "{7B9A0CE9-EB7C-4d81-A41C-7550537093EA}", Color: Color.Yellow);

@@ -33,7 +33,7 @@ namespace DRALAVIA
             Create_Linear_Model("Quantum", "QT5000", "Block 675", 675, 699.975m, 0.025m, 0, 0, 0, 0, true, "{31B83B59-A6C5-4319-8090-7450E52D5F95}");
             Create_Linear_Model("Quantum", "QT5000", "Block 700", 700, 724.975m, 0.025m, 0, 0, 0, 0, true, "{15B9A19D-D275-4323-BE4C-C0FB9376E5A2}");
             Create_Linear_Model("Quantum", "QT5000", "Block 725", 725, 749.975m, 0.025m, 0, 0, 0, 0, true, "{0A3DC861-9BE8-4CCF-96FF-0E47D827F22A}");
-            Create_Linear_Model("Quantum", "QT5000", "Block 750", 750, 774.975m, 0.025m, 0, 0, 0, 0, true, "{0A3DC861-9BE8-4CCF-96FF-0E47D827F22A}");
+            Create_Linear_Model("Quantum", "QT5000", "Block 750", 750, 774.975m, 0.025m, 0, 0, 0, 0, true, "{2E676A98-E696-405C-8F0B-AF9A45C4B940}");
             Create_Linear_Model("Quantum", "QT5000", "Block 775", 775, 799.975m, 0.025m, 0, 0, 0, 0, true, "{850F56D3-899D-4B22-825F-306D714032AF}");
             Create_Linear_Model("Quantum", "QT5000", "Block 800", 800, 824.975m, 0.025m, 0, 0, 0, 0, true, "{6F758217-4432-4D85-9FF4-72AE2D9599B7}");
             Create_Linear_Model("Quantum", "QT5000", "Block 825", 825, 849.975m, 0.025m, 0, 0, 0, 0, true, "{CB5FC2C4-AEA2-476D-AC6C-F7DD8AE3CD22}");

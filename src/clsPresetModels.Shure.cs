@@ -144,7 +144,7 @@ namespace DRALAVIA
 				0.0M,
 				0.0M,
 				true,
-				"{D8F8B638-E209-4025-A855-97B139A5F889}");
+				"{F2A0735E-8093-4155-9955-844250063442}");
 			
 			Create_Linear_Model(
 				"Shure",

@@ -16,6 +16,8 @@ namespace DRALAVIA.Tests
             clsSystem PGX = Models.Single(Model => Model.Make == "Shure" && Model.Model == "PGX" && Model.Range == "L5");
             Assert.Equal(86, PGX.PresetCount);
             Assert.Equal(644.125m, PGX.PresetFreq(1));
+            // A system finds its model by ModelID, so no two models share one.
+            Assert.Equal(Models.Count, Models.Select(Model => Model.ModelID).Distinct().Count());
         }
 
         [Fact]
