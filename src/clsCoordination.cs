@@ -1662,13 +1662,18 @@ namespace DRALAVIA
                 {
                     dirty = true;
                     Color colordecoded = Color.Empty;
-                    if (mvarColor.Descendants("name").ToString().Length > 0)
+                    // A field left empty reads as "" or 0. The stored value is the unsigned ARGB.
+                    if (((string)mvarColor.Descendants("name").FirstOrDefault() ?? string.Empty).Length > 0)
                     {
-                        if (colordecoded.IsEmpty) { colordecoded = Color.FromName(mvarColor.Descendants("name").ToString()); }
+                        if (colordecoded.IsEmpty) { colordecoded = Color.FromName((string)mvarColor.Descendants("name").First()); }
                     }
-                    if (Convert.ToDouble(mvarColor.Descendants("value")) != 0)
+                    if (Convert.ToInt16((string)mvarColor.Descendants("knownColor").FirstOrDefault()) != 0)
                     {
-                        if (colordecoded.IsEmpty) { colordecoded = Color.FromArgb(Convert.ToInt32(mvarColor.Descendants("value"))); }
+                        if (colordecoded.IsEmpty) { colordecoded = Color.FromKnownColor((KnownColor)Convert.ToInt16((string)mvarColor.Descendants("knownColor").First())); }
+                    }
+                    if (Convert.ToInt64((string)mvarColor.Descendants("value").FirstOrDefault()) != 0)
+                    {
+                        if (colordecoded.IsEmpty) { colordecoded = Color.FromArgb((int)Convert.ToInt64((string)mvarColor.Descendants("value").First())); }
                     }
                     mvarColor.ReplaceWith(XElement.Parse("<" + "_Color" + ">" + colordecoded.ToArgb() + "</" + "_Color" + ">"));
                 }

@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Drawing;
 using System.IO;
 using System.Linq;
 using System.Windows.Forms;
@@ -137,10 +138,17 @@ namespace DRALAVIA.Tests
         public void UnzippedFileWrittenOnWindows_Opens()
         {
             const string Assembly = "http://schemas.microsoft.com/clr/nsassem/DRALAVIA/DRALAVIA%2C%20Version%3D5.2.0.0%2C%20Culture%3Dneutral%2C%20PublicKeyToken%3Dnull";
+            // An older clsSystem keeps its colour as a System.Drawing.Color: by its ARGB value or as a known colour.
+            Func<string, string, string, string> SystemXml = (Id, Freq, Colour) =>
+                    "<a2:clsSystem id=\"" + Id + "\" xmlns:a2=\"" + Assembly + "\"><_Make>Generic</_Make><_Model>Generic</_Model><_Range/><_Freq xsi:type=\"xsd:decimal\">" + Freq + "</_Freq>" +
+                    "<_Bandwidth xsi:type=\"xsd:decimal\">0.2</_Bandwidth><_Name>Lead vocal</_Name><_Zone href=\"#ref-6\"/><_Assignment>Unassigned</_Assignment><_Channel/>" +
+                    "<_IM3 xsi:type=\"xsd:decimal\">0.3</_IM3><_IM3tx3 xsi:type=\"xsd:decimal\">0.1</_IM3tx3><_IM5 xsi:type=\"xsd:decimal\">0.1</_IM5><_IM7 xsi:type=\"xsd:decimal\">-1</_IM7>" +
+                    "<_UpperRangeLimit xsi:type=\"xsd:decimal\">0</_UpperRangeLimit><_LowerRangeLimit xsi:type=\"xsd:decimal\">0</_LowerRangeLimit><_FreqStep xsi:type=\"xsd:decimal\">0.025</_FreqStep>" +
+                    "<_BasicEdition>true</_BasicEdition><_Status xsi:type=\"a2:clsSystem+CoordStatus\">MANUALLY_ACCEPTED</_Status><_LockStatus xsi:type=\"a2:LockStatus\">UNLOCKED</_LockStatus>" + Colour + "</a2:clsSystem>\n";
             string File = Write("old.dralavia",
                 "<SOAP-ENV:Envelope xmlns:xsi=\"http://www.w3.org/2001/XMLSchema-instance\" xmlns:xsd=\"http://www.w3.org/2001/XMLSchema\" xmlns:SOAP-ENC=\"http://schemas.xmlsoap.org/soap/encoding/\" xmlns:SOAP-ENV=\"http://schemas.xmlsoap.org/soap/envelope/\" xmlns:clr=\"http://schemas.microsoft.com/clr/\" SOAP-ENV:encodingStyle=\"http://schemas.xmlsoap.org/soap/encoding/\">\n<SOAP-ENV:Body>\n" +
-                "<a1:ArrayList id=\"ref-1\" xmlns:a1=\"http://schemas.microsoft.com/clr/ns/System.Collections\"><_items href=\"#ref-2\"/><_size>2</_size><_version>2</_version></a1:ArrayList>\n" +
-                "<SOAP-ENC:Array id=\"ref-2\" SOAP-ENC:arrayType=\"xsd:anyType[2]\"><item href=\"#ref-3\"/><item href=\"#ref-4\"/></SOAP-ENC:Array>\n" +
+                "<a1:ArrayList id=\"ref-1\" xmlns:a1=\"http://schemas.microsoft.com/clr/ns/System.Collections\"><_items href=\"#ref-2\"/><_size>3</_size><_version>3</_version></a1:ArrayList>\n" +
+                "<SOAP-ENC:Array id=\"ref-2\" SOAP-ENC:arrayType=\"xsd:anyType[3]\"><item href=\"#ref-3\"/><item href=\"#ref-4\"/><item href=\"#ref-5\"/></SOAP-ENC:Array>\n" +
                 "<a2:clsCoordination id=\"ref-3\" xmlns:a2=\"" + Assembly + "\">" +
                 string.Concat("UHFIMD3 UHFIMD3tx3 UHFIMD5 UHFIMD7 UHFBANDWIDTH VHFIMD3 VHFIMD3tx3 VHFIMD5 VHFIMD7 VHFBANDWIDTH PictureLowSep PictureHighSep ColorSep IMDWindow 3TXIMDWindow".Split(' ')
                     .Select(Name => "<_" + Name + " xsi:type=\"xsd:decimal\">0.3</_" + Name + ">")) +
@@ -148,17 +156,15 @@ namespace DRALAVIA.Tests
                 string.Concat("TestColor TestIMD3 TestIMD3tx3 TestIMD5 TestIMD7 EnableIMDWindow Enable3TXIMDWindow".Split(' ').Select(Name => "<_" + Name + ">true</_" + Name + ">")) +
                 "<_AnalogBroadcastType xsi:type=\"a2:clsCoordination+Analog_Broadcast_Type\">PAL_I</_AnalogBroadcastType>" +
                 "<_DigitalBroadcastType xsi:type=\"a2:clsCoordination+Digital_Broadcast_Type\">DVB_T_8</_DigitalBroadcastType><_ActiveZone id=\"ref-6\">Zone 1</_ActiveZone></a2:clsCoordination>\n" +
-                "<a2:clsSystem id=\"ref-4\" xmlns:a2=\"" + Assembly + "\"><_Make>Generic</_Make><_Model>Generic</_Model><_Range/><_Freq xsi:type=\"xsd:decimal\">542.5</_Freq>" +
-                "<_Bandwidth xsi:type=\"xsd:decimal\">0.2</_Bandwidth><_Name>Lead vocal</_Name><_Zone href=\"#ref-6\"/><_Assignment>Unassigned</_Assignment><_Channel/>" +
-                "<_IM3 xsi:type=\"xsd:decimal\">0.3</_IM3><_IM3tx3 xsi:type=\"xsd:decimal\">0.1</_IM3tx3><_IM5 xsi:type=\"xsd:decimal\">0.1</_IM5><_IM7 xsi:type=\"xsd:decimal\">-1</_IM7>" +
-                "<_UpperRangeLimit xsi:type=\"xsd:decimal\">0</_UpperRangeLimit><_LowerRangeLimit xsi:type=\"xsd:decimal\">0</_LowerRangeLimit><_FreqStep xsi:type=\"xsd:decimal\">0.025</_FreqStep>" +
-                "<_BasicEdition>true</_BasicEdition><_Status xsi:type=\"a2:clsSystem+CoordStatus\">MANUALLY_ACCEPTED</_Status><_LockStatus xsi:type=\"a2:LockStatus\">UNLOCKED</_LockStatus></a2:clsSystem>\n" +
+                SystemXml("ref-4", "542.5", "<mvarColor><value>4294944000</value><knownColor>0</knownColor><state>2</state><name xsi:null=\"1\"/></mvarColor>") +
+                SystemXml("ref-5", "600", "<mvarColor><value>0</value><knownColor>141</knownColor><state>1</state><name xsi:null=\"1\"/></mvarColor>") +
                 "</SOAP-ENV:Body></SOAP-ENV:Envelope>");
 
             Assert.True(Coord.Read_Data(File, true));
 
-            clsSystem System = Coord.RFSystemCollection.Single();
-            Assert.Equal(542.5m, System.Freq);
+            clsSystem System = Coord.RFSystemCollection["542.5"];
+            Assert.Equal(Color.Orange.ToArgb(), System.Color.ToArgb());
+            Assert.Equal(Color.Red.ToArgb(), Coord.RFSystemCollection["600"].Color.ToArgb());
             Assert.Equal(0.2m, System.Bandwidth);
             Assert.Equal(clsSystem.CoordStatus.MANUALLY_ACCEPTED, System.Status);
             Assert.Equal(LockStatus.UNLOCKED, System.LockStatus);
