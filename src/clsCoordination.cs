@@ -2216,6 +2216,11 @@ namespace DRALAVIA
             CopyDestination.EnableIMDWindow = EnableIMDWindow;
             CopyDestination.IMDWindow_3TX3 = IMDWindow_3TX3;
             CopyDestination.Enable3TXIMDWindow = Enable3TXIMDWindow;
+            CopyDestination.TestActiveSpectrum = TestActiveSpectrum;
+            CopyDestination.RangeUHFStart = RangeUHFStart;
+            CopyDestination.RangeUHFEnd = RangeUHFEnd;
+            CopyDestination.RangeVHFStart = RangeVHFStart;
+            CopyDestination.RangeVHFEnd = RangeVHFEnd;
         }
 
         internal void Initialize_Coordination_Settings_From_My_Settings()

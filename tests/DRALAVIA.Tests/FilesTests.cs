@@ -93,10 +93,14 @@ namespace DRALAVIA.Tests
             Coord.NTSCCollection.Add(14);
             Coord.DTVCollection.Add(30);
             Coord.UHFIMD3 = 0.35m;
+            Coord.TestActiveSpectrum = false;
+            Coord.RangeUHFStart = 460m;
             string File = Path.Combine(Folder, "show.dralavia");
 
             Coord.Write_Data(File);
             Coord.NewCoordination();
+            Coord.TestActiveSpectrum = true;
+            Coord.RangeUHFStart = 475m;
             Assert.True(Coord.Read_Data(File, true));
 
             Assert.Equal(new[] { 542.5m, 560.125m }, Coord.RFSystemCollection.Select(s => s.Freq));
@@ -106,6 +110,8 @@ namespace DRALAVIA.Tests
             Assert.Equal(LockStatus.LOCKED, Coord.RFSystemCollection["560.125"].LockStatus);
             Assert.Equal("Spring Show", Coord.Customer.ShowName);
             Assert.Equal(0.35m, Coord.UHFIMD3);
+            Assert.False(Coord.TestActiveSpectrum);
+            Assert.Equal(460m, Coord.RangeUHFStart);
             Assert.Equal((short)14, Coord.NTSCCollection.ToList.Single().Channel);
             Assert.Equal((short)30, Coord.DTVCollection.ToList.Single().Channel);
             Assert.Equal(File, Coord.DataFileName);
