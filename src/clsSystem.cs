@@ -913,13 +913,11 @@ namespace DRALAVIA
 
             set
             {
-                // Dirty is set and PropertyChanged is raised before _Status changes, so a handler
-                // that reads Status still sees the old value.
                 if (value != _Status)
                 {
                     this.Dirty = true;
-                    OnPropertyChanged(nameof(Status));
                     _Status = value;
+                    OnPropertyChanged(nameof(Status));
                 }
             }
         }
@@ -1073,7 +1071,6 @@ namespace DRALAVIA
             get { return _isLinear; }
             set
             {
-                _isLinear = value;
                 if (value != _isLinear)
                 {
                     _isLinear = value;
