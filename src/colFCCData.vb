@@ -27,8 +27,11 @@ Public Class colFCCData
 
         Dim iKey As Integer
 
-        'set the properties passed into the method
+        'set the properties passed into the method; a key freed by Remove may leave Count + 1 in use
         iKey = mcol.Count + 1
+        Do While mcol.ContainsKey(iKey.ToString(CultureInfo.InvariantCulture))
+            iKey += 1
+        Loop
         FCCEntry.KeyIndex = iKey
         If FCCEntry.ServiceType = "Base" Then
             mcol.Add("Base", FCCEntry)

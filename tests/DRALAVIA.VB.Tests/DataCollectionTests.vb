@@ -9,11 +9,16 @@ Public Class DataCollectionTests
     Public Sub TVDataFileRoundTripKeepsTheStations()
         Dim stations As New colFCCData
         stations.Add_Base_Entry("Denver", 39.75, -104.99, "2024-05-01")
+        ' A station added after a removal takes a key that is still free.
+        stations.Add(New clsFCCData With {.City = "Aurora"})
+        stations.Add(New clsFCCData With {.City = "Boulder"})
+        stations.Remove(2)
+        stations.Add(New clsFCCData With {.City = "Golden"})
         Dim fileName = Path.GetTempFileName()
         Try
             stations.Write_Data(fileName)
             Dim read = colFCCData.Read_TV_Data(fileName)
-            Assert.Equal(1, read.Count)
+            Assert.Equal(3, read.Count)
             Assert.Equal("Denver", read("Base").City)
             Assert.Equal(-104.99, read("Base").Longitude)
 
