@@ -1723,8 +1723,8 @@ Module basCalculations
         Select Case x
             Case 47 To 71
                 Return Channel_Math(NTSC.ChannelSize, 2, 47, x)
-            Case 174 To 38
-                Return Channel_Math(NTSC.ChannelSize, 2, 174, x)
+            Case 174 To 238
+                Return Channel_Math(NTSC.ChannelSize, 5, 174, x)
             Case 470 To 862
                 Return Channel_Math(NTSC.ChannelSize, 21, 470, x)
             Case Else
