@@ -2988,8 +2988,8 @@ namespace DRALAVIA
         }
 
         /// <summary>
-        /// Inputs are in degrees, and the constant converts them to radians. Math.Abs over the
-        /// Atan2 result limits the return value to between 0 and 180.
+        /// Inputs are in degrees, and the constant converts them to radians. The bearing is
+        /// measured clockwise from north, from 0 up to 360.
         /// </summary>
         public static double Azimuth(decimal Latitude, decimal Longitude, decimal Target_Lat, decimal Target_Long)
         {
@@ -2999,11 +2999,11 @@ namespace DRALAVIA
             var ConvertTargetLat = (double)(Target_Lat * 0.0174532925199433m);
             var ConvertTargetLong = (double)(Target_Long * 0.0174532925199433m);
 
-            return Math.Abs((Math.Atan2(Math.Cos(ConvertLat) * Math.Sin(ConvertTargetLat) -
+            return ((Math.Atan2(Math.Sin(ConvertTargetLong - ConvertLong) * Math.Cos(ConvertTargetLat),
+                                Math.Cos(ConvertLat) * Math.Sin(ConvertTargetLat) -
                                         Math.Sin(ConvertLat) * Math.Cos(ConvertTargetLat) *
-                                        Math.Cos(ConvertTargetLong - ConvertLong),
-                                Math.Sin(ConvertTargetLong - ConvertLong) * Math.Cos(ConvertTargetLat)) %
-                            (2 * Math.PI) * 180 / Math.PI));
+                                        Math.Cos(ConvertTargetLong - ConvertLong)) + 2 * Math.PI) %
+                            (2 * Math.PI) * 180 / Math.PI);
         }
 
         /// <summary>
