@@ -1663,17 +1663,20 @@ namespace DRALAVIA
                     dirty = true;
                     Color colordecoded = Color.Empty;
                     // A field left empty reads as "" or 0. The stored value is the unsigned ARGB.
-                    if (((string)mvarColor.Descendants("name").FirstOrDefault() ?? string.Empty).Length > 0)
+                    string ColorName = (string)mvarColor.Descendants("name").FirstOrDefault() ?? string.Empty;
+                    short KnownColorNumber = Convert.ToInt16((string)mvarColor.Descendants("knownColor").FirstOrDefault());
+                    long ColorValue = Convert.ToInt64((string)mvarColor.Descendants("value").FirstOrDefault());
+                    if (ColorName.Length > 0)
                     {
-                        if (colordecoded.IsEmpty) { colordecoded = Color.FromName((string)mvarColor.Descendants("name").First()); }
+                        if (colordecoded.IsEmpty) { colordecoded = Color.FromName(ColorName); }
                     }
-                    if (Convert.ToInt16((string)mvarColor.Descendants("knownColor").FirstOrDefault()) != 0)
+                    if (KnownColorNumber != 0)
                     {
-                        if (colordecoded.IsEmpty) { colordecoded = Color.FromKnownColor((KnownColor)Convert.ToInt16((string)mvarColor.Descendants("knownColor").First())); }
+                        if (colordecoded.IsEmpty) { colordecoded = Color.FromKnownColor((KnownColor)KnownColorNumber); }
                     }
-                    if (Convert.ToInt64((string)mvarColor.Descendants("value").FirstOrDefault()) != 0)
+                    if (ColorValue != 0)
                     {
-                        if (colordecoded.IsEmpty) { colordecoded = Color.FromArgb((int)Convert.ToInt64((string)mvarColor.Descendants("value").First())); }
+                        if (colordecoded.IsEmpty) { colordecoded = Color.FromArgb((int)ColorValue); }
                     }
                     mvarColor.ReplaceWith(XElement.Parse("<" + "_Color" + ">" + colordecoded.ToArgb() + "</" + "_Color" + ">"));
                 }
