@@ -117,7 +117,7 @@ namespace DRALAVIA
                             {
                                 // Only the second line decides whether the XML is a Wireless
                                 // Workbench scan; other XML files are skipped without a message.
-                                if (fs.ReadLine().StartsWith("<scan_data_source"))
+                                if (fs.ReadLine()?.StartsWith("<scan_data_source") == true)
                                 {
                                     importWWBSweepFile(import_filename, SweepData);
 
@@ -608,18 +608,18 @@ namespace DRALAVIA
                 {
                     clsSweepDataSet TempSD = new clsSweepDataSet();
                     DateTime dtRecordedOn;
-                    // A missing attribute throws NullReferenceException, which neither catch
-                    // handles. A failed parse leaves the date as DateTime.MinValue.
-                    DateTime.TryParse(string.Format("{0} {1}", SweepDataElement.Attribute("date").Value, SweepDataElement.Attribute("time").Value), out dtRecordedOn);
+                    // A missing attribute is read like one that does not parse: a failed parse
+                    // leaves the date as DateTime.MinValue and a frequency as 0.
+                    DateTime.TryParse(string.Format("{0} {1}", SweepDataElement.Attribute("date")?.Value, SweepDataElement.Attribute("time")?.Value), out dtRecordedOn);
                     decimal dblStartFreq;
-                    decimal.TryParse(SweepDataElement.Attribute("start_freq").Value, out dblStartFreq);
+                    decimal.TryParse(SweepDataElement.Attribute("start_freq")?.Value, out dblStartFreq);
                     // File frequencies are divided by 1000; for example 470000 becomes 470.
                     dblStartFreq = dblStartFreq / 1000;
                     decimal dblEndFreq;
-                    decimal.TryParse(SweepDataElement.Attribute("stop_freq").Value, out dblEndFreq);
+                    decimal.TryParse(SweepDataElement.Attribute("stop_freq")?.Value, out dblEndFreq);
                     dblEndFreq = dblEndFreq / 1000;
                     decimal dblStepSize;
-                    decimal.TryParse(SweepDataElement.Attribute("step_freq").Value, out dblStepSize);
+                    decimal.TryParse(SweepDataElement.Attribute("step_freq")?.Value, out dblStepSize);
                     dblStepSize = dblStepSize / 1000;
                     //Data contained in v items
                     int i = 0;
@@ -649,14 +649,12 @@ namespace DRALAVIA
             catch (IOException ex)
             {
                 MessageBox.Show(ex.Message, Properties.Resources.FileAccessError, MessageBoxButtons.OK, MessageBoxIcon.Error);
-                // Any failure clears the whole SweepData collection, not just the sets this file
-                // added.
-                SweepData.Clear();
+                // Both failures come from loading the file, before it adds a set, so the sets
+                // already in SweepData are kept.
             }
             catch (XmlException ex)
             {
                 MessageBox.Show(ex.Message, Properties.Resources.XMLParsingError, MessageBoxButtons.OK, MessageBoxIcon.Error);
-                SweepData.Clear();
             }
         }
 
@@ -665,6 +663,9 @@ namespace DRALAVIA
             // Predicted arbitrary Spectran V6 CSV Format
             int idxStart = 0;
             List<decimal> Frequencies = new List<decimal>();
+            // This file's sets join SweepData only once the whole file has been read, so a
+            // failure keeps none of them and leaves the sets already loaded.
+            List<clsSweepDataSet> FileSweepData = new List<clsSweepDataSet>();
             try
             {
                 using (TextReader tr = File.OpenText(filename))
@@ -708,25 +709,24 @@ namespace DRALAVIA
                                 if (float.TryParse(fields[idxAmplitude], NumberStyles.AllowLeadingSign | NumberStyles.AllowDecimalPoint, CultureInfo.CurrentCulture, out amplitudeValue))
                                 {
                                     // A data row wider than the header throws
-                                    // ArgumentOutOfRangeException, which the catch reports before
-                                    // clearing all sweep data.
+                                    // ArgumentOutOfRangeException, which the catch reports.
                                     TempSD.Add((float)Frequencies[idxAmplitude - idxStart], amplitudeValue);
                                 }
                             }
                             //Add SD to Sweep Data Collection
                             if (TempSD.Count > 0)
                             {
-                                SweepData.Add(TempSD);
+                                FileSweepData.Add(TempSD);
                             }
 
                         }
                     }
                 }
+                FileSweepData.ForEach(SweepData.Add);
             }
             catch (Exception ex)
             {
                 MessageBox.Show(string.Format(Properties.Resources.frmMainCSVImportErrorWithReason, Environment.NewLine, ex.Message), Properties.Resources.frmMainDataImportError, MessageBoxButtons.OK, MessageBoxIcon.Error);
-                SweepData.Clear();
             }
         }
 

@@ -16,14 +16,14 @@ namespace DRALAVIA.Tests
         const string PSAv2Tail = "Trace: A\nUnits: dBm\n\n\n\n\n\n\n\n\n\n\n470.000,-75.5,\n470.025,-76.1,\n";
 
         /// <summary>
-        /// Imports the text as a file and answers OK to each dialog the import opens; returns the
-        /// sets kept and the captions of the dialogs.
+        /// Imports the text as a file, into the given sets or new ones, and answers OK to each
+        /// dialog the import opens; returns the sets kept and the captions of the dialogs.
         /// </summary>
-        static (colSweepDataSets sets, List<string> dialogs) Import(string text, string extension = ".csv")
+        static (colSweepDataSets sets, List<string> dialogs) Import(string text, string extension = ".csv", colSweepDataSets sets = null)
         {
             string file = Path.Combine(Path.GetTempPath(), Guid.NewGuid() + extension);
             File.WriteAllText(file, text.Replace("\n", Environment.NewLine));
-            var sets = new colSweepDataSets();
+            sets = sets ?? new colSweepDataSets();
             var dialogs = new List<string>();
             EventHandler answer = (s, e) =>
             {
@@ -80,6 +80,27 @@ namespace DRALAVIA.Tests
 
             Assert.Equal(0, sets.Count);
             Assert.Equal(new[] { Properties.Resources.FileFormatNotRecognized }, dialogs);
+        }
+
+        [Theory]
+        [InlineData("<?xml version=\"1.0\"?>\n<scan_data_source>\n<data_sets>\n", 1, 1)]
+        [InlineData("Date (Unit: dBm);470.000 MHz;470.025 MHz\n2024.05.01 14:30:00;-95.5;-96.1\n2024.05.01 14:31:00;-95.5;-96.1;-97.0\n", 1, 1)]
+        [InlineData("<?xml version=\"1.0\"?>\n", 1, 0)]
+        [InlineData("<?xml version=\"1.0\"?>\n<scan_data_source>\n<data_sets><data_set date=\"2024-05-01\" start_freq=\"470000\" stop_freq=\"470025\" step_freq=\"25\"><v>-95.5</v></data_set></data_sets>\n</scan_data_source>\n", 2, 0)]
+        public void AFileThatFailsOrLacksPartsKeepsTheSetsAlreadyLoaded(string text, int setsAfter, int dialogCount)
+        {
+            // A malformed scan, a Spectran row wider than its header, XML with only its
+            // declaration, and a scan whose data set has no time.
+            var loaded = new colSweepDataSets();
+            var set = new clsSweepDataSet { DeviceName = "Loaded" };
+            set.Add(600f, -80f);
+            loaded.Add(set);
+
+            var (sets, dialogs) = Import(text, ".csv", loaded);
+
+            Assert.Equal(setsAfter, sets.Count);
+            Assert.Contains(set, sets.ToList);
+            Assert.Equal(dialogCount, dialogs.Count);
         }
 
         [Fact]
